@@ -106,7 +106,7 @@ Partial Public Class Form1
             PictureBox6.Visible = False
         Else
             If KeepPrbar = 0 And SlideArrow = 0 And HideWin(SelWn) = 1 Then
-                With Me.ProgressBar(SelWn)
+                With ProgressBar(SelWn)
                     .Left = PictureBox6.Left
                     .Top = PictureBox6.Top
                     .Width = PictureBox6.Width

@@ -6,6 +6,26 @@ Partial Module Module1
     Public URLKeep() As String
     Public PlayESum(,) As Single
 
+    ''' <summary>
+    ''' Rebuilds a window's running totals of its play ranges and its length on the timeline, as
+    ''' the range editors do: a 0,0 pair is unused (-1), and PlayCtl(Wn, 2) becomes the last total
+    ''' times the repeat count.
+    ''' </summary>
+    Public Sub PlayESumSet(ByVal Wn As Integer)
+        For j As Integer = 0 To 20
+            If PlayE(Wn, j, 0) = 0 And PlayE(Wn, j, 1) = 0 Then
+                PlayESum(Wn, j) = -1
+            Else
+                If j = 0 Then
+                    PlayESum(Wn, j) = PlayE(Wn, j, 1) - PlayE(Wn, j, 0)
+                Else
+                    PlayESum(Wn, j) = PlayESum(Wn, j - 1) + PlayE(Wn, j, 1) - PlayE(Wn, j, 0)
+                End If
+                PlayCtl(Wn, 2) = PlayESum(Wn, j) * PlayCtl(Wn, 13)
+            End If
+        Next
+    End Sub
+
     Public Sub EnableOnOff()
 
         Dim RollV As String
@@ -522,7 +542,7 @@ Partial Module Module1
             Case 2 'zip
                 ' Entry names are decoded as Shift_JIS, so names are listed and looked up in that
                 ' encoding.
-                Using myZip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(URL, System.Text.Encoding.GetEncoding("shift_jis"))
+                Using myZip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(URL, New Ionic.Zip.ReadOptions With {.Encoding = System.Text.Encoding.GetEncoding("shift_jis")})
                     For Each e As Ionic.Zip.ZipEntry In myZip
                         If e.IsDirectory = False Then
 
@@ -552,7 +572,7 @@ Partial Module Module1
                 Case 1 'rar
                     ZipZrrMsg = "rarファイルへは対応しておりません。"
                 Case 2 'zip
-                    Using myZip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(URL, System.Text.Encoding.GetEncoding("shift_jis"))
+                    Using myZip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(URL, New Ionic.Zip.ReadOptions With {.Encoding = System.Text.Encoding.GetEncoding("shift_jis")})
                         Dim e As Ionic.Zip.ZipEntry = myZip(FileName)
                         Dim ExtDir As String = AppFolder & "\exttemp\" & Sel
                         ' The trailing separator keeps a sibling folder from passing the prefix

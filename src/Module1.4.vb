@@ -11,12 +11,24 @@ Partial Module Module1
     Public PictureBoxPic() As PictureBox '画像表示ウインドウ
     Public PanelPic() As Panel  'ペイントウインドウ
     Public PicList() As ListBox  'リストウインドウ
+    Public CamPanel() As Panel
+    Public CamPic() As PictureBox
+    Public CamHide() As Integer
+    Public DrPic() As PictureBox
+    Public MoniWin() As Label
+    Public MoniWin2() As Label
+    Public ListUpText() As Label
+    Public ListUpPmp() As String
+    Public DragMov() As String
+    Public CompMovOpen() As Integer
 
     '制御確認配列
     Public MediaStEn(,) As Integer  '音源・動画の開始位置・終了位置・繰返し・残量表示確認フラグ
     Public ShiftPoint() As Single  '移動時間
     Public PlayCtl(,) As Integer  '各ウインドウの制御状況記録
     Public HideWin() As Integer '最小化ウインドウ記録用配列
+    Public HideChk() As Integer
+    Public SetPosition() As Single
     Public ChangeMovFrag As Integer
 
     Public RollBack(,,) As Single

@@ -365,6 +365,22 @@ Partial Module Module1
 
     End Sub
 
+    ''' <summary>
+    ''' Colours the timeline bars by state with the colours of Form1's designer: the selected
+    ''' window as PrBar1, the marked ones as PrBar2, the others as the rest.
+    ''' </summary>
+    Public Sub BarColor()
+        For i As Integer = 0 To WnCount
+            If i = SelWn Then
+                ProgressBar(i).BackColor = Color.DarkCyan
+            ElseIf CopyIndex(i) = 1 Then
+                ProgressBar(i).BackColor = Color.MediumTurquoise
+            Else
+                ProgressBar(i).BackColor = Color.LightSeaGreen
+            End If
+        Next
+    End Sub
+
     Public Sub PlayMov()
         Dim ctn As Integer
 

@@ -205,6 +205,229 @@ Partial Module Module1
         NowFileRoot = Path
     End Sub
 
+    ''' <summary>
+    ''' Opens a project that SavePMP wrote: checks its parity, clears the current project, sets the
+    ''' root block and every window's values, then hands the media to the Timer11 loader.
+    ''' </summary>
+    Public Sub LoadPMP(ByVal Path As String)
+        If Path = "" Or Right(Path, 4) <> ".pmp" Then Exit Sub
+        If System.IO.File.Exists(Path) = False Then Exit Sub
+
+        Dim Lines() As String = System.IO.File.ReadAllLines(Path, System.Text.Encoding.GetEncoding(932))
+        ' Block 0 is the root; block n + 1 starts at the line "!n".
+        Dim BlockStart(18) As Integer
+        Dim Blocks As Integer = 1
+        Dim i, n, k As Integer
+        For i = 1 To Lines.Length - 1
+            If Left(Lines(i), 1) = "!" And Blocks <= 18 Then
+                BlockStart(Blocks) = i
+                Blocks += 1
+            End If
+        Next
+
+        ' The parity sums the encoded paths of every window, as SavePMP does.
+        Dim Damaged As Boolean = True
+        Try
+            ParityA = 0
+            For n = 1 To Blocks - 1
+                UrlWide(Mid(Lines(BlockStart(n) + 1), Len("Path=") + 1))
+            Next
+            FillReg(Lines, 0, BlockStart(1))
+            LoadPal("Parity=")
+            Damaged = (Blocks = 1 Or Math.Round(Math.Abs(ParityA) / 13, 0) <> Val(AnserPal))
+        Catch ex As Exception
+        End Try
+        If Damaged Then
+            Form2.TopMost = True
+            Form2.TopMost = False
+            TopForm = 2
+            MsgBox("プロジェクトファイルが破損している為、開くことができませんでした")
+            For n = 0 To WnCount
+                If MediaWn(n).URL <> "" Then Damaged = False
+            Next
+            If Damaged Then UnViewWn() Else ViewWn()
+            Form2.AllowDrop = True
+            Exit Sub
+        End If
+
+        ClearPmp()
+        BFFrag = 1
+        LoadPmpNow = 1
+
+        FillReg(Lines, 0, BlockStart(1))
+        LoadPal("WnCountX=")
+        WnCountX = Val(AnserPal) - 1
+        LoadPal("WnCountY=")
+        If AnserPal = "-1" Then WnCountY = 0 Else WnCountY = Val(AnserPal) - 1
+        WnCount = (WnCountX + 1) * (WnCountY + 1) - 1
+        LoadPal("STPoint=")
+        StPoint = Val(AnserPal)
+        LoadPal("EnPoint=")
+        EnPoint = Val(AnserPal)
+        LoadPal("SetPoint=")
+        SetPoint = Val(AnserPal)
+        LoadPal("HideWin=")
+        For i = 0 To WindowCount
+            HideWin(i) = Val(Mid(AnserPal, i + 1, 1))
+        Next
+        LoadPal("WindowTopSort=")
+        Dim TopSort() As String = Split(AnserPal, ",")
+        For i = 0 To WindowCount
+            If i < TopSort.Length Then CstWnTopMost(i) = Val(TopSort(i))
+        Next
+        LoadPal("FreeCampusX=")
+        If AnserPal = "-1" Then MainCamX = 0 Else MainCamX = Val(AnserPal)
+        LoadPal("FreeCampusY=")
+        If AnserPal = "-1" Then MainCamY = 0 Else MainCamY = Val(AnserPal)
+        LoadPal("SetSizeMode=")
+        SetSizeMode = Val(AnserPal)
+        Select Case SetSizeMode
+            Case 0
+                Form1.RadioButton2.Checked = True
+            Case 1
+                Form1.RadioButton1.Checked = True
+            Case 2
+                Form1.RadioButton3.Checked = True
+        End Select
+        ' StPoint and EnPoint are set before CheckBox3, and HideWin before CheckBox4, whose
+        ' handlers read them.
+        LoadPal("RepeatMode=")
+        Form1.CheckBox3.Checked = (AnserPal = "True")
+        LoadPal("SoundMode=")
+        Form1.CheckBox2.Checked = (AnserPal = "True")
+        LoadPal("AutoHideMode=")
+        Form1.CheckBox4.Checked = (AnserPal = "True")
+        For i = 0 To WindowCount
+            HideKeep(i) = HideWin(i)
+        Next
+
+        Dim Keys() As String = {"Width=", "Height=", "PictureLocX=", "PictureLocY=", "PictureScale=", "PictureWidth=", "PictureHeight=", "Duration=", "PlayStart=", "PlayEnd=", "PlayTime="}
+        For n = 0 To WnCount
+            If n + 1 >= Blocks Then Exit For
+            FillReg(Lines, BlockStart(n + 1), If(n + 2 < Blocks, BlockStart(n + 2), Lines.Length))
+            UrlWide(Mid(strReg(1), Len("Path=") + 1))
+            URLKeep(n) = AnsUrl
+            If URLKeep(n) <> "" And System.IO.File.Exists(URLKeep(n)) = False Then
+                ' A moved project finds its media by the folders it shares with them.
+                LoadPal("SamePathNo=")
+                Dim SamePathNo As Integer = Val(AnserPal)
+                LoadPal("SamePmpPathLast=")
+                Dim PmpFolder As String = Left(Path, InStrRev(Path, "\"))
+                Dim Moved As String = Left(PmpFolder, Len(PmpFolder) - Val(AnserPal)) & Mid(URLKeep(n), SamePathNo + 1)
+                If SamePathNo > 0 And System.IO.File.Exists(Moved) Then URLKeep(n) = Moved
+            End If
+            For k = 0 To 10
+                LoadPal(Keys(k))
+                PlayCtl(n, k + 3) = Val(AnserPal)
+            Next
+            LoadPal("Vol=")
+            MediaWn(n).settings.volume = Val(AnserPal)
+            LoadPal("Mute=")
+            MuteSw(n) = Val(AnserPal)
+            LoadPal("Start=")
+            MediaStEn(n, 0) = Val(AnserPal)
+            LoadPal("End=")
+            MediaStEn(n, 1) = Val(AnserPal)
+            LoadPal("Total=")
+            MediaStEn(n, 2) = Val(AnserPal)
+            MediaStEn(n, 3) = 0
+            LoadPal("Shift=")
+            ShiftPoint(n) = Val(AnserPal)
+            LoadPal("PlayPoint=")
+            Dim Points() As String = Split(AnserPal, ",")
+            For k = 0 To 20
+                If 2 * k + 1 < Points.Length Then
+                    PlayE(n, k, 0) = Val(Points(2 * k))
+                    PlayE(n, k, 1) = Val(Points(2 * k + 1))
+                End If
+            Next
+            PlayCtl(n, 2) = (PlayCtl(n, 12) - PlayCtl(n, 11)) * PlayCtl(n, 13)
+            PlayESumSet(n)
+            LoadPal("ArciveIntoFileName=")
+            If AnserPal = "-1" Then ZipPath(n, 1) = "" Else ZipPath(n, 1) = AnserPal
+            LoadPal("ArciveIntoFilePoint=")
+            ZipPoint(n) = Val(AnserPal)
+            LoadPal("FreeLocateX=")
+            CstWnLoc(n, 0) = Val(AnserPal)
+            LoadPal("FreeLocateY=")
+            CstWnLoc(n, 1) = Val(AnserPal)
+            LoadPal("FreeWidth=")
+            CstWnLoc(n, 2) = Val(AnserPal)
+            LoadPal("FreeHeight=")
+            CstWnLoc(n, 3) = Val(AnserPal)
+            LoadPal("VolumeBalance=")
+            MediaWn(n).settings.balance = Val(AnserPal)
+            ' Form8 and the "[k/N]" display need the archive's list of pictures.
+            chkZip(URLKeep(n))
+            If ChkZipFlag > 0 Then ZipListUp(URLKeep(n), n)
+        Next
+
+        NowFileName = Mid(Path, InStrRev(Path, "\") + 1)
+        NowFileRoot = Path
+        LoadPath = Path
+        Form2.Text = AppName & AppNameBut & " [" & NowFileName & "]"
+
+        ' Starts the Timer11 loader as Timer14's last step does.
+        ArrowLoad = 1
+        LoadMovCountA = 0
+        Dim MediaCount As Integer = 0
+        For n = 0 To WnCount
+            If URLKeep(n) <> "" Then
+                LoadMovCountA += 1
+                chkPic(URLKeep(n))
+                chkZip(URLKeep(n))
+                If ChkPicFlag = 0 And ChkZipFlag = 0 Then MediaCount += 1
+            End If
+        Next
+        ProgCount = 0
+        RoteMov = 0
+        LoadPmpStFrag = 0
+        With Form2.ProgressBar1
+            .Height = 46
+            If Form2.ClientSize.Height < 46 Then
+                .Height = Form2.ClientSize.Height
+            End If
+            .Width = CInt(Form2.ClientSize.Width / 2)
+            .Left = CInt(Form2.ClientSize.Width / 2 - .Width / 2)
+            If Form2.ClientSize.Width < 300 Then
+                .Width = Form2.ClientSize.Width
+                .Left = 0
+            End If
+            .Value = 0
+            .Visible = True
+            .BringToFront()
+            .Top = CInt(Form2.ClientSize.Height / 2 - .Height / 2)
+        End With
+        Form1.Cursor = Cursors.WaitCursor
+        Form2.Cursor = Cursors.WaitCursor
+        Form1.Enabled = False
+        Form2.Enabled = False
+        Form2.AllowDrop = False
+        Form1.Timer2.Enabled = False
+        Form1.Timer3.Enabled = False
+        LoadPmpNow = 0
+        BFFrag = 0
+        Form1.Timer11.Interval = 50
+        Form1.Timer11.Enabled = True
+        ' Timer11 closes the box once a medium has opened.
+        If MediaCount > 0 Then
+            With FormMsg
+                .Label1.Text = "プロジェクトのロード中…"
+                .ShowDialog()
+            End With
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Copies lines From..[To - 1] of a file into strReg, which LoadPal searches, and clears the
+    ''' rest.
+    ''' </summary>
+    Private Sub FillReg(ByVal Lines() As String, ByVal From As Integer, ByVal [To] As Integer)
+        For i As Integer = 0 To strReg.Length - 1
+            If From + i < [To] Then strReg(i) = Lines(From + i) Else strReg(i) = ""
+        Next
+    End Sub
+
 
     Public Sub UrlExt(ByVal strUrl As String)
 

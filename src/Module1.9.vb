@@ -14,6 +14,8 @@ Partial Module Module1
 
 
     'ini情報
+    Public LCode As String
+    Public LCode2 As String
     Public StateA() As String
     Public StPointKeep(,) As String '0:n代記録　1:p代記録　2:nq代記録　3:pq代記録　4:n目的地記録　5:p目的地記録　 6:nq目的地記録　7:pq目的地記録　8:n目的地記録　9:p目的地記録　 10:nq目的地記録　11:pq目的地記録
     Public SortMenu As Integer
@@ -141,6 +143,31 @@ Partial Module Module1
 
     End Sub
 #End Region
+
+    ''' <summary>
+    ''' Writes the whole log text, which every caller passes in full, to Log.txt in AppFolder,
+    ''' replacing the file. It never throws: LoadState and SaveState call it mid-way.
+    ''' </summary>
+    Public Sub SaveLog(ByVal Text As String)
+        Try
+            System.IO.Directory.CreateDirectory(AppFolder)
+            System.IO.File.WriteAllText(AppFolder & "\Log.txt", Text, System.Text.Encoding.GetEncoding(932))
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Sets LCode to the edition in force and LCode2 to the registration as stored. It computes no
+    ''' key, and both stay non-empty.
+    ''' </summary>
+    Public Sub LicenseExp()
+        If KeyLock = 1 Then
+            LCode = "Free"
+        Else
+            LCode = "Pro"
+        End If
+        LCode2 = KeyCodeA & "-" & KeyCodeB & "-" & KeyCodeC
+    End Sub
 
     ''' <summary>
     ''' Returns the text after the first line of StateA that starts with strMem, or "" if none does.

@@ -9,6 +9,7 @@ Partial Module Module1
     Public LogText As String
     Public DropStr() As String
     Public CopyCountAdd As Integer
+    Public CopySpace As String
     ''' <summary>
     ''' Integer and Single fields start at 0 until assigned, so early readers see 0, not an unset
     ''' marker. String fields start as Nothing.
@@ -65,6 +66,8 @@ Partial Module Module1
     Public WnDefX As Integer
     Public WnDefY As Integer
     Public RestartFrag As Integer
+    Public StartFrag As Integer
+    Public FirstStart As Integer
     Public SetSizeSelect As Integer
     Public SkipUp As Integer
     Public OverFrag As Integer
@@ -77,10 +80,17 @@ Partial Module Module1
     Public KeyCodeKeep As String
     Public SwapA As Integer
     Public SwapB As Integer
+    Public SwapMovNo(1) As Integer
+    Public SwapMovPath(1) As String
     Public PathMov As String
     Public PathPmp As String
     Public PathMovSend As String
+    Public PulFileA() As String
+    Public PulFileAA() As String
+    Public PulFileAAA() As String
+    Public MovMovFrag As Integer
     Public LoadPmpFrag As Integer
+    Public SetPmpFrag As Integer
     Public NowFileRoot As String
     Public SetPoint As Single
     Public SendMail As String
@@ -115,6 +125,11 @@ Partial Module Module1
     Public BarLeft As Single
     Public DontClick As Integer
     Public ChangeNow As Integer
+    Public ChageCel(4) As Single
+    Public ChageSCR(6) As Integer
+    Public ChageSCRCap(6) As Integer
+    Public CtlMode As Integer
+    Public modcrealance As Integer
     Public BFFrag As Integer
     Public NotChangeFrag As Integer
     Public MovOnFrag As Integer
@@ -130,6 +145,8 @@ Partial Module Module1
     Public MouseHideFrag As Integer
     Public NotOpenFrag As Integer
     Public DragFrag As Integer
+    Public FirstAddSel As Integer
+    Public TimerFit(1) As Date
     Public TimeShift As Integer
     Public CntxLocX As Integer
     Public SelCotX As Integer
@@ -170,6 +187,9 @@ Partial Module Module1
     Public TrimKeepBB7 As Integer
     Public Form4CloseFrag As Integer
     Public Form6CloseFrag As Integer
+    Public TrimKeepAll(,) As Integer
+    Public TrimInTo As Integer
+    Public SizeDragFrag(1) As Integer
     Public TrimDRRFrag As Integer
     Public TrimDRRX As Integer
     Public TrimDRRY As Integer
@@ -189,10 +209,14 @@ Partial Module Module1
     Public MainCamY As Integer
     Public KeepMainCamX As Integer
     Public KeepMainCamY As Integer
+    Public KeepCstWnLoc(,) As Single
+    Public KeepCstWnTopMost() As Integer
     Public CampusSkip As Integer
     Public TrimDefX As Integer
     Public TrimDefY As Integer
     Public CamMode As Integer
+    Public CamDrSel As Integer = -1
+    Public CamDrSelZ As Integer = -1
     Public CamDrX As Single
     Public CamDrY As Single
     Public CamDrXX As Single
@@ -203,6 +227,7 @@ Partial Module Module1
     Public StrechDrXX As Single
     Public StrechDrYY As Single
     Public StrechSel As Integer
+    Public StrechDrMode As Integer = -1
     Public WindowCustomLocationX As Integer
     Public WindowCustomLocationY As Integer
     Public MsgFrag As Integer

@@ -2,6 +2,8 @@ Partial Module Module1
 
 
     Public PlayEint() As Integer
+    Public PlayEintChange() As Integer
+    Public PlayETime() As Single
 
 
 

@@ -1,0 +1,3 @@
+Public Class FormKeyConfig
+
+End Class

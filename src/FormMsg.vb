@@ -1,0 +1,3 @@
+Public Class FormMsg
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FormProp
+
+End Class

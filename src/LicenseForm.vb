@@ -1,0 +1,3 @@
+Public Class LicenseForm
+
+End Class

@@ -1,0 +1,130 @@
+Imports System.Threading
+
+<Assembly: Apartment(ApartmentState.STA)>
+<Assembly: NonParallelizable>
+
+''' <summary>
+''' Starts the program once for the whole run, as its start does (Form1's Load through My.Forms),
+''' and gives the tests what they share: media files, a pump for the program's timers, a way to
+''' answer the dialogs it opens, and a reset to an empty project.
+''' </summary>
+<SetUpFixture>
+Public Class AppHarness
+    Public Shared Folder As String
+    Private Shared ReadOnly Answers As New List(Of Func(Of Form, Boolean))
+    Public Shared ReadOnly Shown As New List(Of String)
+    Private Shared WithEvents Watcher As Windows.Forms.Timer
+
+    Friend Shared ReadOnly Property Forms As Global.PluralMediaPlayer.My.MyProject.MyForms
+        Get
+            Return Global.PluralMediaPlayer.My.MyProject.Forms
+        End Get
+    End Property
+
+    <OneTimeSetUp>
+    Public Sub StartProgram()
+        Folder = Path.Combine(Path.GetTempPath(), "pmp-tests-" & Process.GetCurrentProcess().Id)
+        Directory.CreateDirectory(Folder)
+        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
+        Watcher = New Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
+        Forms.Form1.Show()
+        Pump(300)
+    End Sub
+
+    <OneTimeTearDown>
+    Public Sub StopProgram()
+        Watcher.Enabled = False
+        Try
+            Directory.Delete(Folder, True)
+        Catch ex As IOException
+        End Try
+    End Sub
+
+    ''' <summary>Runs the program's timers for the given time.</summary>
+    Public Shared Sub Pump(ByVal ms As Integer)
+        Dim Until As Date = Date.Now.AddMilliseconds(ms)
+        Do While Date.Now < Until
+            Application.DoEvents()
+            Thread.Sleep(5)
+        Loop
+    End Sub
+
+    ''' <summary>Runs the program's timers until the condition holds; fails after the timeout.</summary>
+    Public Shared Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal ms As Integer = 10000)
+        Dim Until As Date = Date.Now.AddMilliseconds(ms)
+        Do Until condition()
+            If Date.Now > Until Then Assert.Fail("timed out")
+            Application.DoEvents()
+            Thread.Sleep(5)
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next dialog (a form other than the program's two windows) that the action
+    ''' returns True for; its title and texts are kept in Shown.
+    ''' </summary>
+    Public Shared Sub Answer(ByVal action As Func(Of Form, Boolean))
+        Answers.Add(action)
+    End Sub
+
+    ''' <summary>Closes the next message box with the given button.</summary>
+    Public Shared Sub AnswerMessage(Optional ByVal result As DialogResult = DialogResult.OK)
+        Answer(Function(f)
+                   If f.GetType().Name <> "MessageBoxForm" Then Return False
+                   f.DialogResult = result
+                   Return True
+               End Function)
+    End Sub
+
+    Private Shared Sub Watcher_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Watcher.Tick
+        If Answers.Count = 0 Then Exit Sub
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.Visible And f.Modal Then
+                For Each a In Answers.ToList()
+                    Shown.Add(f.Text & ": " & String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                    If a(f) Then
+                        Answers.Remove(a)
+                        Exit Sub
+                    End If
+                Next
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Writes a PCM WAV file of the given length (8 kHz, 8 bit, mono) and returns its path.</summary>
+    Public Shared Function MakeWav(ByVal name As String, ByVal seconds As Integer) As String
+        Dim p As String = Path.Combine(Folder, name)
+        Using w As New BinaryWriter(File.Create(p))
+            Dim size As Integer = 8000 * seconds
+            w.Write("RIFF".ToCharArray()) : w.Write(36 + size) : w.Write("WAVEfmt ".ToCharArray())
+            w.Write(16) : w.Write(CShort(1)) : w.Write(CShort(1)) : w.Write(8000) : w.Write(8000)
+            w.Write(CShort(1)) : w.Write(CShort(8)) : w.Write("data".ToCharArray()) : w.Write(size)
+            w.Write(Enumerable.Repeat(CByte(128), size).ToArray())
+        End Using
+        Return p
+    End Function
+
+    ''' <summary>Writes a PNG picture of the given size and returns its path.</summary>
+    Public Shared Function MakePicture(ByVal name As String, ByVal width As Integer, ByVal height As Integer) As String
+        Dim p As String = Path.Combine(Folder, name)
+        Using b As New Bitmap(width, height)
+            b.Save(p, Imaging.ImageFormat.Png)
+        End Using
+        Return p
+    End Function
+
+    ''' <summary>Opens a media file into a pane as the program's open commands do, and waits for it.</summary>
+    Public Shared Sub OpenInto(ByVal pane As Integer, ByVal file As String)
+        SelWn = pane
+        LoadMov(pane, file, 0, 0)
+        WaitFor(Function() Forms.Form1.Timer1.Enabled = False And DontClick = 0)
+        Pump(100)
+    End Sub
+
+    ''' <summary>Resets to an empty project with the 初期化 command.</summary>
+    Public Shared Sub Reset()
+        AnswerMessage(DialogResult.OK)
+        Forms.Form1.初期化全動画を閉じるToolStripMenuItem_Click(Nothing, EventArgs.Empty)
+        Pump(100)
+    End Sub
+End Class

@@ -1,0 +1,37 @@
+''' <summary>J1 the start and J8 opening media into a pane.</summary>
+<TestFixture>
+Public Class StartTests
+
+    <SetUp>
+    Public Sub EmptyProject()
+        AppHarness.Reset()
+    End Sub
+
+    <Test>
+    Public Sub StartShowsBothWindowsWithTheirPanes()
+        Dim F1 = AppHarness.Forms.Form1
+        Dim F2 = AppHarness.Forms.Form2
+        Assert.That(F1.Visible And F2.Visible)
+        Assert.That(WnCount, [Is].EqualTo((WnCountX + 1) * (WnCountY + 1) - 1))
+        Assert.That(MediaWn(17), [Is].SameAs(F2.AxWindowsMediaPlayer18))
+        Assert.That(Enumerable.Range(0, WnCount + 1).All(Function(i) PanelPic(i).Visible And PanelPic(i).Parent Is F2))
+        Assert.That(StartFrag, [Is].EqualTo(1))
+        ' The program idles with its timers running and nothing throws.
+        AppHarness.Pump(500)
+    End Sub
+
+    <Test>
+    Public Sub OpenedWaveLoadsAndPlaysOnPlay()
+        AppHarness.OpenInto(1, AppHarness.MakeWav("one.wav", 6))
+        Assert.That(PlayCtl(1, 2), [Is].EqualTo(6))
+        Assert.That(ProgressBar(1).Visible)
+        AppHarness.Forms.Form1.Button1_Click(Nothing, EventArgs.Empty)
+        AppHarness.WaitFor(Function() MediaWn(1).playState = WMPLib.WMPPlayState.wmppsPlaying)
+        AppHarness.Pump(600)
+        Assert.That(MediaWn(1).Ctlcontrols.currentPosition, [Is].GreaterThan(0.2))
+        AppHarness.Forms.Form1.Button4_Click(Nothing, EventArgs.Empty)
+        AppHarness.Pump(200)
+        Assert.That(MediaWn(1).playState, [Is].Not.EqualTo(WMPLib.WMPPlayState.wmppsPlaying))
+    End Sub
+
+End Class
