@@ -221,7 +221,7 @@ Partial Public Class Form1
 #End Region
 
 #Region "ドロップグループボックス"
-    Private Sub GroupBox1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupBox1.DoubleClick
+    Private Sub GroupBox1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupBox1.DoubleClick, Me.DoubleClick
         ' Setting TopMost on and then off brings Form2 to the front without leaving it top-most.
         ' TopForm records which form is in front.
         Form2.TopMost = True
@@ -229,7 +229,7 @@ Partial Public Class Form1
         TopForm = 2
     End Sub
 
-    Private Sub GroupBox1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles GroupBox1.DragDrop
+    Private Sub GroupBox1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles GroupBox1.DragDrop, Me.DragDrop
 
         Dim fileNames() As String
         fileNames = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
@@ -250,7 +250,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub GroupBox1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles GroupBox1.DragEnter
+    Private Sub GroupBox1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles GroupBox1.DragEnter, Me.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.All
         Else

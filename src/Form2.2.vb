@@ -24,7 +24,7 @@ Partial Public Class Form2
     ''' Shared by seven player panes. The pane index comes from sender.tag. Clicks are ignored while
     ''' DontClick is 1 or dropping is disabled.
     ''' </summary>
-    Private Sub AxWindowsMediaPlayer1_MouseDownEvent(ByVal sender As Object, ByVal e As AxWMPLib._WMPOCXEvents_MouseDownEvent) Handles AxWindowsMediaPlayer01.MouseDownEvent, AxWindowsMediaPlayer02.MouseDownEvent, AxWindowsMediaPlayer03.MouseDownEvent, AxWindowsMediaPlayer04.MouseDownEvent, AxWindowsMediaPlayer05.MouseDownEvent, AxWindowsMediaPlayer06.MouseDownEvent, AxWindowsMediaPlayer07.MouseDownEvent
+    Private Sub AxWindowsMediaPlayer1_MouseDownEvent(ByVal sender As Object, ByVal e As AxWMPLib._WMPOCXEvents_MouseDownEvent) Handles AxWindowsMediaPlayer01.MouseDownEvent, AxWindowsMediaPlayer02.MouseDownEvent, AxWindowsMediaPlayer03.MouseDownEvent, AxWindowsMediaPlayer04.MouseDownEvent, AxWindowsMediaPlayer05.MouseDownEvent, AxWindowsMediaPlayer06.MouseDownEvent, AxWindowsMediaPlayer07.MouseDownEvent, AxWindowsMediaPlayer08.MouseDownEvent, AxWindowsMediaPlayer09.MouseDownEvent, AxWindowsMediaPlayer10.MouseDownEvent, AxWindowsMediaPlayer11.MouseDownEvent, AxWindowsMediaPlayer12.MouseDownEvent, AxWindowsMediaPlayer13.MouseDownEvent, AxWindowsMediaPlayer14.MouseDownEvent, AxWindowsMediaPlayer15.MouseDownEvent, AxWindowsMediaPlayer16.MouseDownEvent, AxWindowsMediaPlayer17.MouseDownEvent, AxWindowsMediaPlayer18.MouseDownEvent
         Dim i As Integer
         Dim CopyCount As Integer
         Dim ChangeStock As Integer
@@ -312,7 +312,7 @@ Partial Public Class Form2
             Call LoadMovSum()
         End If
     End Sub
-    Private Sub Form2_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs)
+    Private Sub Form2_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs) Handles Me.DragDrop
 
         If DropButton = 2 Then
             ' With DropButton 2, a .pmp drop opens a menu instead of loading. The drop list is
@@ -326,7 +326,9 @@ Partial Public Class Form2
             Call PmpDragDrop(e.Data.GetData("FileDrop", False))
         End If
     End Sub
-    Private Sub Form2_DragEnter(ByVal sender As Object, ByVal e As DragEventArgs)
+    Private Sub Form2_DragEnter(ByVal sender As Object, ByVal e As DragEventArgs) Handles Me.DragEnter
+        ' A drag with the right button opens the menu for a dropped project.
+        If (e.KeyState And 2) = 2 Then DropButton = 2 Else DropButton = 1
         ' Only file drops are accepted.
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.All
@@ -336,7 +338,7 @@ Partial Public Class Form2
 
 
     End Sub
-    Private Sub Form2_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Form2_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseClick
         PictureBox1.Visible = False
         ' Each click moves focus between the two forms.
         If TopForm = 2 Then
@@ -357,7 +359,7 @@ Partial Public Class Form2
         Next
 
     End Sub
-    Public Sub Form2_closing(ByVal sender As Object, ByVal e As CancelEventArgs)
+    Public Sub Form2_closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Closing
 
         ' This form never closes on its own; closing it closes Form1 instead.
         e.Cancel = True

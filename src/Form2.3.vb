@@ -305,7 +305,7 @@ Partial Public Class Form2
         Form1.Label3.Text = "選択中の動画の現在の再生位置をリピート位置にシフトします。"
     End Sub
 
-    Private Sub ToolStripMenuItem5_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem5_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem5.MouseEnter
         Form1.Label3.Text = "ウィンドウをコピーします。"
     End Sub
 
@@ -436,7 +436,7 @@ Partial Public Class Form2
         Form1.Label3.Text = "-"
     End Sub
 
-    Private Sub ToolStripMenuItem5_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem5_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem5.MouseLeave
         Form1.Label3.Text = "-"
     End Sub
 
@@ -532,7 +532,7 @@ Partial Public Class Form2
         Form1.Label3.Text = "-"
     End Sub
 
-    Private Sub Form2_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form2_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.MouseLeave
         Form1.Label3.Text = "-"
     End Sub
 

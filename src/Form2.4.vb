@@ -250,7 +250,7 @@ Partial Public Class Form2
         Panel1.Visible = True
         Timer1.Enabled = False
     End Sub
-    Private Sub Form2_ResizeEnd(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form2_ResizeEnd(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
         ' ResizeTiming picks when the layout runs: 0 means once after the drag ends, 1 means on
         ' every Resize. Minimized forms are skipped because their client area is zero-sized.
         If ResizeTiming = 0 Then
@@ -258,7 +258,7 @@ Partial Public Class Form2
             If StartFrag = 1 And Me.WindowState <> FormWindowState.Minimized Then SetSize()
         End If
     End Sub
-    Private Sub Form2_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form2_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
         If ResizeTiming = 1 Then
             Timer1_Tick(sender, e)
             If StartFrag = 1 And Me.WindowState <> FormWindowState.Minimized Then SetSize()

@@ -624,6 +624,7 @@ Partial Class Form2
         'Panel1
         '
         Me.Panel1.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button11, Me.Button1, Me.Button2, Me.Button12, Me.Button9, Me.Button7, Me.Button8, Me.Button10, Me.HScrollBar1, Me.Button4, Me.Button5, Me.Button6})
+        Me.Panel1.ForeColor = System.Drawing.Color.White
         Me.Panel1.Location = New System.Drawing.Point(0, 454)
         Me.Panel1.Size = New System.Drawing.Size(640, 26)
         Me.Panel1.Name = "Panel1"
@@ -732,6 +733,7 @@ Partial Class Form2
         'Panel2
         '
         Me.Panel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button3, Me.Button13})
+        Me.Panel2.ForeColor = System.Drawing.Color.White
         Me.Panel2.Location = New System.Drawing.Point(584, 0)
         Me.Panel2.Size = New System.Drawing.Size(56, 26)
         Me.Panel2.Name = "Panel2"

@@ -122,4 +122,171 @@ Partial Public Class Form2
             MsgBox("開く事ができませんでした")
         End Try
     End Sub
+
+    ' The menus and bars do what Form1's items and buttons of the same job do.
+    Private Sub 動画を登録ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 動画を登録ToolStripMenuItem.Click
+        Form1.動画を登録ToolStripMenuItem_Click(sender, e)
+    End Sub
+
+    Private Sub 動画を削除ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 動画を削除ToolStripMenuItem.Click
+        Form1.動画を削除ToolStripMenuItem_Click(sender, e)
+    End Sub
+
+    Private Sub 動画を変更ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 動画を変更ToolStripMenuItem.Click
+        Form1.動画を変更ToolStripMenuItem_Click(sender, e)
+    End Sub
+
+    Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
+        Form1.ToolStripMenuItem1_Click(sender, e)
+    End Sub
+
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
+        Form1.Button12_Click(sender, e)
+    End Sub
+
+    Private Sub セット位置にシフトToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles セット位置にシフトToolStripMenuItem.Click
+        Form1.Button2_Click(sender, e)
+    End Sub
+
+    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
+        Form1.Button13_Click_1(sender, e)
+    End Sub
+
+    Private Sub 非表示ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 非表示ToolStripMenuItem.Click
+        Form1.選択ウィンドウを表示非表示ToolStripMenuItem_Click(sender, e)
+    End Sub
+
+    Private Sub 登録済みのみ表示ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 登録済みのみ表示ToolStripMenuItem.Click, 登録済みのみ表示ToolStripMenuItem1.Click
+        Form1.未登録ウィンドウを非表示ToolStripMenuItem_Click(sender, e)
+    End Sub
+
+    Private Sub 全表示ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 全表示ToolStripMenuItem.Click, 全表示ToolStripMenuItem1.Click
+        Form1.全ウィンドウを表示ToolStripMenuItem_Click(sender, e)
+    End Sub
+
+    Private Sub PMPファイルを開くToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PMPファイルを開くToolStripMenuItem.Click
+        Form1.開くToolStripMenuItem_Click(sender, e)
+    End Sub
+
+    Private Sub プロジェクトを上書き保存ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles プロジェクトを上書き保存ToolStripMenuItem.Click
+        Form1.上書き保存ToolStripMenuItem_Click(sender, e)
+    End Sub
+
+    Private Sub PMPファイルを保存ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PMPファイルを保存ToolStripMenuItem.Click
+        Form1.保存ToolStripMenuItem_Click(sender, e)
+    End Sub
+
+    Private Sub 再生ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 再生ToolStripMenuItem.Click, Button1.Click
+        Form1.Button1_Click(sender, e)
+    End Sub
+
+    Private Sub 停止ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 停止ToolStripMenuItem.Click, Button2.Click
+        Form1.Button4_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Plays from the start again, as the KeyReroad key does.
+    ''' </summary>
+    Private Sub 最初から再生ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 最初から再生ToolStripMenuItem.Click
+        StStart()
+        GotSlide = 1
+        GotSlideNow = 1
+        SlideValue = 0
+        SlideAllowOn()
+    End Sub
+
+    Private Sub 全画面モード切換えToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 全画面モード切換えToolStripMenuItem.Click, 全画面モード切換えToolStripMenuItem1.Click, Button3.Click
+        SwitchWindow()
+    End Sub
+
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
+        Form1.Button11_Click(sender, e)
+    End Sub
+
+    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
+        Form1.Button10_Click_1(sender, e)
+    End Sub
+
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        Form1.Button7_Click(sender, e)
+    End Sub
+
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+        Form1.Button8_Click_1(sender, e)
+    End Sub
+
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
+        Form1.Button9_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Seeks the shared timeline as Form1's HScrollBar2 does.
+    ''' </summary>
+    Private Sub HScrollBar1_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles HScrollBar1.Scroll
+        Form1.Timer3.Enabled = False
+        AllNowPoint = (AllEn - AllSt) * HScrollBar1.Value / (HScrollBar1.Maximum - HScrollBar1.LargeChange + 1)
+        GotSlide = 1
+        Form1.Timer3.Enabled = True
+        SlideAllowOn()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the folder that holds the selected pane's file.
+    ''' </summary>
+    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
+        Dim FilePath As String = MediaWn(SelWn).URL
+        If FilePath = "" Then FilePath = ZipPath(SelWn, 0)
+        If FilePath = "" Then FilePath = PictureBoxPic(SelWn).ImageLocation
+        If FilePath = "" Then Exit Sub
+        Try
+            Process.Start(IO.Path.GetDirectoryName(FilePath))
+        Catch ex As Exception
+            MsgBox("開く事ができませんでした")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Shows what the player reports of the selected pane's media: its file, length and picture
+    ''' size.
+    ''' </summary>
+    Private Sub プロパティToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles プロパティToolStripMenuItem.Click
+        Dim Info As String
+        If MediaWn(SelWn).URL <> "" Then
+            With MediaWn(SelWn).currentMedia
+                Info = "ファイル：" & MediaWn(SelWn).URL & vbCrLf & "長さ：" & Math.Round(.duration, 2) & "秒" & vbCrLf & "サイズ：" & .imageSourceWidth & "×" & .imageSourceHeight
+            End With
+        ElseIf PictureBoxPic(SelWn).ImageLocation <> "" Then
+            Info = "ファイル：" & If(ZipPath(SelWn, 0) <> "", ZipPath(SelWn, 0) & " : " & ZipPath(SelWn, 1), PictureBoxPic(SelWn).ImageLocation) & vbCrLf & "サイズ：" & PlayCtl(SelWn, 8) & "×" & PlayCtl(SelWn, 9)
+        Else
+            Exit Sub
+        End If
+        MessageBox.Show(Info, "プロパティ")
+    End Sub
+
+    ' Keys pressed on the panes go to the same control as on Form1, and a pane that takes the
+    ' focus makes this the front form.
+    Private Sub AxWindowsMediaPlayer01_PreviewKeyDown(ByVal sender As Object, ByVal e As PreviewKeyDownEventArgs) Handles AxWindowsMediaPlayer01.PreviewKeyDown, AxWindowsMediaPlayer02.PreviewKeyDown, AxWindowsMediaPlayer03.PreviewKeyDown, AxWindowsMediaPlayer04.PreviewKeyDown, AxWindowsMediaPlayer05.PreviewKeyDown, AxWindowsMediaPlayer06.PreviewKeyDown, AxWindowsMediaPlayer07.PreviewKeyDown, AxWindowsMediaPlayer08.PreviewKeyDown, AxWindowsMediaPlayer09.PreviewKeyDown, AxWindowsMediaPlayer10.PreviewKeyDown, AxWindowsMediaPlayer11.PreviewKeyDown, AxWindowsMediaPlayer12.PreviewKeyDown, AxWindowsMediaPlayer13.PreviewKeyDown, AxWindowsMediaPlayer14.PreviewKeyDown, AxWindowsMediaPlayer15.PreviewKeyDown, AxWindowsMediaPlayer16.PreviewKeyDown, AxWindowsMediaPlayer17.PreviewKeyDown, AxWindowsMediaPlayer18.PreviewKeyDown, PictureBox1.PreviewKeyDown
+        KeyCtl(e.KeyCode, sender, e)
+    End Sub
+
+    Private Sub AxWindowsMediaPlayer01_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles AxWindowsMediaPlayer01.GotFocus, AxWindowsMediaPlayer02.GotFocus, AxWindowsMediaPlayer03.GotFocus, AxWindowsMediaPlayer04.GotFocus, AxWindowsMediaPlayer05.GotFocus, AxWindowsMediaPlayer06.GotFocus, AxWindowsMediaPlayer07.GotFocus, AxWindowsMediaPlayer08.GotFocus, AxWindowsMediaPlayer09.GotFocus, AxWindowsMediaPlayer10.GotFocus, AxWindowsMediaPlayer11.GotFocus, AxWindowsMediaPlayer12.GotFocus, AxWindowsMediaPlayer13.GotFocus, AxWindowsMediaPlayer14.GotFocus, AxWindowsMediaPlayer15.GotFocus, AxWindowsMediaPlayer16.GotFocus, AxWindowsMediaPlayer17.GotFocus, AxWindowsMediaPlayer18.GotFocus, AxWindowsMediaPlayer01.Enter
+        TopForm = 2
+    End Sub
+
+    ''' <summary>
+    ''' A picture covers its pane's player, so a press on it selects the pane as a press on the
+    ''' player does.
+    ''' </summary>
+    Private Sub PictureBoxPic_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles PictureBoxPic0.MouseDown, PictureBoxPic1.MouseDown, PictureBoxPic2.MouseDown, PictureBoxPic3.MouseDown, PictureBoxPic4.MouseDown, PictureBoxPic5.MouseDown, PictureBoxPic6.MouseDown, PictureBoxPic7.MouseDown, PictureBoxPic8.MouseDown, PictureBoxPic9.MouseDown, PictureBoxPic10.MouseDown, PictureBoxPic11.MouseDown, PictureBoxPic12.MouseDown, PictureBoxPic13.MouseDown, PictureBoxPic14.MouseDown, PictureBoxPic15.MouseDown, PictureBoxPic16.MouseDown, PictureBoxPic17.MouseDown
+        Dim Button As Short = 1
+        If e.Button = MouseButtons.Right Then Button = 2
+        AxWindowsMediaPlayer1_MouseDownEvent(MediaWn(CInt(sender.Tag)), New AxWMPLib._WMPOCXEvents_MouseDownEvent(Button, 0, e.X, e.Y))
+    End Sub
+
+    ''' <summary>
+    ''' A click on the selection frame gives the keys to the selected pane.
+    ''' </summary>
+    Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+        MediaWn(SelWn).Focus()
+    End Sub
 End Class

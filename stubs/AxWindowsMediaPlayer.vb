@@ -222,6 +222,8 @@ Namespace Global.AxWMPLib
 
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
             MyBase.OnMouseDown(e)
+            ' The control takes the keys when it is pressed.
+            Focus()
             Dim button As Short = 1
             If e.Button = MouseButtons.Right Then button = 2
             If e.Button = MouseButtons.Middle Then button = 4

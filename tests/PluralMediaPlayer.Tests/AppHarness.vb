@@ -76,6 +76,45 @@ Public Class AppHarness
                End Function)
     End Sub
 
+    ''' <summary>Answers the next file dialog with the given path.</summary>
+    Public Shared Sub AnswerFile(ByVal file As String)
+        Answer(Function(f)
+                   Dim Name = f.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                   If Name Is Nothing Then Return False
+                   Name.Text = file
+                   f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" Or b.Text = "Save").PerformClick()
+                   Return True
+               End Function)
+    End Sub
+
+    ''' <summary>Presses a mouse button on a control, as the user does.</summary>
+    Public Shared Sub Press(ByVal target As Control, Optional ByVal button As MouseButtons = MouseButtons.Left)
+        Raise(target, "OnMouseDown", New MouseEventArgs(button, 1, 5, 5, 0))
+        Pump(50)
+    End Sub
+
+    ''' <summary>Drops files on a form with the mouse over the given control.</summary>
+    Public Shared Sub Drop(ByVal target As Control, ByVal over As Control, ByVal ParamArray files() As String)
+        Dim Centre As Point = over.PointToScreen(New Point(over.Width \ 2, over.Height \ 2))
+        Cursor.Position = Centre
+        Pump(50)
+        Dim Args As New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 1, Centre.X, Centre.Y, DragDropEffects.All, DragDropEffects.None)
+        Raise(target, "OnDragEnter", Args)
+        Raise(target, "OnDragDrop", Args)
+        Pump(100)
+    End Sub
+
+    ''' <summary>Raises one of a control's events through its protected On... method.</summary>
+    Public Shared Sub Raise(ByVal target As Control, ByVal method As String, ByVal args As EventArgs)
+        GetType(Control).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {args})
+    End Sub
+
+    ''' <summary>Starts the program again after Form1 was closed, as the next start does.</summary>
+    Public Shared Sub Restart()
+        Forms.Form1.Show()
+        Pump(300)
+    End Sub
+
     Private Shared Sub Watcher_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Watcher.Tick
         If Answers.Count = 0 Then Exit Sub
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()

@@ -35,3 +35,22 @@ Public Class StartTests
     End Sub
 
 End Class
+
+''' <summary>J1: State.ini is written when the program ends and read at its next start.</summary>
+<TestFixture>
+Public Class StateTests
+
+    <Test>
+    Public Sub StateWrittenAtCloseIsReadAtTheNextStart()
+        AppHarness.Reset()
+        Dim F2 = AppHarness.Forms.Form2
+        F2.Left = 345
+        AppHarness.Forms.Form1.Close()
+        AppHarness.Pump(100)
+        Assert.That(File.ReadAllText(Path.Combine(AppFolder, "State.ini")), Does.Contain("LocationX=345"))
+        F2.Left = 10
+        AppHarness.Restart()
+        Assert.That(F2.Left, [Is].EqualTo(345))
+    End Sub
+
+End Class
