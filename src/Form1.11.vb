@@ -192,7 +192,7 @@ Partial Public Class Form1
                         ' Scans from the end for the last backslash and keeps only the file name,
                         ' so "C:\a\b.mp4" gives "b.mp4". Without a backslash LastStr stays empty.
                         For piPos = 0 To Len(PulFileA(WinCount)) - 1
-                            If "\" = Mid(PulFileA(WinCount), Len(PulFileA(WinCount)) - piPos, 1) Then
+                            If Mid(PulFileA(WinCount), Len(PulFileA(WinCount)) - piPos, 1) Like "[\/]" Then
                                 LastStr = Mid(PulFileA(WinCount), Len(PulFileA(WinCount)) - piPos + 1, piPos + 1)
                                 Exit For
                             End If
@@ -283,7 +283,7 @@ Partial Public Class Form1
                         Dim LastStr As String = ""
                         Dim LastStr2 As String = ""
                         For piPos = 0 To Len(PulFileAA(NowMovFrag)) - 1
-                            If "\" = Mid(PulFileAA(NowMovFrag), Len(PulFileAA(NowMovFrag)) - piPos, 1) Then
+                            If Mid(PulFileAA(NowMovFrag), Len(PulFileAA(NowMovFrag)) - piPos, 1) Like "[\/]" Then
                                 LastStr = Mid(PulFileAA(NowMovFrag), Len(PulFileAA(NowMovFrag)) - piPos + 1, piPos + 1)
                                 Exit For
                             End If

@@ -388,7 +388,7 @@ Partial Public Class Form1
             ' "C:\v\". fname stays empty when there is no backslash. extname comes from the last
             ' dot in the whole path, so a dot in a folder name counts if the file name has none.
             For i = 0 To Len(getURL) - 1
-                If Mid(getURL, Len(getURL) - i, 1) = "\" Then
+                If Mid(getURL, Len(getURL) - i, 1) Like "[\/]" Then
                     fname = Mid(getURL, Len(getURL) - i + 1, i)
                     Exit For
                 End If
@@ -414,7 +414,7 @@ Partial Public Class Form1
             Next
             fixname = ""
             For i = 0 To Len(getURL) - 1
-                If Mid(getURL, Len(getURL) - i, 1) = "\" Then
+                If Mid(getURL, Len(getURL) - i, 1) Like "[\/]" Then
                     fixname = Mid(getURL, 1, Len(getURL) - i)
                     Exit For
                 End If
@@ -472,7 +472,7 @@ Partial Public Class Form1
                 Dim getName As String = SelDir
                 Dim i2 As Integer
                 For i2 = 0 To Len(getName) - 1
-                    If Mid(getName, Len(getName) - i2, 1) = "\" Then
+                    If Mid(getName, Len(getName) - i2, 1) Like "[\/]" Then
                         getName = Mid(getName, Len(getName) - i2 + 1, i2)
                         Exit For
                     End If

@@ -571,7 +571,7 @@ Partial Public Class Form1
                             ' Scans back to the last backslash. PathPmp keeps the trailing
                             ' backslash, so "dir\x.pmp" gives "dir\".
                             For count0 = 0 To Len(SaveFileDialog1.FileName) - 1
-                                If Mid(SaveFileDialog1.FileName, Len(SaveFileDialog1.FileName) - count0, 1) = "\" Then
+                                If Mid(SaveFileDialog1.FileName, Len(SaveFileDialog1.FileName) - count0, 1) Like "[\/]" Then
                                     PathPmp = Mid(SaveFileDialog1.FileName, 1, Len(SaveFileDialog1.FileName) - count0)
 
                                     Exit For
@@ -619,7 +619,7 @@ Partial Public Class Form1
 
 
             For counter = 0 To Len(OpenFileDialog1.FileName) - 1
-                If Mid(OpenFileDialog1.FileName, Len(OpenFileDialog1.FileName) - counter, 1) = "\" Then
+                If Mid(OpenFileDialog1.FileName, Len(OpenFileDialog1.FileName) - counter, 1) Like "[\/]" Then
                     PathPmp = Mid(OpenFileDialog1.FileName, 1, Len(OpenFileDialog1.FileName) - counter)
 
                     Exit For

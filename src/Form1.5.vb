@@ -59,7 +59,7 @@ Partial Public Class Form1
         ' The folder is dropped by keeping the a characters after the last "\": "C:\v\clip."
         ' becomes "clip.". A name with no "\" is left unchanged.
         For a As Integer = 0 To Len(DefaultName) - 1
-            If Mid(DefaultName, Len(DefaultName) - a, 1) = "\" Then
+            If Mid(DefaultName, Len(DefaultName) - a, 1) Like "[\/]" Then
                 DefaultName = Mid(DefaultName, Len(DefaultName) - a + 1, a)
                 Exit For
             End If
@@ -80,7 +80,7 @@ Partial Public Class Form1
                 Next
 
                 For c As Integer = 0 To Len(s) - 1
-                    If Mid(s, Len(s) - c, 1) = "\" Then
+                    If Mid(s, Len(s) - c, 1) Like "[\/]" Then
                         s = Mid(s, Len(s) - c + 1, c)
                         Exit For
                     End If
@@ -149,7 +149,7 @@ Partial Public Class Form1
 
             ' PathPmp keeps the trailing "\": "D:\p\a.pmp" gives "D:\p\".
             For a3 As Integer = 0 To Len(SaveFileDialog1.FileName) - 1
-                If Mid(SaveFileDialog1.FileName, Len(SaveFileDialog1.FileName) - a3, 1) = "\" Then
+                If Mid(SaveFileDialog1.FileName, Len(SaveFileDialog1.FileName) - a3, 1) Like "[\/]" Then
                     PathPmp = Mid(SaveFileDialog1.FileName, 1, Len(SaveFileDialog1.FileName) - a3)
                     Exit For
                 End If
@@ -192,7 +192,7 @@ Partial Public Class Form1
                 ' The folder of the chosen file, with its trailing "\", replaces the
                 ' InitialDirectory value stored just above.
                 For a As Integer = 0 To Len(OpenFileDialog1.FileName) - 1
-                    If Mid(OpenFileDialog1.FileName, Len(OpenFileDialog1.FileName) - a, 1) = "\" Then
+                    If Mid(OpenFileDialog1.FileName, Len(OpenFileDialog1.FileName) - a, 1) Like "[\/]" Then
                         PathMov = Mid(OpenFileDialog1.FileName, 1, Len(OpenFileDialog1.FileName) - a)
                         Exit For
                     End If

@@ -579,7 +579,7 @@ Partial Public Class Form1
                 ' InitialDirectory.
                 For I = 0 To Len(OpenFileDialog1.FileName) - 1
 
-                    If Mid(OpenFileDialog1.FileName, Len(OpenFileDialog1.FileName) - I, 1) = "\" Then
+                    If Mid(OpenFileDialog1.FileName, Len(OpenFileDialog1.FileName) - I, 1) Like "[\/]" Then
                         PathMov = Mid(OpenFileDialog1.FileName, 1, Len(OpenFileDialog1.FileName) - I)
                         Exit For
                     End If

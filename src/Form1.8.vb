@@ -410,7 +410,7 @@ Partial Public Class Form1
                     ' 4) and keeps Mid(s, 5, 8) = "clip.mp4". A name with no backslash is kept
                     ' whole.
                     For CstCount = 0 To Len(ErrMsgLog(WnCount5, 0)) - 1
-                        If Mid(ErrMsgLog(WnCount5, 0), Len(ErrMsgLog(WnCount5, 0)) - CstCount, 1) = "\" Then
+                        If Mid(ErrMsgLog(WnCount5, 0), Len(ErrMsgLog(WnCount5, 0)) - CstCount, 1) Like "[\/]" Then
                             ErrMsgLog(WnCount5, 0) = Mid(ErrMsgLog(WnCount5, 0), Len(ErrMsgLog(WnCount5, 0)) - CstCount + 1, CstCount)
                             Exit For
                         End If

@@ -328,6 +328,7 @@ Partial Class Form11
         '
         'Button1
         '
+        Me.Button1.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Button1.Name = "Button1"
         Me.Button1.Text = "閉じる"
         Me.Button1.UseVisualStyleBackColor = True

@@ -262,7 +262,7 @@ Partial Public Class Form2
                 For j = 0 To Len(DragPath(i)) - 1
                     ' Scanning from the end finds the last backslash, so only the file name is
                     ' listed.
-                    If Mid(DragPath(i), Len(DragPath(i)) - j, 1) = "\" Then
+                    If Mid(DragPath(i), Len(DragPath(i)) - j, 1) Like "[\/]" Then
                         Form1.ListBox1.Items.Add(Mid(DragPath(i), Len(DragPath(i)) - j + 1, j))
                         Exit For
                     End If
@@ -280,7 +280,7 @@ Partial Public Class Form2
                     ' When the same file name comes from different folders, it resolves to the
                     ' first matching path.
                     For k = 0 To Len(DragPath(j)) - 1
-                        If Mid(DragPath(j), Len(DragPath(j)) - k, 1) = "\" Then
+                        If Mid(DragPath(j), Len(DragPath(j)) - k, 1) Like "[\/]" Then
                             TagString2 = Mid(DragPath(j), Len(DragPath(j)) - k + 1, k)
                             Exit For
                         End If

@@ -634,6 +634,7 @@ Partial Class Form7
         '
         'Button2
         '
+        Me.Button2.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Button2.Name = "Button2"
         Me.Button2.Text = "キャンセル"
         Me.Button2.UseVisualStyleBackColor = True

@@ -373,6 +373,7 @@ Partial Class FormKeyConfig
         '
         'Button1
         '
+        Me.Button1.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Button1.Name = "Button1"
         Me.Button1.TabStop = False
         Me.Button1.Text = "閉じる"

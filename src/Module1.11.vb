@@ -290,7 +290,7 @@ Partial Module Module1
                             ' separator, so "C:\a\b.pmp" gives "C:\a\". Without a separator
                             ' PathPmp is left as it was.
                             For i = 0 To CInt(Len(Form1.SaveFileDialog1.FileName)) - 1
-                                If Mid(Form1.SaveFileDialog1.FileName, CInt(Len(Form1.SaveFileDialog1.FileName) - i), 1) = "\" Then
+                                If Mid(Form1.SaveFileDialog1.FileName, CInt(Len(Form1.SaveFileDialog1.FileName) - i), 1) Like "[\/]" Then
                                     PathPmp = Mid(Form1.SaveFileDialog1.FileName, 1, CInt(Len(Form1.SaveFileDialog1.FileName) - i))
                                     Exit For
                                 End If
@@ -331,7 +331,7 @@ Partial Module Module1
         LoadPMP(FileName)
 
         For i = 0 To CInt(Len(FileName)) - 1
-            If Mid(FileName, CInt(Len(FileName) - i), 1) = "\" Then
+            If Mid(FileName, CInt(Len(FileName) - i), 1) Like "[\/]" Then
                 PathPmp = Mid(FileName, 1, CInt(Len(FileName) - i))
                 Exit For
             End If

@@ -181,6 +181,10 @@ Partial Module Module1
                 End With
             Next l
         Next m
+        ' Panes outside the grid are not shown.
+        For XValTRow = WnCount + 1 To WindowCount
+            PanelPic(XValTRow).Visible = False
+        Next
         icount = SetSizeMode
         ' ModeCtl = 0 forces the row layout whatever SetSizeMode holds.
         If ModeCtl = 0 Then icount = 1

@@ -121,7 +121,7 @@ Partial Module Module1
                 ' shares with the project path. For C:\a\b\m.mp4 and C:\a\p.pmp it is "C:\a\", so
                 ' SamePathNo is 5.
                 For ii = 0 To Len(MediaWn(EachWn).URL) - 1
-                    If (Mid(MediaWn(EachWn).URL, ii + 1, 1) = "\") Then
+                    If (Mid(MediaWn(EachWn).URL, ii + 1, 1) Like "[\/]") Then
                         If Mid(MediaWn(EachWn).URL, 1, ii + 1) = Mid(Path, 1, ii + 1) Then
                             SamePath = Mid(Path, 1, ii + 1)
                         Else
@@ -131,7 +131,7 @@ Partial Module Module1
                 Next
                 fs.WriteLine("SamePathNo=" & Len(SamePath))
                 For ii = 0 To Len(Path) - 1
-                    If Mid(Path, Len(Path) - ii, 1) = "\" Then
+                    If Mid(Path, Len(Path) - ii, 1) Like "[\/]" Then
                         Exit For
                     End If
                 Next
@@ -140,7 +140,7 @@ Partial Module Module1
                 ' length of the project's folder part below SamePath, which is 0 in the example.
                 fs.WriteLine("SamePmpPathLast=" & Len(Mid(Path, Len(SamePath) + 1, Len(Path) - Len(SamePath))) - ii)
                 For ii = 0 To Len(MediaWn(EachWn).URL) - 1
-                    If Mid(MediaWn(EachWn).URL, Len(MediaWn(EachWn).URL) - ii, 1) = "\" Then
+                    If Mid(MediaWn(EachWn).URL, Len(MediaWn(EachWn).URL) - ii, 1) Like "[\/]" Then
                         Exit For
                     End If
                 Next
@@ -187,7 +187,7 @@ Partial Module Module1
         Dim cutbacklen As Integer = 0
         Dim ii2 As Integer
         For ii2 = 0 To Len(Path) - 1
-            If Mid(Path, Len(Path) - ii2, 1) = "\" Then
+            If Mid(Path, Len(Path) - ii2, 1) Like "[\/]" Then
                 cutbacklen = ii2
                 ' Setting the loop variable to its end value stops the loop at the last backslash.
                 ' For C:\a\p.pmp the name is p.pmp, and with no backslash it is empty.
@@ -301,6 +301,7 @@ Partial Module Module1
             HideKeep(i) = HideWin(i)
         Next
 
+        Dim NameStart As Integer = Math.Max(InStrRev(Path, "\"), InStrRev(Path, "/")) + 1
         Dim Keys() As String = {"Width=", "Height=", "PictureLocX=", "PictureLocY=", "PictureScale=", "PictureWidth=", "PictureHeight=", "Duration=", "PlayStart=", "PlayEnd=", "PlayTime="}
         For n = 0 To WnCount
             If n + 1 >= Blocks Then Exit For
@@ -308,13 +309,14 @@ Partial Module Module1
             UrlWide(Mid(strReg(1), Len("Path=") + 1))
             URLKeep(n) = AnsUrl
             If URLKeep(n) <> "" And System.IO.File.Exists(URLKeep(n)) = False Then
-                ' A moved project finds its media by the folders it shares with them.
+                ' A moved project finds its media by the folders it shares with them; a pane whose
+                ' file is gone stays empty, as the loader would wait for it for ever.
                 LoadPal("SamePathNo=")
                 Dim SamePathNo As Integer = Val(AnserPal)
                 LoadPal("SamePmpPathLast=")
-                Dim PmpFolder As String = Left(Path, InStrRev(Path, "\"))
+                Dim PmpFolder As String = Left(Path, NameStart - 1)
                 Dim Moved As String = Left(PmpFolder, Len(PmpFolder) - Val(AnserPal)) & Mid(URLKeep(n), SamePathNo + 1)
-                If SamePathNo > 0 And System.IO.File.Exists(Moved) Then URLKeep(n) = Moved
+                If SamePathNo > 0 And System.IO.File.Exists(Moved) Then URLKeep(n) = Moved Else URLKeep(n) = ""
             End If
             For k = 0 To 10
                 LoadPal(Keys(k))
@@ -362,7 +364,7 @@ Partial Module Module1
             If ChkZipFlag > 0 Then ZipListUp(URLKeep(n), n)
         Next
 
-        NowFileName = Mid(Path, InStrRev(Path, "\") + 1)
+        NowFileName = Mid(Path, NameStart)
         NowFileRoot = Path
         LoadPath = Path
         Form2.Text = AppName & AppNameBut & " [" & NowFileName & "]"

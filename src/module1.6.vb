@@ -339,7 +339,7 @@ Partial Module Module1
                 ' Mid(tmppath, 6, 5) gives "a.mp4". A zip suffix such as " [3/10]" has no
                 ' backslash, so it survives.
                 For i = 0 To Len(tmppath) - 1
-                    If Mid(tmppath, Len(tmppath) - i, 1) = "\" Then
+                    If Mid(tmppath, Len(tmppath) - i, 1) Like "[\/]" Then
                         tmppath = Mid(tmppath, Len(tmppath) - i + 1, i)
 
                         Exit For

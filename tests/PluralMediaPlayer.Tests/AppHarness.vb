@@ -76,6 +76,15 @@ Public Class AppHarness
                End Function)
     End Sub
 
+    ''' <summary>Works the next shown form of the given type, as the user would.</summary>
+    Public Shared Sub AnswerForm(Of T As Form)(ByVal action As Action(Of T))
+        Answer(Function(f)
+                   If Not TypeOf f Is T Then Return False
+                   action(DirectCast(f, T))
+                   Return True
+               End Function)
+    End Sub
+
     ''' <summary>Answers the next file dialog with the given path.</summary>
     Public Shared Sub AnswerFile(ByVal file As String)
         Answer(Function(f)
@@ -94,11 +103,11 @@ Public Class AppHarness
     End Sub
 
     ''' <summary>Drops files on a form with the mouse over the given control.</summary>
-    Public Shared Sub Drop(ByVal target As Control, ByVal over As Control, ByVal ParamArray files() As String)
+    Public Shared Sub Drop(ByVal target As Control, ByVal over As Control, ByVal files() As String, Optional ByVal keyState As Integer = 1)
         Dim Centre As Point = over.PointToScreen(New Point(over.Width \ 2, over.Height \ 2))
         Cursor.Position = Centre
         Pump(50)
-        Dim Args As New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 1, Centre.X, Centre.Y, DragDropEffects.All, DragDropEffects.None)
+        Dim Args As New DragEventArgs(New DataObject(DataFormats.FileDrop, files), keyState, Centre.X, Centre.Y, DragDropEffects.All, DragDropEffects.None)
         Raise(target, "OnDragEnter", Args)
         Raise(target, "OnDragDrop", Args)
         Pump(100)
@@ -120,7 +129,11 @@ Public Class AppHarness
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.Visible And f.Modal Then
                 For Each a In Answers.ToList()
-                    Shown.Add(f.Text & ": " & String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                    ' A message box draws its text, which Mono keeps in a field of the form.
+                    Dim Texts = f.Controls.Cast(Of Control).Select(Function(c) c.Text).Concat(
+                        f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                        Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f))))
+                    Shown.Add(f.Text & ": " & String.Join(" ", Texts))
                     If a(f) Then
                         Answers.Remove(a)
                         Exit Sub
@@ -164,6 +177,8 @@ Public Class AppHarness
     Public Shared Sub Reset()
         AnswerMessage(DialogResult.OK)
         Forms.Form1.初期化全動画を閉じるToolStripMenuItem_Click(Nothing, EventArgs.Empty)
+        ' A user's next step comes after the program has settled: the stop and load timers are off.
+        WaitFor(Function() Not (Forms.Form1.Timer1.Enabled Or Forms.Form1.Timer2.Enabled Or Forms.Form1.Timer11.Enabled))
         Pump(100)
     End Sub
 End Class

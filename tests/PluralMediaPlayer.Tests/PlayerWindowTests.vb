@@ -49,7 +49,7 @@ Public Class PlayerWindowTests
     <Test>
     Public Sub FileDroppedOnAPaneLoadsIntoThatPane()
         Dim Wav As String = AppHarness.MakeWav("drop.wav", 4)
-        AppHarness.Drop(AppHarness.Forms.Form2, PanelPic(2), Wav)
+        AppHarness.Drop(AppHarness.Forms.Form2, PanelPic(2), {Wav})
         AppHarness.WaitFor(Function() DontClick = 0 And PlayCtl(2, 2) = 4)
         Assert.That(MediaWn(2).URL, [Is].EqualTo(Wav))
     End Sub

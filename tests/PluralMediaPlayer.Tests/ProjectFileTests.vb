@@ -1,0 +1,121 @@
+''' <summary>J2–J7: saving and opening projects, by menu, drop, command line and list-up.</summary>
+<TestFixture>
+Public Class ProjectFileTests
+
+    ''' <summary>
+    ''' Makes a 2×1 project (the free edition saves no other) with two clips whose shift, volume
+    ''' and ranges differ, and saves it with 名前を付けて保存.
+    ''' </summary>
+    Private Function SaveTwoClipProject(ByVal name As String) As String
+        AppHarness.Reset()
+        AppHarness.AnswerForm(Of Form3)(Sub(f)
+                                            f.NumericUpDown1.Value = 2
+                                            f.NumericUpDown2.Value = 1
+                                            f.Button1.PerformClick()
+                                        End Sub)
+        AppHarness.Forms.Form1.ウィンドウ数の設定ToolStripMenuItem.PerformClick()
+        AppHarness.WaitFor(Function() WnCount = 1)
+        AppHarness.OpenInto(0, AppHarness.MakeWav("p0.wav", 10))
+        AppHarness.OpenInto(1, AppHarness.MakeWav("p1.wav", 6))
+        ShiftPoint(1) = 3
+        MediaWn(1).settings.volume = 30
+        PlayE(1, 0, 0) = 1
+        PlayE(1, 0, 1) = 4
+        PlayESumSet(1)
+        LinePaint()
+        Dim Pmp As String = Path.Combine(AppHarness.Folder, name)
+        File.Delete(Pmp)
+        AppHarness.AnswerFile(Pmp)
+        AppHarness.Forms.Form1.保存ToolStripMenuItem.PerformClick()
+        Assert.That(File.Exists(Pmp))
+        Return Pmp
+    End Function
+
+    Private Shared Sub AssertTwoClipProjectIsBack(ByVal pmp As String)
+        AppHarness.WaitFor(Function() ArrowLoad = 0 And AppHarness.Forms.Form1.Timer11.Enabled = False)
+        Assert.That(WnCount, [Is].EqualTo(1))
+        Assert.That(Path.GetFileName(MediaWn(0).URL), [Is].EqualTo("p0.wav"))
+        Assert.That(Path.GetFileName(MediaWn(1).URL), [Is].EqualTo("p1.wav"))
+        Assert.That(ShiftPoint(1), [Is].EqualTo(3))
+        Assert.That(MediaWn(1).settings.volume, [Is].EqualTo(30))
+        Assert.That({PlayE(1, 0, 0), PlayE(1, 0, 1), PlayCtl(1, 2)}, [Is].EqualTo({1, 4, 3}))
+        Assert.That(NowFileRoot, [Is].EqualTo(pmp))
+    End Sub
+
+    <Test>
+    Public Sub SavedProjectOpensAgainAndOverwriteSavesToIt()
+        Dim Pmp As String = SaveTwoClipProject("round.pmp")
+        AppHarness.Reset()
+        Assert.That(MediaWn(0).URL, [Is].Empty)
+        AppHarness.AnswerFile(Pmp)
+        AppHarness.Forms.Form2.PMPファイルを開くToolStripMenuItem.PerformClick()
+        AssertTwoClipProjectIsBack(Pmp)
+        Assert.That(AppHarness.Forms.Form1.上書き保存ToolStripMenuItem.Enabled)
+        MediaWn(0).settings.volume = 70
+        AppHarness.Forms.Form1.上書き保存ToolStripMenuItem.PerformClick()
+        Assert.That(File.ReadAllText(Pmp), Does.Contain("Vol=70"))
+    End Sub
+
+    <Test>
+    Public Sub DamagedProjectIsRefusedAndTheCurrentOneStays()
+        Dim Pmp As String = SaveTwoClipProject("damaged.pmp")
+        Dim Lines As String() = File.ReadAllLines(Pmp)
+        Dim PathLine As Integer = Array.FindIndex(Lines, Function(l) l.StartsWith("Path="))
+        Lines(PathLine) = "Path=1" & Lines(PathLine).Substring(5)
+        File.WriteAllLines(Pmp, Lines)
+        AppHarness.AnswerMessage()
+        LoadPMP(Pmp)
+        Assert.That(AppHarness.Shown.Last(), Does.Contain("破損"))
+        Assert.That(Path.GetFileName(MediaWn(1).URL), [Is].EqualTo("p1.wav"))
+        Assert.That(AppHarness.Forms.Form1.Timer11.Enabled, [Is].False)
+    End Sub
+
+    <Test>
+    Public Sub ProjectDroppedOnTheControlPanelOpens()
+        Dim Pmp As String = SaveTwoClipProject("dropped.pmp")
+        AppHarness.Reset()
+        AppHarness.Drop(AppHarness.Forms.Form1, AppHarness.Forms.Form1, {Pmp})
+        AssertTwoClipProjectIsBack(Pmp)
+    End Sub
+
+    <Test>
+    Public Sub ProjectHandedToASecondInstanceOpens()
+        Dim Pmp As String = SaveTwoClipProject("second.pmp")
+        AppHarness.Reset()
+        Dim App = Global.PluralMediaPlayer.My.MyProject.Application
+        Dim Args As New ApplicationServices.StartupNextInstanceEventArgs(New ObjectModel.ReadOnlyCollection(Of String)({Pmp}), True)
+        App.GetType().GetMethod("OnStartupNextInstance", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(App, {Args})
+        AssertTwoClipProjectIsBack(Pmp)
+    End Sub
+
+    <Test>
+    Public Sub ProjectOnTheCommandLineOpensAtTheStart()
+        Dim Pmp As String = SaveTwoClipProject("cmdline.pmp")
+        Dim Start As New ProcessStartInfo("mono", """" & GetType(Form1).Assembly.Location & """ """ & Pmp & """") With {.UseShellExecute = False}
+        Start.EnvironmentVariables("XDG_CONFIG_HOME") = Path.Combine(AppHarness.Folder, "child")
+        Using Program As Process = Process.Start(Start)
+            Try
+                ' Form2's title names the opened project.
+                AppHarness.WaitFor(Function() Process.Start(New ProcessStartInfo("xdotool", "search --name ""\[cmdline.pmp\]""") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd().Trim() <> "", 30000)
+            Finally
+                Program.Kill()
+            End Try
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub ProjectDroppedWithTheRightButtonIsListedUp()
+        Dim Pmp As String = SaveTwoClipProject("listed.pmp")
+        AppHarness.Reset()
+        AppHarness.Drop(AppHarness.Forms.Form2, PanelPic(0), {Pmp}, keyState:=2)
+        Dim Listed As String() = Nothing
+        AppHarness.AnswerForm(Of Form11)(Sub(f)
+                                             Listed = {f.Label1.Text, f.Label2.Text, f.Label3.Text}
+                                             f.Button1.PerformClick()
+                                         End Sub)
+        AppHarness.Forms.Form2.リストアップToolStripMenuItem.PerformClick()
+        Assert.That(Listed, [Is].EqualTo({"p0.wav", "p1.wav", ""}))
+        Assert.That(MediaWn(0).URL, [Is].Empty)
+    End Sub
+
+End Class
