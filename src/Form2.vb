@@ -83,7 +83,9 @@ Partial Public Class Form2
             If CopyCountAdd = 1 And CopyIndex(i) = 1 Then Marked += 1
         Next
         For w As Integer = 0 To 17
-            If (Marked = 0 And w = SelWn) Or (Marked > 0 And CopyIndex(w) = 1) Then
+            ' A window with nothing in it has nothing to paste.
+            Dim Filled As Boolean = MediaWn(w).URL <> "" Or PictureBoxPic(w).ImageLocation <> "" Or ZipPath(w, 0) <> ""
+            If Filled And ((Marked = 0 And w = SelWn) Or (Marked > 0 And CopyIndex(w) = 1)) Then
                 Dim Fields As New List(Of String) From {
                     MediaWn(w).URL, CStr(MuteSw(w) = 1), PictureBoxPic(w).ImageLocation, CStr(ShiftPoint(w)),
                     CStr(MediaWn(w).Width), CStr(MediaWn(w).Height), CStr(MediaWn(w).settings.volume)}

@@ -452,7 +452,9 @@ Public Class Form6
             Form9.Form9_Resize(sender, e)
         End If
         ' The crop values were already written while dragging, so OK only has to apply the change
-        ' and close.
+        ' and close. Closing first runs Form6_closing, which enables Form1 and Form2 again and
+        ' closes Form4; disposing gives the next trimming a fresh window.
+        Me.Close()
         Me.Dispose()
     End Sub
 

@@ -33,6 +33,8 @@ Public Class AppHarness
 
     <OneTimeTearDown>
     Public Sub StopProgram()
+        ' Ends with an empty project, so the program's exit asks nothing.
+        Reset()
         Watcher.Enabled = False
         Try
             Directory.Delete(Folder, True)
@@ -80,7 +82,8 @@ Public Class AppHarness
     Public Shared Sub AnswerForm(Of T As Form)(ByVal action As Action(Of T))
         Answer(Function(f)
                    If Not TypeOf f Is T Then Return False
-                   action(DirectCast(f, T))
+                   ' Runs after this tick, so that a dialog the action opens is answered too.
+                   f.BeginInvoke(action, DirectCast(f, T))
                    Return True
                End Function)
     End Sub

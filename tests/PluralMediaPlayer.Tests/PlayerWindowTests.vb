@@ -22,6 +22,9 @@ Public Class PlayerWindowTests
     Public Sub BarButtonsPlayAndStop()
         AppHarness.OpenInto(0, AppHarness.MakeWav("bar.wav", 8))
         Dim F2 = AppHarness.Forms.Form2
+        ' The bar shows when the mouse reaches the window's bottom edge.
+        AppHarness.Raise(F2.PictureBox5, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 5, 0, 0))
+        Assert.That(F2.Panel1.Visible)
         F2.Button1.PerformClick()
         AppHarness.WaitFor(Function() MediaWn(0).playState = WMPLib.WMPPlayState.wmppsPlaying And F2.Button2.Enabled)
         F2.Button2.PerformClick()

@@ -1,0 +1,42 @@
+''' <summary>J30: trimming a pane with Form6 and the crop size in Form4.</summary>
+<TestFixture>
+Public Class TrimmingTests
+
+    <SetUp>
+    Public Sub OnePane()
+        AppHarness.Reset()
+        AppHarness.OpenInto(0, AppHarness.MakeWav("trim.wav", 5))
+    End Sub
+
+    ''' <summary>Opens trimming from Form1's menu and works Form6 and Form4 while they are up.</summary>
+    Private Sub Trim(ByVal width As Integer, ByVal ok As Boolean)
+        Dim FrameWidth As Integer = -1
+        Dim PictureWidth As Integer
+        AppHarness.AnswerForm(Of Form6)(Sub(f)
+                                            AppHarness.Forms.Form4.NumericUpDown1.Value = width
+                                            FrameWidth = f.Panel1.Width
+                                            PictureWidth = f.PictureBox1.Width
+                                            If ok Then f.Button1.PerformClick() Else f.Button2.PerformClick()
+                                        End Sub)
+        AppHarness.Forms.Form1.トリミングToolStripMenuItem.PerformClick()
+        AppHarness.WaitFor(Function() AppHarness.Forms.Form1.Enabled And FrameWidth >= 0)
+        AppHarness.Pump(100)
+        ' The crop frame on the captured picture followed the width typed into Form4.
+        Assert.That(FrameWidth, [Is].EqualTo(CInt(width * PictureWidth / PlayCtl(0, 8))).Within(1))
+        Assert.That(Application.OpenForms.OfType(Of Form4).Any(Function(f) f.Visible), [Is].False)
+    End Sub
+
+    <Test>
+    Public Sub OkKeepsTheCrop()
+        Trim(200, True)
+        Assert.That({PlayCtl(0, 3), PlayCtl(0, 7)}, [Is].EqualTo({200, 200}))
+    End Sub
+
+    <Test>
+    Public Sub CancelPutsTheCropBack()
+        Dim Before As Integer = PlayCtl(0, 3)
+        Trim(200, False)
+        Assert.That(PlayCtl(0, 3), [Is].EqualTo(Before))
+    End Sub
+
+End Class
