@@ -11,7 +11,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ReadMeファイルを開くToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadMeファイルを開くToolStripMenuItem.Click
-        System.Diagnostics.Process.Start(System.IO.Directory.GetCurrentDirectory() & "\ReadMe.txt")
+        System.Diagnostics.Process.Start(System.IO.Path.Combine(Application.StartupPath, "ReadMe.txt"))
     End Sub
 
     Private Sub HScrollBar7_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles HScrollBar7.MouseEnter
@@ -87,12 +87,13 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ヘルプToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ヘルプToolStripMenuItem.Click
-        ' Checked each time Help is clicked, so the how-to entry shows only while HPHowto is
-        ' non-empty.
+        ' Checked each time Help is clicked, so the how-to and homepage entries show only while
+        ' their addresses are non-empty.
         If HPHowto = "" Then
             使い方ToolStripMenuItem.Visible = False
         Else
             使い方ToolStripMenuItem.Visible = True
         End If
+        JaldaToホームページを開くToolStripMenuItem.Visible = (HPAd <> "")
     End Sub
 End Class

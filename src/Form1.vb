@@ -136,6 +136,8 @@ Partial Public Class Form1
         AppNameBut = " 無償版"
         ProStr = "バージョン " & AppVersion & "　無償版（画面数２×１のプロジェクトのみ保存できます）"
         AppFolder = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\" & AppNameOnly
+        HPAd = My.Settings.HPAd
+        HPHowto = My.Settings.HPHowto
         DefaultFileName = "無題.pmp"
         CopySpace = "|*|"
         DropButton = 1

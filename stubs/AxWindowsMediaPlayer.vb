@@ -80,9 +80,10 @@ Namespace Global.AxWMPLib
                 Else
                     _duration = WaveDuration(_url)
                     If _duration > 0 Then
-                        ' The control starts playing a new URL by itself.
+                        ' The control opens a new URL and then starts playing it by itself; the
+                        ' loaders wait while it reports opening.
                         _openedAt = DateTime.Now
-                        SetState(WMPLib.WMPPlayState.wmppsTransitioning)
+                        SetState(WMPLib.WMPPlayState.wmppsOpening)
                     Else
                         SetState(WMPLib.WMPPlayState.wmppsReady)
                     End If
@@ -140,7 +141,7 @@ Namespace Global.AxWMPLib
 
         Friend Sub Pause()
             Advance()
-            If _state = WMPLib.WMPPlayState.wmppsPlaying Or _state = WMPLib.WMPPlayState.wmppsTransitioning Then
+            If _state = WMPLib.WMPPlayState.wmppsPlaying Or _state = WMPLib.WMPPlayState.wmppsOpening Then
                 _basePosition = Position
                 SetState(WMPLib.WMPPlayState.wmppsPaused)
             End If
@@ -164,7 +165,7 @@ Namespace Global.AxWMPLib
         ' Moves the state on with the clock: an opened file starts playing, and a playing one
         ' stops at its end.
         Private Sub Advance()
-            If _state = WMPLib.WMPPlayState.wmppsTransitioning AndAlso (DateTime.Now - _openedAt).TotalMilliseconds >= OpenDelayMs Then
+            If _state = WMPLib.WMPPlayState.wmppsOpening AndAlso (DateTime.Now - _openedAt).TotalMilliseconds >= OpenDelayMs Then
                 _basePosition = 0
                 _baseTime = _openedAt.AddMilliseconds(OpenDelayMs)
                 _state = WMPLib.WMPPlayState.wmppsPlaying
@@ -177,7 +178,7 @@ Namespace Global.AxWMPLib
 
         Private Sub SetState(ByVal value As WMPLib.WMPPlayState)
             _state = value
-            _repaint.Enabled = (value = WMPLib.WMPPlayState.wmppsPlaying Or value = WMPLib.WMPPlayState.wmppsTransitioning)
+            _repaint.Enabled = (value = WMPLib.WMPPlayState.wmppsPlaying Or value = WMPLib.WMPPlayState.wmppsOpening)
             Invalidate()
         End Sub
 

@@ -3,7 +3,9 @@ Option Explicit On
 
 Namespace My
 
-    'The program's settings: Form1's position, bound by Form1's designer and saved on exit.
+    'The program's settings: Form1's position, bound by Form1's designer and saved on exit, and the
+    'addresses of the homepage and the how-to page (empty unless PluralMediaPlayer.exe.config sets
+    'them).
     Partial Friend NotInheritable Class MySettings
         Inherits Global.System.Configuration.ApplicationSettingsBase
 
@@ -36,6 +38,22 @@ Namespace My
             Set(ByVal value As Global.System.Drawing.Point)
                 Me("Form1Loc") = value
             End Set
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("")>
+        Public ReadOnly Property HPAd() As String
+            Get
+                Return CType(Me("HPAd"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("")>
+        Public ReadOnly Property HPHowto() As String
+            Get
+                Return CType(Me("HPHowto"), String)
+            End Get
         End Property
     End Class
 
