@@ -226,7 +226,7 @@ Partial Public Class Form1
 				ZipOpen(ZipPath(SwapA, 0), ZipPath(SwapA, 1), SwapA)
 				' When an archive is set, the shown image is the extracted entry. For window 3 and
 				' entry "a.jpg", this is AppFolder\exttemp\3\a.jpg.
-				PictureBoxPic(SwapA).ImageLocation = AppFolder & "\exttemp\" & SwapA & "\" & ZipPath(SwapA, 1)
+				PictureBoxPic(SwapA).ImageLocation = IO.Path.Combine(AppFolder, "exttemp", CStr(SwapA), ZipPath(SwapA, 1))
 				ZipListUp(ZipPath(SwapA, 0), SwapA)
 			End If
 			
@@ -234,7 +234,7 @@ Partial Public Class Form1
 			PicList(SwapB).Items.Clear()
 			If ChkZipFlag > 0 Then
 				ZipOpen(ZipPath(SwapB, 0), ZipPath(SwapB, 1), SwapB)
-				PictureBoxPic(SwapB).ImageLocation = AppFolder & "\exttemp\" & SwapB & "\" & ZipPath(SwapB, 1)
+				PictureBoxPic(SwapB).ImageLocation = IO.Path.Combine(AppFolder, "exttemp", CStr(SwapB), ZipPath(SwapB, 1))
 				ZipListUp(ZipPath(SwapB, 0), SwapB)
 			End If
 			

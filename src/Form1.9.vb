@@ -113,7 +113,7 @@ Partial Public Class Form1
                             ZipPath(MoviLoadTxt, 1) = PicList(MoviLoadTxt).Items.Item(ZipPoint(MoviLoadTxt))
                             ZipOpen(DragMov(MoviLoadTxt), ZipPath(MoviLoadTxt, 1), MoviLoadTxt)
                             With PictureBoxPic(MoviLoadTxt)
-                                .ImageLocation = AppFolder & "\exttemp\" & MoviLoadTxt & "\" & ZipPath(MoviLoadTxt, 1)
+                                .ImageLocation = IO.Path.Combine(AppFolder, "exttemp", CStr(MoviLoadTxt), ZipPath(MoviLoadTxt, 1))
                             End With
                             PanelPic(MoviLoadTxt).Top = MediaWn(MoviLoadTxt).Top
                             PanelPic(MoviLoadTxt).Left = MediaWn(MoviLoadTxt).Left
@@ -293,7 +293,7 @@ Partial Public Class Form1
                 End If
                 With PictureBoxPic(MoviLoadTxt)
                     If ChkZipFlag > 0 Then
-                        .ImageLocation = AppFolder & "\exttemp\" & MoviLoadTxt & "\" & ZipPath(MoviLoadTxt, 1)
+                        .ImageLocation = IO.Path.Combine(AppFolder, "exttemp", CStr(MoviLoadTxt), ZipPath(MoviLoadTxt, 1))
                     Else
                         .ImageLocation = URLKeep(MoviLoadTxt)
                     End If

@@ -135,7 +135,7 @@ Partial Public Class Form1
         KeyLock = 1
         AppNameBut = " 無償版"
         ProStr = "バージョン " & AppVersion & "　無償版（画面数２×１のプロジェクトのみ保存できます）"
-        AppFolder = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\" & AppNameOnly
+        AppFolder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), AppNameOnly)
         HPAd = My.Settings.HPAd
         HPHowto = My.Settings.HPHowto
         DefaultFileName = "無題.pmp"
@@ -181,6 +181,8 @@ Partial Public Class Form1
                 CstWnLoc(i, j) = -1
             Next
             CstWnTopMost(i) = i
+            ZipPath(i, 0) = ""
+            ZipPath(i, 1) = ""
             PlayCtlCls(i)
         Next
 

@@ -17,7 +17,7 @@ Public Class Form8
         ZipPath(SelWn, 1) = PicList(SelWn).Items(ZipPoint(SelWn))
 
         ZipListUp(ZipPath(SelWn, 0), SelWn)
-        PictureBoxPic(SelWn).ImageLocation = AppFolder & "\exttemp\" & SelWn & "\" & ZipPath(SelWn, 1)
+        PictureBoxPic(SelWn).ImageLocation = IO.Path.Combine(AppFolder, "exttemp", CStr(SelWn), ZipPath(SelWn, 1))
 
         PanelPic(SelWn).Top = MediaWn(SelWn).Top
         PanelPic(SelWn).Left = MediaWn(SelWn).Left
@@ -130,11 +130,11 @@ Public Class Form8
         Dim nn As String
         nn = PicList(SelWn).Items(ListBox1.SelectedIndex)
         ZipOpen(ZipPath(SelWn, 0), PicList(SelWn).Items(ListBox1.SelectedIndex), SelWn)
-        PictureBox1.ImageLocation = AppFolder & "\exttemp\" & SelWn & "\" & nn
+        PictureBox1.ImageLocation = IO.Path.Combine(AppFolder, "exttemp", CStr(SelWn), nn)
 
         Dim image1 As Image = _
     System.Drawing.Image.FromFile( _
-            AppFolder & "\exttemp\" & SelWn & "\" & nn)
+            IO.Path.Combine(AppFolder, "exttemp", CStr(SelWn), nn))
         ' Resize reads PictX and PictY for the aspect ratio, so they must be set before the call
         ' below.
         PictX = image1.Width

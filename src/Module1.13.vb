@@ -574,7 +574,7 @@ Partial Module Module1
                 Case 2 'zip
                     Using myZip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(URL, New Ionic.Zip.ReadOptions With {.Encoding = System.Text.Encoding.GetEncoding("shift_jis")})
                         Dim e As Ionic.Zip.ZipEntry = myZip(FileName)
-                        Dim ExtDir As String = AppFolder & "\exttemp\" & Sel
+                        Dim ExtDir As String = IO.Path.Combine(AppFolder, "exttemp", CStr(Sel))
                         ' The trailing separator keeps a sibling folder from passing the prefix
                         ' test: base "exttemp\1\" does not prefix "exttemp\10\a.jpg". An entry
                         ' whose resolved path leaves the folder is skipped without notice.
@@ -584,7 +584,7 @@ Partial Module Module1
                         If ExtTarget.StartsWith(ExtBase, StringComparison.OrdinalIgnoreCase) Then
                             ' An entry already on disk is not extracted again, so repeated opens
                             ' reuse the cached copy.
-                            If System.IO.File.Exists(AppFolder & "\exttemp\" & Sel & "\" & FileName) = False Then e.Extract(ExtDir)
+                            If System.IO.File.Exists(IO.Path.Combine(AppFolder, "exttemp", CStr(Sel), FileName)) = False Then e.Extract(ExtDir)
                         End If
 
                     End Using

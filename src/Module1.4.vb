@@ -56,7 +56,7 @@ Partial Module Module1
         chkZip(URL)
         ' Built before ZipPath(Sel, 1) is reset or replaced, so it names the previous archive
         ' entry's extracted copy, which is deleted once this load finishes.
-        TempPathStr = AppFolder & "\exttemp\" & Sel & "\" & ZipPath(Sel, 1)
+        TempPathStr = IO.Path.Combine(AppFolder, "exttemp", CStr(Sel), ZipPath(Sel, 1))
         For b = 0 To 17
             CopyIndex(b) = 0
             If AddCopyPic(b).Visible = True Then AddCopyPic(b).Visible = False
@@ -150,7 +150,7 @@ Partial Module Module1
             MediaWn(Sel).URL = ""
             With PictureBoxPic(Sel)
                 If ZipPath(Sel, 0) <> "" Then
-                    If PicList(Sel).Items.Count > 0 Then .ImageLocation = AppFolder & "\exttemp\" & Sel & "\" & ZipPath(Sel, 1)
+                    If PicList(Sel).Items.Count > 0 Then .ImageLocation = IO.Path.Combine(AppFolder, "exttemp", CStr(Sel), ZipPath(Sel, 1))
                 Else
                     .ImageLocation = URL
                 End If

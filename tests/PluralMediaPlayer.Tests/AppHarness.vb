@@ -118,7 +118,7 @@ Public Class AppHarness
 
     ''' <summary>Raises one of a control's events through its protected On... method.</summary>
     Public Shared Sub Raise(ByVal target As Control, ByVal method As String, ByVal args As EventArgs)
-        GetType(Control).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {args})
+        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {args})
     End Sub
 
     ''' <summary>Starts the program again after Form1 was closed, as the next start does.</summary>
