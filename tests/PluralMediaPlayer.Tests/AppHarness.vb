@@ -159,9 +159,12 @@ Public Class AppHarness
         Return p
     End Function
 
-    ''' <summary>Writes a PNG picture of the given size and returns its path.</summary>
+    ''' <summary>
+    ''' Writes a PNG picture of the given size and returns its path. Pictures go to a folder of
+    ''' their own: Mono's file dialog deadlocks when it is closed while it makes thumbnails.
+    ''' </summary>
     Public Shared Function MakePicture(ByVal name As String, ByVal width As Integer, ByVal height As Integer) As String
-        Dim p As String = Path.Combine(Folder, name)
+        Dim p As String = Path.Combine(Directory.CreateDirectory(Path.Combine(Folder, "pictures")).FullName, name)
         Using b As New Bitmap(width, height)
             b.Save(p, Imaging.ImageFormat.Png)
         End Using
