@@ -1,0 +1,143 @@
+''' <summary>J16 markers, J17 shifting a pane, J18 align and fit, J19 ranges and repeats, J20 and J21 shown panes.</summary>
+<TestFixture>
+Public Class TimelineTests
+
+    Private F1 As Form1
+
+    ''' <summary>Two clips: 10 s from 0, and 6 s shifted to 3 with the selected pane's shift box.</summary>
+    <SetUp>
+    Public Sub TwoClips()
+        AppHarness.Reset()
+        F1 = AppHarness.Forms.Form1
+        AppHarness.OpenInto(0, AppHarness.MakeWav("t0.wav", 10))
+        AppHarness.OpenInto(1, AppHarness.MakeWav("t1.wav", 6))
+        AppHarness.Press(MediaWn(1))
+        F1.NumericUpDown1.Value = 3
+    End Sub
+
+    Private Shared Sub Scroll(ByVal bar As ScrollBar, ByVal value As Integer)
+        bar.Value = value
+        AppHarness.Raise(bar, "OnScroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, value))
+    End Sub
+
+    <Test>
+    Public Sub ShiftBoxMovesTheSelectedPane()
+        Assert.That({ShiftPoint(0), ShiftPoint(1), AllEn}, [Is].EqualTo({0, 3, 10}))
+        Assert.That(ProgressBar(1).Left, [Is].GreaterThan(ProgressBar(0).Left))
+    End Sub
+
+    <Test>
+    Public Sub MarkersAreTypedJumpedToMovedToThePlayheadAndSnapped()
+        F1.NumericUpDown2.Value = 2
+        F1.NumericUpDown4.Value = 8
+        Assert.That({StPoint, EnPoint, SetPoint}, [Is].EqualTo({2, 8, 5}))
+        F1.Button8_Click_1(Nothing, EventArgs.Empty)
+        Assert.That(AllNowPoint, [Is].EqualTo(2))
+        F1.Button7_Click(Nothing, EventArgs.Empty)
+        Assert.That(AllNowPoint, [Is].EqualTo(8))
+        F1.Button9_Click(Nothing, EventArgs.Empty)
+        F1.Button5_Click(Nothing, EventArgs.Empty)
+        Assert.That(StPoint, [Is].EqualTo(5))
+        ' 広げる on the end marker snaps it to the next clip end (t1 ends at 9); on the start
+        ' marker, back to the latest clip start (t1 starts at 3).
+        F1.右にシークToolStripMenuItem.PerformClick()
+        Assert.That(EnPoint, [Is].EqualTo(9))
+        F1.右へ移動ToolStripMenuItem.PerformClick()
+        Assert.That(StPoint, [Is].EqualTo(3))
+        F1.左に移動ToolStripMenuItem.PerformClick()
+        Assert.That(EnPoint, [Is].EqualTo(3))
+        Scroll(F1.HScrollBar3, (F1.HScrollBar3.Maximum - F1.HScrollBar3.LargeChange + 1) \ 10)
+        Assert.That(StPoint, [Is].EqualTo(1).Within(0.05))
+    End Sub
+
+    <Test>
+    Public Sub RepeatKeepsThePlayheadBetweenStartAndRepeat()
+        F1.NumericUpDown2.Value = 1
+        F1.NumericUpDown4.Value = 2.5D
+        F1.CheckBox3.Checked = True
+        F1.Button1_Click(Nothing, EventArgs.Empty)
+        Dim Seen As New List(Of Single)
+        For i = 1 To 30
+            AppHarness.Pump(100)
+            Seen.Add(AllNowPoint)
+        Next
+        F1.Button4_Click(Nothing, EventArgs.Empty)
+        F1.CheckBox3.Checked = False
+        Assert.That(Seen.Skip(5), [Is].All.InRange(0.9, 2.9))
+        Assert.That(Seen.Skip(5).Min(), [Is].LessThan(1.6))
+    End Sub
+
+    <Test>
+    Public Sub PaneIsShiftedByDraggingAndDoubleClickingItsBar()
+        ' Bars move while the timeline plays or is paused.
+        F1.Button1_Click(Nothing, EventArgs.Empty)
+        AppHarness.WaitFor(Function() ModePlay = 1)
+        F1.Button1_Click(Nothing, EventArgs.Empty)
+        AppHarness.Pump(200)
+        Dim Bar As PictureBox = ProgressBar(1)
+        Dim PixelsPerSecond As Single = (F1.ClientSize.Width - 68) / (AllEn - AllSt)
+        AppHarness.Raise(Bar, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, 5, 0))
+        AppHarness.Raise(Bar, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 10 - CInt(2 * PixelsPerSecond), 5, 0))
+        Assert.That(ShiftPoint(1), [Is].EqualTo(1).Within(0.2))
+        ' A double-click on the bar's left third puts the pane's start on the Start marker.
+        F1.NumericUpDown2.Value = 2
+        AppHarness.Raise(Bar, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 2, 5, 0))
+        AppHarness.Raise(Bar, "OnDoubleClick", EventArgs.Empty)
+        Assert.That(ShiftPoint(1), [Is].EqualTo(2))
+    End Sub
+
+    <Test>
+    Public Sub PaneIsShiftedOntoAMarkerAndAllStartsAreAligned()
+        F1.Button9_Click(Nothing, EventArgs.Empty)
+        ' The playhead at the Set marker (5) is 2 s into t1; shifting it onto the Start marker
+        ' (0) starts t1 2 s before the timeline, so the timeline is rebased.
+        F1.Button12_Click(Nothing, EventArgs.Empty)
+        Assert.That({ShiftPoint(0), ShiftPoint(1)}, [Is].EqualTo({2, 0}))
+        F1.全動画のシフトをクリアToolStripMenuItem.PerformClick()
+        Assert.That({ShiftPoint(0), ShiftPoint(1), StPoint, EnPoint}, [Is].EqualTo({0, 0, 0, 10}))
+    End Sub
+
+    <Test>
+    Public Sub RangeFitsThePartAllPanesPlay()
+        F1.再生範囲をフィットToolStripMenuItem.PerformClick()
+        Assert.That({StPoint, EnPoint}, [Is].EqualTo({3, 9}))
+    End Sub
+
+    <Test>
+    Public Sub RepeatCountAndClearedRangesSetThePaneLength()
+        SelWn = 1
+        F1.NumericUpDown5.Value = 3
+        F1.Button16_Click(Nothing, EventArgs.Empty)
+        Assert.That(PlayCtl(1, 2), [Is].EqualTo(18))
+        PlayE(1, 0, 0) = 1
+        PlayE(1, 0, 1) = 2
+        PlayESumSet(1)
+        F1.クリアToolStripMenuItem.PerformClick()
+        Assert.That({PlayE(1, 0, 0), PlayE(1, 0, 1), PlayCtl(1, 2)}, [Is].EqualTo({0, 6, 18}))
+    End Sub
+
+    <Test>
+    Public Sub OnlyPlayingPanesAreShownWhileAsked()
+        F1.CheckBox4.Checked = True
+        F1.Button1_Click(Nothing, EventArgs.Empty)
+        AppHarness.Pump(1000)
+        ' At the start only t0 plays; t1 starts at 3 s.
+        Assert.That(PanelPic(0).Visible And Not PanelPic(1).Visible)
+        F1.Button4_Click(Nothing, EventArgs.Empty)
+        F1.CheckBox4.Checked = False
+        AppHarness.Pump(300)
+        Assert.That(PanelPic(0).Visible And PanelPic(1).Visible)
+    End Sub
+
+    <Test>
+    Public Sub PanesAreHiddenAndShownAgain()
+        AppHarness.Press(MediaWn(2))
+        F1.選択ウィンドウを表示非表示ToolStripMenuItem.PerformClick()
+        Assert.That(HideWin(2) = 0 And Not PanelPic(2).Visible)
+        F1.全ウィンドウを表示ToolStripMenuItem.PerformClick()
+        Assert.That(Enumerable.Range(0, WnCount + 1).All(Function(i) PanelPic(i).Visible))
+        F1.未登録ウィンドウを非表示ToolStripMenuItem.PerformClick()
+        Assert.That(Enumerable.Range(0, WnCount + 1).Select(Function(i) PanelPic(i).Visible), [Is].EqualTo(Enumerable.Range(0, WnCount + 1).Select(Function(i) i < 2)))
+    End Sub
+
+End Class
