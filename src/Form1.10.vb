@@ -205,6 +205,7 @@ Partial Public Class Form1
 
         WnCountX = RollBack2(21, 1)
         WnCountY = RollBack2(21, 2)
+        WnCount = (WnCountX + 1) * (WnCountY + 1) - 1
         ' Setting Checked to a different value raises CheckedChanged during the restore.
         CheckBox3.Checked = RollBack2(21, 3)
         CheckBox2.Checked = RollBack2(21, 4)

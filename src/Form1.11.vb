@@ -16,6 +16,7 @@ Partial Public Class Form1
         ' Step 19 of the history is the one restored.
         WnCountX = RollBack2(19, 1)
         WnCountY = RollBack2(19, 2)
+        WnCount = (WnCountX + 1) * (WnCountY + 1) - 1
         CheckBox3.Checked = RollBack2(19, 3)
         CheckBox2.Checked = RollBack2(19, 4)
         CheckBox4.Checked = RollBack2(19, 5)
@@ -197,7 +198,7 @@ Partial Public Class Form1
                                 Exit For
                             End If
                         Next
-                        LastStr2 = PathMovSend & "\" & LastStr
+                        LastStr2 = IO.Path.Combine(PathMovSend, LastStr)
                         If PulFileA(WinCount) = LastStr2 Then
                             ' A modal box runs its own message loop and Windows Forms timer ticks
                             ' would still fire, so the timer is paused until the box closes.
@@ -288,7 +289,7 @@ Partial Public Class Form1
                                 Exit For
                             End If
                         Next
-                        LastStr2 = PathMovSend & "\" & LastStr
+                        LastStr2 = IO.Path.Combine(PathMovSend, LastStr)
                         URLKeep(NowMovFrag) = LastStr2
                         LastMovFrag = NowMovFrag
                     Else

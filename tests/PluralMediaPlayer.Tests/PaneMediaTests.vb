@@ -45,3 +45,43 @@ Public Class PaneMediaTests
     End Sub
 
 End Class
+
+''' <summary>J31 moving the loaded files to another folder; J37 ending the program from the menu.</summary>
+<TestFixture>
+Public Class MoveAndExitTests
+
+    <Test>
+    Public Sub LoadedFilesMoveToAnotherFolderAndThePanesFollow()
+        AppHarness.Reset()
+        AppHarness.OpenInto(0, AppHarness.MakeWav("move0.wav", 5))
+        AppHarness.OpenInto(1, AppHarness.MakeWav("move1.wav", 4))
+        Dim Target As String = Directory.CreateDirectory(Path.Combine(AppHarness.Folder, "moved")).FullName
+        PathMovSend = Target
+        AppHarness.Answer(Function(f)
+                              Dim Ok = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "OK")
+                              If Ok Is Nothing Then Return False
+                              Ok.PerformClick()
+                              Return True
+                          End Function)
+        AppHarness.Forms.Form1.動画の一括移動ToolStripMenuItem.PerformClick()
+        AppHarness.WaitFor(Function() Not AppHarness.Forms.Form1.Timer14.Enabled And Not AppHarness.Forms.Form1.Timer11.Enabled And MediaWn(1).URL <> "", 20000)
+        Assert.That(File.Exists(Path.Combine(Target, "move0.wav")) And Not File.Exists(Path.Combine(AppHarness.Folder, "move0.wav")))
+        Assert.That({MediaWn(0).URL, MediaWn(1).URL}, [Is].EqualTo({Path.Combine(Target, "move0.wav"), Path.Combine(Target, "move1.wav")}))
+    End Sub
+
+    <Test>
+    Public Sub ExitFromTheMenuAsksAboutChangesAndEnds()
+        AppHarness.Reset()
+        AppHarness.OpenInto(0, AppHarness.MakeWav("exit.wav", 3))
+        ChangeFrag = 1
+        Dim F1 = AppHarness.Forms.Form1
+        AppHarness.AnswerMessage(DialogResult.Cancel)
+        F1.終了ToolStripMenuItem.PerformClick()
+        Assert.That(F1.IsDisposed, [Is].False)
+        AppHarness.AnswerMessage(DialogResult.No)
+        F1.終了ToolStripMenuItem.PerformClick()
+        Assert.That(F1.IsDisposed)
+        AppHarness.Restart()
+    End Sub
+
+End Class
