@@ -85,3 +85,26 @@ Public Class MoveAndExitTests
     End Sub
 
 End Class
+
+''' <summary>J11: a pane's media handed to the system's handler for it.</summary>
+<TestFixture>
+Public Class OtherApplicationTests
+
+    ''' <summary>
+    ''' Mono's shell start runs no handler for a data file (it answers "access denied"), so here
+    ''' the program tells the user the file could not be opened; on Windows the player opens it.
+    ''' </summary>
+    <Test>
+    Public Sub MediaIsHandedToTheSystemFromBothWindows()
+        AppHarness.Reset()
+        AppHarness.OpenInto(0, AppHarness.MakeWav("other.wav", 3))
+        For Each Item In {AppHarness.Forms.Form1.この動画をメディアプレーヤーで開くToolStripMenuItem, AppHarness.Forms.Form2.この動画を他のアプリケーションで再生ToolStripMenuItem}
+            Dim Count As Integer = AppHarness.Shown.Count
+            AppHarness.AnswerMessage()
+            Item.PerformClick()
+            Assert.That(AppHarness.Shown.Count, [Is].EqualTo(Count + 1))
+            Assert.That(AppHarness.Shown.Last(), Does.Contain("開く事ができませんでした"))
+        Next
+    End Sub
+
+End Class

@@ -71,10 +71,13 @@ Public Class ProjectFileTests
     End Sub
 
     <Test>
-    Public Sub ProjectDroppedOnTheControlPanelOpens()
+    Public Sub ProjectDroppedOnEitherWindowOpens()
         Dim Pmp As String = SaveTwoClipProject("dropped.pmp")
         AppHarness.Reset()
         AppHarness.Drop(AppHarness.Forms.Form1, AppHarness.Forms.Form1, {Pmp})
+        AssertTwoClipProjectIsBack(Pmp)
+        AppHarness.Reset()
+        AppHarness.Drop(AppHarness.Forms.Form2, PanelPic(0), {Pmp})
         AssertTwoClipProjectIsBack(Pmp)
     End Sub
 

@@ -39,4 +39,14 @@ Public Class TrimmingTests
         Assert.That(PlayCtl(0, 3), [Is].EqualTo(Before))
     End Sub
 
+    <Test>
+    Public Sub PresetsCropToTheirAspect()
+        AppHarness.OpenInto(1, AppHarness.MakePicture("wide.png", 400, 300))
+        AppHarness.Press(MediaWn(1))
+        AppHarness.Forms.Form2.ToolStripMenuItem15.PerformClick()
+        Assert.That({PlayCtl(1, 3), PlayCtl(1, 4), PlayCtl(1, 6)}, [Is].EqualTo({400, 225, 38}))
+        AppHarness.Forms.Form2.ToolStripMenuItem14.PerformClick()
+        Assert.That({PlayCtl(1, 3), PlayCtl(1, 4), PlayCtl(1, 5)}, [Is].EqualTo({400, 300, 0}))
+    End Sub
+
 End Class
