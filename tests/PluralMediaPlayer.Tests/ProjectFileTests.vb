@@ -81,25 +81,35 @@ Public Class ProjectFileTests
         AssertTwoClipProjectIsBack(Pmp)
     End Sub
 
-    <Test>
-    Public Sub ProjectHandedToASecondInstanceOpens()
-        Dim Pmp As String = SaveTwoClipProject("second.pmp")
-        AppHarness.Reset()
-        Dim App = Global.PluralMediaPlayer.My.MyProject.Application
-        Dim Args As New ApplicationServices.StartupNextInstanceEventArgs(New ObjectModel.ReadOnlyCollection(Of String)({Pmp}), True)
-        App.GetType().GetMethod("OnStartupNextInstance", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(App, {Args})
-        AssertTwoClipProjectIsBack(Pmp)
-    End Sub
+    ''' <summary>Runs xdotool and returns what it printed.</summary>
+    Private Shared Function XdoTool(ByVal arguments As String) As String
+        Dim Start As New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using Tool As Process = Process.Start(Start)
+            Return Tool.StandardOutput.ReadToEnd().Trim()
+        End Using
+    End Function
+
+    ''' <summary>Starts the program as a user does, with the given command line.</summary>
+    Private Shared Function StartProgram(ByVal pmp As String) As Process
+        Dim Start As New ProcessStartInfo("mono", """" & GetType(Form1).Assembly.Location & """ """ & pmp & """") With {.UseShellExecute = False}
+        Start.EnvironmentVariables("XDG_CONFIG_HOME") = Path.Combine(AppHarness.Folder, "child")
+        Return Process.Start(Start)
+    End Function
 
     <Test>
-    Public Sub ProjectOnTheCommandLineOpensAtTheStart()
-        Dim Pmp As String = SaveTwoClipProject("cmdline.pmp")
-        Dim Start As New ProcessStartInfo("mono", """" & GetType(Form1).Assembly.Location & """ """ & Pmp & """") With {.UseShellExecute = False}
-        Start.EnvironmentVariables("XDG_CONFIG_HOME") = Path.Combine(AppHarness.Folder, "child")
-        Using Program As Process = Process.Start(Start)
+    Public Sub ProjectOnTheCommandLineOpensAtTheStartAndInASecondInstance()
+        Dim First As String = SaveTwoClipProject("cmdline.pmp")
+        File.Copy(First, Path.Combine(AppHarness.Folder, "second.pmp"), True)
+        Using Program As Process = StartProgram(First)
             Try
                 ' Form2's title names the opened project.
-                AppHarness.WaitFor(Function() Process.Start(New ProcessStartInfo("xdotool", "search --name ""\[cmdline.pmp\]""") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd().Trim() <> "", 30000)
+                AppHarness.WaitFor(Function() XdoTool("search --name ""\[cmdline.pmp\]""") <> "", 30000)
+                ' A second start hands its command line to the running program and ends.
+                Using Second As Process = StartProgram(Path.Combine(AppHarness.Folder, "second.pmp"))
+                    Assert.That(Second.WaitForExit(30000))
+                End Using
+                AppHarness.WaitFor(Function() XdoTool("search --name ""\[second.pmp\]""") <> "", 30000)
+                Assert.That(Program.HasExited, [Is].False)
             Finally
                 Program.Kill()
             End Try
