@@ -190,8 +190,8 @@ Partial Public Class Form1
                     If PulFileA(WinCount) <> "" Then
                         Dim LastStr As String = ""
                         Dim LastStr2 As String = ""
-                        ' Scans from the end for the last backslash and keeps only the file name,
-                        ' so "C:\a\b.mp4" gives "b.mp4". Without a backslash LastStr stays empty.
+                        ' Scans from the end for the last \ or / and keeps only the file name,
+                        ' so "C:\a\b.mp4" gives "b.mp4". Without a \ or / LastStr stays empty.
                         For piPos = 0 To Len(PulFileA(WinCount)) - 1
                             If Mid(PulFileA(WinCount), Len(PulFileA(WinCount)) - piPos, 1) Like "[\/]" Then
                                 LastStr = Mid(PulFileA(WinCount), Len(PulFileA(WinCount)) - piPos + 1, piPos + 1)

@@ -385,7 +385,7 @@ Partial Public Class Form1
             Dim extpath As String
             Dim i As Integer
             ' Parses a path such as C:\v\clip.mp4 into fname "clip", extname "mp4" and fixname
-            ' "C:\v\". fname stays empty when there is no backslash. extname comes from the last
+            ' "C:\v\". fname stays empty when there is no \ or /. extname comes from the last
             ' dot in the whole path, so a dot in a folder name counts if the file name has none.
             For i = 0 To Len(getURL) - 1
                 If Mid(getURL, Len(getURL) - i, 1) Like "[\/]" Then

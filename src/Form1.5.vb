@@ -57,7 +57,7 @@ Partial Public Class Form1
         Next
 
         ' The folder is dropped by keeping the a characters after the last "\": "C:\v\clip."
-        ' becomes "clip.". A name with no "\" is left unchanged.
+        ' becomes "clip.". A name with no "\" or "/" is left unchanged.
         For a As Integer = 0 To Len(DefaultName) - 1
             If Mid(DefaultName, Len(DefaultName) - a, 1) Like "[\/]" Then
                 DefaultName = Mid(DefaultName, Len(DefaultName) - a + 1, a)

@@ -575,7 +575,7 @@ Partial Public Class Form1
                 PathMov = OpenFileDialog1.InitialDirectory
 
                 ' This scans from the end for the last backslash and keeps the folder with its
-                ' trailing "\". Example: C:\v\a.mp4 gives C:\v\. With no backslash, PathMov keeps
+                ' trailing "\". Example: C:\v\a.mp4 gives C:\v\. With no \ or /, PathMov keeps
                 ' InitialDirectory.
                 For I = 0 To Len(OpenFileDialog1.FileName) - 1
 

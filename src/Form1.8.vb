@@ -407,7 +407,7 @@ Partial Public Class Form1
                 For WnCount5 = 0 To ErrMsgLogCount - 1
                     ' Scans the path from the end for the last backslash and keeps only the file
                     ' name. Example: "dir\clip.mp4" (length 12) finds "\" at CstCount 8 (position
-                    ' 4) and keeps Mid(s, 5, 8) = "clip.mp4". A name with no backslash is kept
+                    ' 4) and keeps Mid(s, 5, 8) = "clip.mp4". A name with no \ or / is kept
                     ' whole.
                     For CstCount = 0 To Len(ErrMsgLog(WnCount5, 0)) - 1
                         If Mid(ErrMsgLog(WnCount5, 0), Len(ErrMsgLog(WnCount5, 0)) - CstCount, 1) Like "[\/]" Then

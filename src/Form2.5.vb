@@ -36,7 +36,7 @@ Partial Public Class Form2
                 ListUpPmp(ListUpWin) = AnsUrl
                 Dim youso As Integer = 0
                 ' youso counts the characters after the last "\". For "C:\a\movie.mp4" (length
-                ' 14), k = 9 and "movie.mp4" is shown. With no "\", the label stays empty.
+                ' 14), k = 9 and "movie.mp4" is shown. With no "\" or "/", the label stays empty.
                 For k = 0 To Len(AnsUrl) - 1
                     If Mid(AnsUrl, Len(AnsUrl) - k, 1) Like "[\/]" Then
                         youso = k
