@@ -200,14 +200,7 @@ Partial Public Class Form1
         GroupBox2.AllowDrop = True
 
         BFFrag = 1
-        Select Case SetSizeMode
-            Case 0
-                RadioButton2.Checked = True
-            Case 1
-                RadioButton1.Checked = True
-            Case 2
-                RadioButton3.Checked = True
-        End Select
+        SizeModeRadio()
         CheckBox5.Checked = (TimeShift = 0)
         BFFrag = 0
 

@@ -281,14 +281,7 @@ Partial Module Module1
         If AnserPal = "-1" Then MainCamY = 0 Else MainCamY = Val(AnserPal)
         LoadPal("SetSizeMode=")
         SetSizeMode = Val(AnserPal)
-        Select Case SetSizeMode
-            Case 0
-                Form1.RadioButton2.Checked = True
-            Case 1
-                Form1.RadioButton1.Checked = True
-            Case 2
-                Form1.RadioButton3.Checked = True
-        End Select
+        SizeModeRadio()
         ' StPoint and EnPoint are set before CheckBox3, and HideWin before CheckBox4, whose
         ' handlers read them.
         LoadPal("RepeatMode=")
@@ -418,6 +411,21 @@ Partial Module Module1
                 .ShowDialog()
             End With
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Checks the layout radio button of SetSizeMode (0 columns, 1 rows, 2 free canvas), as undo
+    ''' does; its handler lays the panes out.
+    ''' </summary>
+    Public Sub SizeModeRadio()
+        Select Case SetSizeMode
+            Case 0
+                Form1.RadioButton2.Checked = True
+            Case 1
+                Form1.RadioButton1.Checked = True
+            Case 2
+                Form1.RadioButton3.Checked = True
+        End Select
     End Sub
 
     ''' <summary>
