@@ -119,12 +119,14 @@ Public Class TimelineTests
     <Test>
     Public Sub OnlyPlayingPanesAreShownWhileAsked()
         F1.CheckBox4.Checked = True
-        F1.Button1_Click(Nothing, EventArgs.Empty)
-        AppHarness.Pump(1000)
-        ' At the start only t0 plays; t1 starts at 3 s.
-        Assert.That(PanelPic(0).Visible And Not PanelPic(1).Visible)
-        F1.Button4_Click(Nothing, EventArgs.Empty)
-        F1.CheckBox4.Checked = False
+        Try
+            F1.Button1_Click(Nothing, EventArgs.Empty)
+            ' At the start only t0 plays; t1 starts at 3 s.
+            AppHarness.WaitFor(Function() PanelPic(0).Visible And Not PanelPic(1).Visible, 2500)
+            F1.Button4_Click(Nothing, EventArgs.Empty)
+        Finally
+            F1.CheckBox4.Checked = False
+        End Try
         AppHarness.Pump(300)
         Assert.That(PanelPic(0).Visible And PanelPic(1).Visible)
     End Sub

@@ -39,6 +39,8 @@ Public NotInheritable Class WatchdogAttribute
                 Console.Error.WriteLine("HUNG: " & Current)
                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                     Console.Error.WriteLine("  open: " & f.GetType().Name & " """ & f.Text & """ visible=" & f.Visible)
+                    Dim Fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    If Fi IsNot Nothing Then Console.Error.WriteLine("    " & CStr(Fi.GetValue(f)))
                 Next
                 Environment.Exit(3)
             End If
