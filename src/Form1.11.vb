@@ -326,24 +326,7 @@ Partial Public Class Form1
                 'Form2に移動ゲージある。
                 TopForm = 1
 
-                    ' The bar is 46 high, or the client height if that is smaller. It is half the
-                    ' client width and centred, or full width below 300. For an 800x600 client
-                    ' that gives width 400, left 200 and top 277.
-                    With Form2.ProgressBar1
-                        .Height = 46
-                        If Form2.ClientSize.Height < 46 Then
-                            .Height = Form2.ClientSize.Height
-                        End If
-                        .Width = CInt(Form2.ClientSize.Width / 2)
-                        .Left = CInt(Form2.ClientSize.Width / 2 - .Width / 2)
-                        If Form2.ClientSize.Width < 300 Then
-                            .Width = Form2.ClientSize.Width
-                            .Left = 0
-                        End If
-                        .Value = 0
-                        .Visible = True
-                        .Top = CInt(Form2.ClientSize.Height / 2 - .Height / 2)
-                    End With
+                    Form2.CentreProgressBar()
 
                 ProgCount = 0
                 RoteMov = 0

@@ -428,25 +428,8 @@ Partial Public Class Form1
                 NowMovFrag = 0
                 Timer14.Enabled = True
 
-                ' The progress bar is centred on Form2 at half its width and at most 46 high. In
-                ' 800 × 600 it is 400 wide at left 200, top 277. Below 300 px it spans the full
-                ' width.
-                With Form2.ProgressBar1
-                    .BringToFront()
-                    .Height = 46
-                    If Form2.ClientSize.Height < 46 Then
-                        .Height = Form2.ClientSize.Height
-                    End If
-                    .Width = CInt(Form2.ClientSize.Width / 2)
-                    .Left = CInt(Form2.ClientSize.Width / 2 - .Width / 2)
-                    If Form2.ClientSize.Width < 300 Then
-                        .Width = Form2.ClientSize.Width
-                        .Left = 0
-                    End If
-                    .Value = 0
-                    .Visible = True
-                    .Top = CInt(Form2.ClientSize.Height / 2 - .Height / 2)
-                End With
+                Form2.ProgressBar1.BringToFront()
+                Form2.CentreProgressBar()
 
                 For i As Integer = 0 To WindowCount
                     URLKeep(i) = ""

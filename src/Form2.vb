@@ -291,4 +291,27 @@ Partial Public Class Form2
     Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         MediaWn(SelWn).Focus()
     End Sub
+
+    ''' <summary>
+    ''' Shows ProgressBar1 empty in the middle of the client area. The bar is 46 high, or the
+    ''' client height if that is smaller. It is half the client width and centred, or full width
+    ''' below 300. For an 800x600 client that gives width 400, left 200 and top 277.
+    ''' </summary>
+    Public Sub CentreProgressBar()
+        With ProgressBar1
+            .Height = 46
+            If ClientSize.Height < 46 Then
+                .Height = ClientSize.Height
+            End If
+            .Width = CInt(ClientSize.Width / 2)
+            .Left = CInt(ClientSize.Width / 2 - .Width / 2)
+            If ClientSize.Width < 300 Then
+                .Width = ClientSize.Width
+                .Left = 0
+            End If
+            .Value = 0
+            .Visible = True
+            .Top = CInt(ClientSize.Height / 2 - .Height / 2)
+        End With
+    End Sub
 End Class

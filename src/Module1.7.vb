@@ -377,22 +377,8 @@ Partial Module Module1
         ProgCount = 0
         RoteMov = 0
         LoadPmpStFrag = 0
-        With Form2.ProgressBar1
-            .Height = 46
-            If Form2.ClientSize.Height < 46 Then
-                .Height = Form2.ClientSize.Height
-            End If
-            .Width = CInt(Form2.ClientSize.Width / 2)
-            .Left = CInt(Form2.ClientSize.Width / 2 - .Width / 2)
-            If Form2.ClientSize.Width < 300 Then
-                .Width = Form2.ClientSize.Width
-                .Left = 0
-            End If
-            .Value = 0
-            .Visible = True
-            .BringToFront()
-            .Top = CInt(Form2.ClientSize.Height / 2 - .Height / 2)
-        End With
+        Form2.ProgressBar1.BringToFront()
+        Form2.CentreProgressBar()
         Form1.Cursor = Cursors.WaitCursor
         Form2.Cursor = Cursors.WaitCursor
         Form1.Enabled = False
