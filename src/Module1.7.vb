@@ -296,6 +296,9 @@ Partial Module Module1
 
         Dim NameStart As Integer = Math.Max(InStrRev(Path, "\"), InStrRev(Path, "/")) + 1
         Dim Keys() As String = {"Width=", "Height=", "PictureLocX=", "PictureLocY=", "PictureScale=", "PictureWidth=", "PictureHeight=", "Duration=", "PlayStart=", "PlayEnd=", "PlayTime="}
+        ' The Timer11 loader counts the panes it loads; the box waits for media other than pictures.
+        LoadMovCountA = 0
+        Dim MediaCount As Integer = 0
         For n = 0 To WnCount
             If n + 1 >= Blocks Then Exit For
             FillReg(Lines, BlockStart(n + 1), If(n + 2 < Blocks, BlockStart(n + 2), Lines.Length))
@@ -352,9 +355,14 @@ Partial Module Module1
             CstWnLoc(n, 3) = Val(AnserPal)
             LoadPal("VolumeBalance=")
             MediaWn(n).settings.balance = Val(AnserPal)
-            ' Form8 and the "[k/N]" display need the archive's list of pictures.
-            chkZip(URLKeep(n))
-            If ChkZipFlag > 0 Then ZipListUp(URLKeep(n), n)
+            If URLKeep(n) <> "" Then
+                LoadMovCountA += 1
+                chkPic(URLKeep(n))
+                chkZip(URLKeep(n))
+                If ChkPicFlag = 0 And ChkZipFlag = 0 Then MediaCount += 1
+                ' Form8 and the "[k/N]" display need the archive's list of pictures.
+                If ChkZipFlag > 0 Then ZipListUp(URLKeep(n), n)
+            End If
         Next
 
         NowFileName = Mid(Path, NameStart)
@@ -364,16 +372,6 @@ Partial Module Module1
 
         ' Starts the Timer11 loader as Timer14's last step does.
         ArrowLoad = 1
-        LoadMovCountA = 0
-        Dim MediaCount As Integer = 0
-        For n = 0 To WnCount
-            If URLKeep(n) <> "" Then
-                LoadMovCountA += 1
-                chkPic(URLKeep(n))
-                chkZip(URLKeep(n))
-                If ChkPicFlag = 0 And ChkZipFlag = 0 Then MediaCount += 1
-            End If
-        Next
         ProgCount = 0
         RoteMov = 0
         LoadPmpStFrag = 0
