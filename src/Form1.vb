@@ -239,17 +239,9 @@ Partial Public Class Form1
             Select Case MessageBox.Show(NowFileName & "の変更を保存しますか？", "確認", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                 Case Windows.Forms.DialogResult.Yes
                     If LoadPmpFrag = 1 Then
-                        SavePMP(NowFileRoot)
+                        上書き保存ToolStripMenuItem_Click(sender, e)
                     Else
-                        With SaveFileDialog1
-                            .Title = "pmpファイルの保存"
-                            .AddExtension = True
-                            .DefaultExt = "pmp"
-                            .Filter = "pmpファイル|*.pmp"
-                            If PathPmp <> "" Then .InitialDirectory = PathPmp
-                            .FileName = NowFileName
-                        End With
-                        If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then SavePMP(SaveFileDialog1.FileName)
+                        保存ToolStripMenuItem_Click(sender, e)
                     End If
                     ' A save that was cancelled or refused keeps the program open.
                     If ChangeFrag = 1 Then
