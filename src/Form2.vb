@@ -187,9 +187,9 @@ Partial Public Class Form2
     End Sub
 
     ''' <summary>
-    ''' Plays from the start again, as the KeyReroad key does.
+    ''' Plays all panes from the start again; the KeyReroad key does the same.
     ''' </summary>
-    Private Sub 最初から再生ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 最初から再生ToolStripMenuItem.Click
+    Public Sub 最初から再生ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 最初から再生ToolStripMenuItem.Click
         StStart()
         GotSlide = 1
         GotSlideNow = 1

@@ -316,11 +316,7 @@ Partial Module Module1
             Form1.Timer3.Interval = 10
             If KeyCode = KeyReroad Then
                 If Form2.最初から再生ToolStripMenuItem.Enabled = True Then
-                    StStart()
-                    GotSlide = 1
-                    GotSlideNow = 1
-                    SlideValue = 0
-                    SlideAllowOn()
+                    Form2.最初から再生ToolStripMenuItem_Click(sender, e)
                 End If
             End If
             If KeyCode = KeyFord Then
