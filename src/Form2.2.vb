@@ -21,8 +21,8 @@ Partial Public Class Form2
     Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
 
     ''' <summary>
-    ''' Shared by seven player panes. The pane index comes from sender.tag. Clicks are ignored while
-    ''' DontClick is 1 or dropping is disabled.
+    ''' Shared by all eighteen player panes. The pane index comes from sender.tag. Clicks are
+    ''' ignored while DontClick is 1 or dropping is disabled.
     ''' </summary>
     Private Sub AxWindowsMediaPlayer1_MouseDownEvent(ByVal sender As Object, ByVal e As AxWMPLib._WMPOCXEvents_MouseDownEvent) Handles AxWindowsMediaPlayer01.MouseDownEvent, AxWindowsMediaPlayer02.MouseDownEvent, AxWindowsMediaPlayer03.MouseDownEvent, AxWindowsMediaPlayer04.MouseDownEvent, AxWindowsMediaPlayer05.MouseDownEvent, AxWindowsMediaPlayer06.MouseDownEvent, AxWindowsMediaPlayer07.MouseDownEvent, AxWindowsMediaPlayer08.MouseDownEvent, AxWindowsMediaPlayer09.MouseDownEvent, AxWindowsMediaPlayer10.MouseDownEvent, AxWindowsMediaPlayer11.MouseDownEvent, AxWindowsMediaPlayer12.MouseDownEvent, AxWindowsMediaPlayer13.MouseDownEvent, AxWindowsMediaPlayer14.MouseDownEvent, AxWindowsMediaPlayer15.MouseDownEvent, AxWindowsMediaPlayer16.MouseDownEvent, AxWindowsMediaPlayer17.MouseDownEvent, AxWindowsMediaPlayer18.MouseDownEvent
         Dim i As Integer
