@@ -121,6 +121,20 @@ Public Class AppHarness
         target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {args})
     End Sub
 
+    ''' <summary>
+    ''' Puts Form2 back from full screen for the other tests. Mono reads no maximized state back,
+    ''' so the program's way back (Esc, the menu) cannot be taken.
+    ''' </summary>
+    Public Shared Sub LeaveFullScreen()
+        With Forms.Form2
+            .FormBorderStyle = FormBorderStyle.Sizable
+            .WindowState = FormWindowState.Normal
+            .Timer2.Enabled = False
+            .Label1.Visible = False
+            .Button3.Text = "□"
+        End With
+    End Sub
+
     ''' <summary>Starts the program again after Form1 was closed, as the next start does.</summary>
     Public Shared Sub Restart()
         Forms.Form1.Show()

@@ -93,13 +93,7 @@ Public Class LayoutTests
             Assert.That(F2.FormBorderStyle, [Is].EqualTo(FormBorderStyle.None))
             Assert.That(F2.Button3.Text, [Is].EqualTo("◇"))
         Finally
-            ' Mono reads no maximized state back, so the way back (Esc, the menu) is not taken
-            ' here; the window is put back by hand.
-            F2.FormBorderStyle = FormBorderStyle.Sizable
-            F2.WindowState = FormWindowState.Normal
-            F2.Timer2.Enabled = False
-            F2.Label1.Visible = False
-            F2.Button3.Text = "□"
+            AppHarness.LeaveFullScreen()
         End Try
     End Sub
 

@@ -37,16 +37,13 @@ Public Class PlayerWindowTests
     Public Sub BackgroundMenuSwitchesToFullScreen()
         Dim F2 = AppHarness.Forms.Form2
         F2.全画面モード切換えToolStripMenuItem.PerformClick()
-        Assert.That(F2.FormBorderStyle, [Is].EqualTo(FormBorderStyle.None))
-        Assert.That(F2.Button3.Text, [Is].EqualTo("◇"))
-        Assert.That(F2.Timer2.Enabled)
-        ' Mono reads no maximized state back, so the way back is not taken here; the window is
-        ' put back by hand for the other tests.
-        F2.FormBorderStyle = FormBorderStyle.Sizable
-        F2.WindowState = FormWindowState.Normal
-        F2.Timer2.Enabled = False
-        F2.Label1.Visible = False
-        F2.Button3.Text = "□"
+        Try
+            Assert.That(F2.FormBorderStyle, [Is].EqualTo(FormBorderStyle.None))
+            Assert.That(F2.Button3.Text, [Is].EqualTo("◇"))
+            Assert.That(F2.Timer2.Enabled)
+        Finally
+            AppHarness.LeaveFullScreen()
+        End Try
     End Sub
 
     <Test>
