@@ -135,6 +135,26 @@ Public Class AppHarness
         End With
     End Sub
 
+    ''' <summary>Moves a scroll bar as the user drags its thumb.</summary>
+    Public Shared Sub Scroll(ByVal bar As ScrollBar, ByVal value As Integer)
+        bar.Value = value
+        Raise(bar, "OnScroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, value))
+    End Sub
+
+    ''' <summary>
+    ''' Sets the grid with ウィンドウ数の設定; a grid the dialog refuses is cancelled.
+    ''' </summary>
+    Public Shared Sub SetGrid(ByVal columns As Integer, ByVal rows As Integer)
+        AnswerForm(Of Form3)(Sub(f)
+                                 f.NumericUpDown1.Value = columns
+                                 f.NumericUpDown2.Value = rows
+                                 f.Button1.PerformClick()
+                                 If f.Visible Then f.Button2.PerformClick()
+                             End Sub)
+        Forms.Form1.ウィンドウ数の設定ToolStripMenuItem.PerformClick()
+        Pump(100)
+    End Sub
+
     ''' <summary>Starts the program again after Form1 was closed, as the next start does.</summary>
     Public Shared Sub Restart()
         Forms.Form1.Show()

@@ -10,11 +10,6 @@ Public Class ControlPanelTests
         AppHarness.OpenInto(2, AppHarness.MakeWav("c2.wav", 6))
     End Sub
 
-    Private Shared Sub Scroll(ByVal bar As ScrollBar, ByVal value As Integer)
-        bar.Value = value
-        AppHarness.Raise(bar, "OnScroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, value))
-    End Sub
-
     Private Shared Sub Play()
         AppHarness.Forms.Form1.Button1_Click(Nothing, EventArgs.Empty)
         AppHarness.WaitFor(Function() MediaWn(0).playState = WMPLib.WMPPlayState.wmppsPlaying And ModePlay = 1)
@@ -24,9 +19,9 @@ Public Class ControlPanelTests
     Public Sub VolumeBalanceMuteAndSoloSound()
         Dim F1 = AppHarness.Forms.Form1
         AppHarness.Press(MediaWn(1))
-        Scroll(F1.HScrollBar4, 20)
+        AppHarness.Scroll(F1.HScrollBar4, 20)
         Assert.That(MediaWn(1).settings.volume, [Is].EqualTo(44))
-        Scroll(F1.HScrollBar7, 5)
+        AppHarness.Scroll(F1.HScrollBar7, 5)
         Assert.That(MediaWn(1).settings.balance, [Is].EqualTo(50))
         AppHarness.Raise(F1.Label2, "OnDoubleClick", EventArgs.Empty)
         Assert.That({MediaWn(1).settings.balance, F1.HScrollBar7.Value}, [Is].EqualTo({0, 0}))
@@ -91,7 +86,7 @@ Public Class ControlPanelTests
     Public Sub SeekWithTheBarTheKeysAndTheChapters()
         Dim F1 = AppHarness.Forms.Form1
         Play()
-        Scroll(F1.HScrollBar2, (F1.HScrollBar2.Maximum - F1.HScrollBar2.LargeChange + 1) \ 2)
+        AppHarness.Scroll(F1.HScrollBar2, (F1.HScrollBar2.Maximum - F1.HScrollBar2.LargeChange + 1) \ 2)
         AppHarness.Pump(600)
         Assert.That(AllNowPoint, [Is].InRange(4.5, 7))
         Assert.That(MediaWn(0).Ctlcontrols.currentPosition, [Is].InRange(4.5, 7))

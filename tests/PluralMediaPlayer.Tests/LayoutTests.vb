@@ -135,12 +135,7 @@ Public Class LayoutTests
     <Test>
     Public Sub UndoOfAWindowCountChangeRestoresTheGrid()
         Settled()
-        AppHarness.AnswerForm(Of Form3)(Sub(f)
-                                            f.NumericUpDown1.Value = 2
-                                            f.NumericUpDown2.Value = 2
-                                            f.Button1.PerformClick()
-                                        End Sub)
-        F1.ウィンドウ数の設定ToolStripMenuItem.PerformClick()
+        AppHarness.SetGrid(2, 2)
         Settled()
         Assert.That(WnCount, [Is].EqualTo(3))
         F1.戻すToolStripMenuItem.PerformClick()

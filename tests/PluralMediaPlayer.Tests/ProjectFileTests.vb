@@ -8,12 +8,7 @@ Public Class ProjectFileTests
     ''' </summary>
     Private Function SaveTwoClipProject(ByVal name As String) As String
         AppHarness.Reset()
-        AppHarness.AnswerForm(Of Form3)(Sub(f)
-                                            f.NumericUpDown1.Value = 2
-                                            f.NumericUpDown2.Value = 1
-                                            f.Button1.PerformClick()
-                                        End Sub)
-        AppHarness.Forms.Form1.ウィンドウ数の設定ToolStripMenuItem.PerformClick()
+        AppHarness.SetGrid(2, 1)
         AppHarness.WaitFor(Function() WnCount = 1)
         AppHarness.OpenInto(0, AppHarness.MakeWav("p0.wav", 10))
         AppHarness.OpenInto(1, AppHarness.MakeWav("p1.wav", 6))

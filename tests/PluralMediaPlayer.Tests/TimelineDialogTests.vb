@@ -10,26 +10,15 @@ Public Class TimelineDialogTests
         AppHarness.OpenInto(2, AppHarness.MakeWav("len3.wav", 3))
     End Sub
 
-    Private Shared Sub SetGrid(ByVal columns As Integer, ByVal rows As Integer)
-        AppHarness.AnswerForm(Of Form3)(Sub(f)
-                                            f.NumericUpDown1.Value = columns
-                                            f.NumericUpDown2.Value = rows
-                                            f.Button1.PerformClick()
-                                            If f.Visible Then f.Button2.PerformClick()
-                                        End Sub)
-        AppHarness.Forms.Form1.ウィンドウ数の設定ToolStripMenuItem.PerformClick()
-        AppHarness.Pump(100)
-    End Sub
-
     <Test>
     Public Sub WindowCountLaysThePanesOutAgainAndRefusesMoreThan18()
-        SetGrid(2, 2)
+        AppHarness.SetGrid(2, 2)
         Assert.That({WnCountX, WnCountY, WnCount}, [Is].EqualTo({1, 1, 3}))
         Assert.That(PanelPic(3).Visible And Not PanelPic(4).Visible)
         AppHarness.AnswerMessage()
-        SetGrid(5, 4)
+        AppHarness.SetGrid(5, 4)
         Assert.That(WnCount, [Is].EqualTo(3))
-        SetGrid(3, 2)
+        AppHarness.SetGrid(3, 2)
         Assert.That(WnCount, [Is].EqualTo(5))
     End Sub
 

@@ -15,11 +15,6 @@ Public Class TimelineTests
         F1.NumericUpDown1.Value = 3
     End Sub
 
-    Private Shared Sub Scroll(ByVal bar As ScrollBar, ByVal value As Integer)
-        bar.Value = value
-        AppHarness.Raise(bar, "OnScroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, value))
-    End Sub
-
     <Test>
     Public Sub ShiftBoxMovesTheSelectedPane()
         Assert.That({ShiftPoint(0), ShiftPoint(1), AllEn}, [Is].EqualTo({0, 3, 10}))
@@ -46,7 +41,7 @@ Public Class TimelineTests
         Assert.That(StPoint, [Is].EqualTo(3))
         F1.左に移動ToolStripMenuItem.PerformClick()
         Assert.That(EnPoint, [Is].EqualTo(3))
-        Scroll(F1.HScrollBar3, (F1.HScrollBar3.Maximum - F1.HScrollBar3.LargeChange + 1) \ 10)
+        AppHarness.Scroll(F1.HScrollBar3, (F1.HScrollBar3.Maximum - F1.HScrollBar3.LargeChange + 1) \ 10)
         Assert.That(StPoint, [Is].EqualTo(1).Within(0.05))
     End Sub
 
