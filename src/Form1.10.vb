@@ -218,7 +218,7 @@ Partial Public Class Form1
         MainCamY = RollBack2(21, 11)
 
         Dim i As Integer
-        For i = 0 To WindowCount
+        For i = 0 To WnCount
             MediaWn(i).settings.volume = RollBack(21, i, 1)
             MediaWn(i).settings.mute = RollBack(21, i, 2)
             MediaStEn(i, 0) = RollBack(21, i, 3)

@@ -17,7 +17,7 @@ Partial Public Class Form2
         Dim ClipData As IDataObject = Clipboard.GetDataObject
         ' Without text on the clipboard this placeholder holds no separator, so nothing is pasted.
         Dim WnLoadText As String = "***************************************************************"
-        If ClipData.GetDataPresent(DataFormats.Text) = True Then
+        If ClipData IsNot Nothing AndAlso ClipData.GetDataPresent(DataFormats.Text) = True Then
             WnLoadText = ClipData.GetData(DataFormats.Text)
         End If
         Dim CopyText(17) As String, CopyStartCount(17), CopyOwariCount(17) As Integer
@@ -312,7 +312,7 @@ Partial Public Class Form2
     Private Sub ToolStripMenuItem6_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem6.MouseEnter
         Dim ClipData As IDataObject = Clipboard.GetDataObject
         Dim WnLoadText As String = "***************************************************************"
-        If ClipData.GetDataPresent(DataFormats.Text) = True Then
+        If ClipData IsNot Nothing AndAlso ClipData.GetDataPresent(DataFormats.Text) = True Then
             WnLoadText = ClipData.GetData(DataFormats.Text)
         End If
         Dim Cpony As Integer = 0

@@ -110,7 +110,7 @@ Partial Public Class Form2
             End If
         Next
         CopyCountAdd = 0
-        Clipboard.SetText(CopyText.ToString())
+        If CopyText.Length > 0 Then Clipboard.SetText(CopyText.ToString())
     End Sub
 
     ''' <summary>

@@ -45,7 +45,7 @@ Partial Module Module1
             For I1 As Integer = 0 To WindowCount
                 RollBackA(I1, 0) = 0
                 RollBackA(I1, 1) = MediaWn(I1).settings.volume
-                RollBackA(I1, 2) = MediaWn(SelWn).settings.mute
+                RollBackA(I1, 2) = MediaWn(I1).settings.mute
                 RollBackA(I1, 3) = MediaStEn(I1, 0)
                 RollBackA(I1, 4) = MediaStEn(I1, 1)
                 RollBackA(I1, 5) = MediaStEn(I1, 2)
@@ -103,7 +103,7 @@ Partial Module Module1
                 For I1 As Integer = 0 To WindowCount
                     RollBackAA(I1, 0) = 0
                     RollBackAA(I1, 1) = MediaWn(I1).settings.volume
-                    RollBackAA(I1, 2) = MediaWn(SelWn).settings.mute
+                    RollBackAA(I1, 2) = MediaWn(I1).settings.mute
                     RollBackAA(I1, 3) = MediaStEn(I1, 0)
                     RollBackAA(I1, 4) = MediaStEn(I1, 1)
                     RollBackAA(I1, 5) = MediaStEn(I1, 2)
@@ -180,7 +180,7 @@ Partial Module Module1
             For I1 As Integer = 0 To WindowCount
                 RollBackAA(I1, 0) = 0
                 RollBackAA(I1, 1) = MediaWn(I1).settings.volume
-                RollBackAA(I1, 2) = MediaWn(SelWn).settings.mute
+                RollBackAA(I1, 2) = MediaWn(I1).settings.mute
                 RollBackAA(I1, 3) = MediaStEn(I1, 0)
                 RollBackAA(I1, 4) = MediaStEn(I1, 1)
                 RollBackAA(I1, 5) = MediaStEn(I1, 2)

@@ -115,7 +115,7 @@ Partial Module Module1
 
             RollBackAA(Wn, 0) = 0
             RollBackAA(Wn, 1) = MediaWn(Wn).settings.volume
-            RollBackAA(Wn, 2) = (MediaWn(SelWn).settings.mute)
+            RollBackAA(Wn, 2) = (MediaWn(Wn).settings.mute)
             RollBackAA(Wn, 3) = MediaStEn(Wn, 0)
             RollBackAA(Wn, 4) = MediaStEn(Wn, 1)
             RollBackAA(Wn, 5) = MediaStEn(Wn, 2)

@@ -117,7 +117,7 @@ Public Class AppHarness
     End Sub
 
     ''' <summary>Raises one of a control's events through its protected On... method.</summary>
-    Public Shared Sub Raise(ByVal target As Control, ByVal method As String, ByVal args As EventArgs)
+    Public Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
         target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {args})
     End Sub
 

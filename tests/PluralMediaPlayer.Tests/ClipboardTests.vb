@@ -39,4 +39,19 @@ Public Class ClipboardTests
         Assert.That(MediaWn(1).settings.volume, [Is].EqualTo(35))
     End Sub
 
+    <Test>
+    Public Sub EmptyPaneCopiesNothingAndAnEmptyClipboardPastesNothing()
+        SelWn = 1
+        AppHarness.Forms.Form2.ToolStripMenuItem5.PerformClick()
+        SelWn = 4
+        AppHarness.Forms.Form2.ToolStripMenuItem5.PerformClick()
+        Assert.That(Clipboard.GetText(), Does.Contain(MediaWn(1).URL))
+        AppHarness.Forms.Form2.ToolStripMenuItem16.PerformClick()
+        SelWn = 3
+        AppHarness.Raise(AppHarness.Forms.Form2.ToolStripMenuItem6, "OnMouseEnter", EventArgs.Empty)
+        AppHarness.Forms.Form2.ToolStripMenuItem6.PerformClick()
+        AppHarness.Pump(200)
+        Assert.That(MediaWn(3).URL, [Is].Empty)
+    End Sub
+
 End Class

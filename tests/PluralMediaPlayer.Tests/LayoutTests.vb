@@ -134,6 +134,9 @@ Public Class LayoutTests
 
     <Test>
     Public Sub UndoOfAWindowCountChangeRestoresTheGrid()
+        ' Only pane 0 is muted: the history keeps each pane's own mute and still settles.
+        AppHarness.Press(MediaWn(0))
+        AppHarness.Raise(F1.CheckBox1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
         Settled()
         AppHarness.SetGrid(2, 2)
         Settled()
@@ -141,6 +144,10 @@ Public Class LayoutTests
         F1.戻すToolStripMenuItem.PerformClick()
         Assert.That({WnCountX, WnCountY, WnCount}, [Is].EqualTo({2, 1, 5}))
         Assert.That(PanelPic(5).Visible)
+        ' The panes outside the restored grid keep their sizes, so a larger grid lays them out.
+        AppHarness.SetGrid(4, 3)
+        Assert.That(WnCount, [Is].EqualTo(11))
+        Assert.That(PanelPic(11).Visible And PanelPic(11).Width > 0)
     End Sub
 
 End Class

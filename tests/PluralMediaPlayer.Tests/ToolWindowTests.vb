@@ -105,6 +105,15 @@ Public Class HelpTests
     End Sub
 
     <Test>
+    Public Sub HelpItemsThatCannotOpenSaySoAndTheProgramGoesOn()
+        For Each Item In {AppHarness.Forms.Form1.ReadMeファイルを開くToolStripMenuItem, AppHarness.Forms.Form1.JaldaToホームページを開くToolStripMenuItem, AppHarness.Forms.Form1.使い方ToolStripMenuItem}
+            AppHarness.AnswerMessage()
+            Item.PerformClick()
+            Assert.That(AppHarness.Shown.Last(), Does.Contain("開く事ができませんでした"))
+        Next
+    End Sub
+
+    <Test>
     Public Sub SoftwareInformationNamesTheProgramEditionAndVersion()
         AppHarness.AnswerMessage()
         AppHarness.Forms.Form1.ソフトウェア情報ToolStripMenuItem.PerformClick()
