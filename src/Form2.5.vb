@@ -18,7 +18,7 @@ Partial Public Class Form2
         FilePath = DropStr(0)
         si = New IO.StreamReader( _
             FilePath, _
-            System.Text.Encoding.Default)
+            System.Text.Encoding.GetEncoding(932))
 
         '1行ずつ読み込む
         j = 0

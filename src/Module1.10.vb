@@ -99,7 +99,7 @@ Partial Module Module1
         FirstStart = 0
         ' Without the file, StateA is not filled here and the lookups below still run.
         If My.Computer.FileSystem.FileExists(AppFolder & "\State.ini") Then
-            Dim sr As New System.IO.StreamReader(AppFolder & "\" & "State.ini", System.Text.Encoding.Default)
+            Dim sr As New System.IO.StreamReader(AppFolder & "\" & "State.ini", System.Text.Encoding.GetEncoding(932))
             Dim ct2 As Integer = 0
             ' StateA must have room for every line in the file. StaCount records how many were
             ' read.

@@ -166,6 +166,7 @@ Partial Module Module1
             ' PictureBoxPic must both have an entry for SelWn.
             With Form1
                 Dim tmppath As String = ""
+                Dim tmpSuffix As String = ""
                 If Not MediaWn(SelWn).URL = "" Then
                     ' Rounded seconds, so 12.6 of 95.4 shows as "13/95秒".
                     .Label5.Text = CStr(Math.Round(MediaWn(SelWn).Ctlcontrols.currentPosition, 0)) & "/" & CStr(Math.Round(MediaWn(SelWn).currentMedia.duration, 0)) & "秒"
@@ -267,8 +268,9 @@ Partial Module Module1
                     .Label5.Text = "-/-秒"
                     If Not ZipPath(SelWn, 0) = "" Then
                         ' + binds tighter than &, so ZipPoint + 1 is added before the text is
-                        ' joined. ZipPoint 2 in a 10-item list shows "[3/10]".
-                        tmppath = ZipPath(SelWn, 0) & " [" & ZipPoint(SelWn) + 1 & "/" & PicList(SelWn).Items.Count & "]"
+                        ' joined. ZipPoint 2 in a 10-item list shows "[3/10]" after the name.
+                        tmppath = ZipPath(SelWn, 0)
+                        tmpSuffix = " [" & ZipPoint(SelWn) + 1 & "/" & PicList(SelWn).Items.Count & "]"
                     Else
                         tmppath = PictureBoxPic(SelWn).ImageLocation
                     End If
@@ -336,8 +338,8 @@ Partial Module Module1
 
                 ' Keeps only the text after the last backslash; with none, the whole string stays.
                 ' Example: "C:\v\a.mp4" has its last backslash at position 5, found when i = 5, so
-                ' Mid(tmppath, 6, 5) gives "a.mp4". A zip suffix such as " [3/10]" has no
-                ' backslash, so it survives.
+                ' Mid(tmppath, 6, 5) gives "a.mp4". A zip suffix such as " [3/10]" is added after
+                ' the scan.
                 For i = 0 To Len(tmppath) - 1
                     If Mid(tmppath, Len(tmppath) - i, 1) Like "[\/]" Then
                         tmppath = Mid(tmppath, Len(tmppath) - i + 1, i)
@@ -345,7 +347,7 @@ Partial Module Module1
                         Exit For
                     End If
                 Next
-                .TextBox1.Text = tmppath
+                .TextBox1.Text = tmppath & tmpSuffix
 
                 ' AllStop sets AllNowPoint to -1. Any other value ties the shift controls to
                 ' whether this pane has a video and turns off ToolStripMenuItem1 and

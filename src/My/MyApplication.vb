@@ -118,6 +118,11 @@ Namespace My
             If LoadPmpFrag = 1 Then LoadPMP(CmdLine)
 
             Form2.Panel21.Visible = False
+            ' Without a project that loads, the panes and the frame hidden under the cover come back.
+            If Not Form1.Timer11.Enabled Then
+                SetSize()
+                WnChange()
+            End If
 
         End Sub
 

@@ -39,6 +39,7 @@ Public Class PictureTests
         AppHarness.Forms.Form2.ToolStripMenuItem7.PerformClick()
         Assert.That({ZipPath(1, 1), CStr(ZipPoint(1))}, [Is].EqualTo({"second.png", "1"}))
         Assert.That({PlayCtl(1, 3), PlayCtl(1, 4)}, [Is].EqualTo({90, 120}))
+        Assert.That(AppHarness.Forms.Form1.TextBox1.Text, [Is].EqualTo("pics.zip [2/2]"))
     End Sub
 
 End Class

@@ -11,7 +11,7 @@ Public Class ProjectFileTests
         AppHarness.SetGrid(2, 1)
         AppHarness.WaitFor(Function() WnCount = 1)
         AppHarness.OpenInto(0, AppHarness.MakeWav("p0.wav", 10))
-        AppHarness.OpenInto(1, AppHarness.MakeWav("p1.wav", 6))
+        AppHarness.OpenInto(1, AppHarness.MakeWav("音声1.wav", 6))
         ShiftPoint(1) = 3
         MediaWn(1).settings.volume = 30
         PlayE(1, 0, 0) = 1
@@ -30,7 +30,7 @@ Public Class ProjectFileTests
         AppHarness.WaitFor(Function() ArrowLoad = 0 And AppHarness.Forms.Form1.Timer11.Enabled = False)
         Assert.That(WnCount, [Is].EqualTo(1))
         Assert.That(Path.GetFileName(MediaWn(0).URL), [Is].EqualTo("p0.wav"))
-        Assert.That(Path.GetFileName(MediaWn(1).URL), [Is].EqualTo("p1.wav"))
+        Assert.That(Path.GetFileName(MediaWn(1).URL), [Is].EqualTo("音声1.wav"))
         Assert.That(ShiftPoint(1), [Is].EqualTo(3))
         Assert.That(MediaWn(1).settings.volume, [Is].EqualTo(30))
         Assert.That({PlayE(1, 0, 0), PlayE(1, 0, 1), PlayCtl(1, 2)}, [Is].EqualTo({1, 4, 3}))
@@ -61,7 +61,7 @@ Public Class ProjectFileTests
         AppHarness.AnswerMessage()
         LoadPMP(Pmp)
         Assert.That(AppHarness.Shown.Last(), Does.Contain("破損"))
-        Assert.That(Path.GetFileName(MediaWn(1).URL), [Is].EqualTo("p1.wav"))
+        Assert.That(Path.GetFileName(MediaWn(1).URL), [Is].EqualTo("音声1.wav"))
         Assert.That(AppHarness.Forms.Form1.Timer11.Enabled, [Is].False)
     End Sub
 
@@ -122,8 +122,17 @@ Public Class ProjectFileTests
                                              f.Button1.PerformClick()
                                          End Sub)
         AppHarness.Forms.Form2.リストアップToolStripMenuItem.PerformClick()
-        Assert.That(Listed, [Is].EqualTo({"p0.wav", "p1.wav", ""}))
+        Assert.That(Listed, [Is].EqualTo({"p0.wav", "音声1.wav", ""}))
         Assert.That(MediaWn(0).URL, [Is].Empty)
+    End Sub
+
+    <Test>
+    Public Sub SecondStartWithoutAProjectLeavesThePanesShown()
+        AppHarness.Reset()
+        AppHarness.Raise(Global.PluralMediaPlayer.My.MyProject.Application, "OnStartupNextInstance",
+            New ApplicationServices.StartupNextInstanceEventArgs(New ObjectModel.ReadOnlyCollection(Of String)({Path.Combine(AppHarness.Folder, "none.pmp")}), False))
+        Assert.That(AppHarness.Forms.Form2.Panel21.Visible, [Is].False)
+        Assert.That(Enumerable.Range(0, WnCount + 1).All(Function(i) PanelPic(i).Visible) And AppHarness.Forms.Form2.PictureBox1.Visible)
     End Sub
 
 End Class

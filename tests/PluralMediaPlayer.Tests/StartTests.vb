@@ -45,12 +45,16 @@ Public Class StateTests
         AppHarness.Reset()
         Dim F2 = AppHarness.Forms.Form2
         F2.Left = 345
+        Dim MediaFolder As String = Path.Combine(AppHarness.Folder, "音声") & Path.DirectorySeparatorChar
+        PathMov = MediaFolder
         AppHarness.Forms.Form1.Close()
         AppHarness.Pump(100)
         Assert.That(File.ReadAllText(Path.Combine(AppFolder, "State.ini")), Does.Contain("LocationX=345"))
         F2.Left = 10
+        PathMov = ""
         AppHarness.Restart()
         Assert.That(F2.Left, [Is].EqualTo(345))
+        Assert.That(PathMov, [Is].EqualTo(MediaFolder))
     End Sub
 
 End Class
