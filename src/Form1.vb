@@ -144,6 +144,8 @@ Partial Public Class Form1
         AllNowPoint = -1
         CamDrSel = -1
         StrechDrMode = -1
+        TrimFormX = 640
+        TrimFormY = 480
 
         ReDim MediaWn(17), PanelPic(17), PictureBoxPic(17), AddCopyPic(17), ProgressBar(17), PicList(17)
         ReDim MoniWin(17), MoniWin2(17), CamPanel(17), CamPic(17), DrPic(7), ListUpText(17), ListUpPmp(17)

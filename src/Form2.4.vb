@@ -306,6 +306,8 @@ Partial Public Class Form2
                     MediaWn(SelWn).Width = Me.ClientSize.Width
                     MediaWn(SelWn).Height = MediaWn(SelWn).Width * KeepMdHeight / KeepMdWidth
                 End If
+                ' A picture covers the player at the player's bounds, so it is enlarged with it.
+                PictureBoxPic(SelWn).Bounds = MediaWn(SelWn).Bounds
                 PanelPic(SelWn).BringToFront()
                 Timer3.Enabled = True
                 Application.DoEvents()
@@ -358,6 +360,7 @@ Partial Public Class Form2
         MediaWn(SelWn).Top = KeepMdTop
         MediaWn(SelWn).Width = KeepMdWidth
         MediaWn(SelWn).Height = KeepMdHeight
+        PictureBoxPic(SelWn).Bounds = MediaWn(SelWn).Bounds
         PanelPic(SelWn).Left = KeepPnaelLeft
         PanelPic(SelWn).Top = KeepPnaelTop
         PanelPic(SelWn).Width = KeepPnaelWidth

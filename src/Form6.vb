@@ -101,12 +101,17 @@ Public Class Form6
         Me.TopMost = True
         Me.TopMost = False
 
-        Form4.Show()
-        Form4.TopMost = True
-        Form4.TopMost = False
+        ' Form4 is shown from the modal loop: Mono disables every form that is up when it starts.
+        BeginInvoke(New MethodInvoker(AddressOf ShowForm4))
 
         Me.Focus()
 
+    End Sub
+
+    Private Sub ShowForm4()
+        Form4.Show()
+        Form4.TopMost = True
+        Form4.TopMost = False
     End Sub
 
     Private Sub Form6_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown

@@ -116,6 +116,24 @@ Public Class AppHarness
         Pump(100)
     End Sub
 
+    ''' <summary>Runs xdotool and returns what it printed.</summary>
+    Public Shared Function XdoTool(ByVal arguments As String) As String
+        Dim Start As New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using Tool As Process = Process.Start(Start)
+            Return Tool.StandardOutput.ReadToEnd().Trim()
+        End Using
+    End Function
+
+    ''' <summary>Clicks into a box with the real mouse and types the text and Enter, as the user does.</summary>
+    Public Shared Sub TypeInto(ByVal box As Control, ByVal text As String)
+        Dim At As Point = box.PointToScreen(New Point(5, box.Height \ 2))
+        XdoTool(String.Format("mousemove {0} {1} click 1", At.X, At.Y))
+        Pump(200)
+        XdoTool("key ctrl+a BackSpace type " & text)
+        XdoTool("key Return")
+        Pump(200)
+    End Sub
+
     ''' <summary>Raises one of a control's events through its protected On... method.</summary>
     Public Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
         target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {args})
@@ -199,7 +217,8 @@ Public Class AppHarness
     ''' </summary>
     Public Shared Function MakePicture(ByVal name As String, ByVal width As Integer, ByVal height As Integer) As String
         Dim p As String = Path.Combine(Directory.CreateDirectory(Path.Combine(Folder, "pictures")).FullName, name)
-        Using b As New Bitmap(width, height)
+        Using b As New Bitmap(width, height), g As Graphics = Graphics.FromImage(b)
+            g.Clear(Color.Red)
             b.Save(p, Imaging.ImageFormat.Png)
         End Using
         Return p

@@ -76,14 +76,6 @@ Public Class ProjectFileTests
         AssertTwoClipProjectIsBack(Pmp)
     End Sub
 
-    ''' <summary>Runs xdotool and returns what it printed.</summary>
-    Private Shared Function XdoTool(ByVal arguments As String) As String
-        Dim Start As New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        Using Tool As Process = Process.Start(Start)
-            Return Tool.StandardOutput.ReadToEnd().Trim()
-        End Using
-    End Function
-
     ''' <summary>Starts the program as a user does, with the given command line.</summary>
     Private Shared Function StartProgram(ByVal pmp As String) As Process
         Dim Start As New ProcessStartInfo("mono", """" & GetType(Form1).Assembly.Location & """ """ & pmp & """") With {.UseShellExecute = False}
@@ -98,12 +90,12 @@ Public Class ProjectFileTests
         Using Program As Process = StartProgram(First)
             Try
                 ' Form2's title names the opened project.
-                AppHarness.WaitFor(Function() XdoTool("search --name ""\[cmdline.pmp\]""") <> "", 30000)
+                AppHarness.WaitFor(Function() AppHarness.XdoTool("search --name ""\[cmdline.pmp\]""") <> "", 30000)
                 ' A second start hands its command line to the running program and ends.
                 Using Second As Process = StartProgram(Path.Combine(AppHarness.Folder, "second.pmp"))
                     Assert.That(Second.WaitForExit(30000))
                 End Using
-                AppHarness.WaitFor(Function() XdoTool("search --name ""\[second.pmp\]""") <> "", 30000)
+                AppHarness.WaitFor(Function() AppHarness.XdoTool("search --name ""\[second.pmp\]""") <> "", 30000)
                 Assert.That(Program.HasExited, [Is].False)
             Finally
                 Program.Kill()

@@ -13,7 +13,8 @@ Public Class TrimmingTests
         Dim FrameWidth As Integer = -1
         Dim PictureWidth As Integer
         AppHarness.AnswerForm(Of Form6)(Sub(f)
-                                            AppHarness.Forms.Form4.NumericUpDown1.Value = width
+                                            AppHarness.WaitFor(Function() AppHarness.Forms.Form4.Visible)
+                                            AppHarness.TypeInto(AppHarness.Forms.Form4.NumericUpDown1, CStr(width))
                                             FrameWidth = f.Panel1.Width
                                             PictureWidth = f.PictureBox1.Width
                                             If ok Then f.Button1.PerformClick() Else f.Button2.PerformClick()
@@ -37,6 +38,41 @@ Public Class TrimmingTests
         Dim Before As Integer = PlayCtl(0, 3)
         Trim(200, False)
         Assert.That(PlayCtl(0, 3), [Is].EqualTo(Before))
+    End Sub
+
+    <Test>
+    Public Sub FirstTrimmingWithoutStateOpensAWindowOfTheDefaultSize()
+        AppHarness.Reset()
+        AppHarness.Forms.Form1.Close()
+        File.Delete(Path.Combine(AppFolder, "State.ini"))
+        ' A first start has no trimming window size yet.
+        TrimFormX = 0
+        TrimFormY = 0
+        AppHarness.Restart()
+        AppHarness.OpenInto(0, AppHarness.MakeWav("first.wav", 5))
+        Dim Opened As Size
+        AppHarness.AnswerForm(Of Form6)(Sub(f)
+                                            Opened = f.Size
+                                            f.Button2.PerformClick()
+                                        End Sub)
+        AppHarness.Forms.Form1.トリミングToolStripMenuItem.PerformClick()
+        AppHarness.WaitFor(Function() AppHarness.Forms.Form1.Enabled And Not Opened.IsEmpty)
+        Assert.That(Opened, [Is].EqualTo(New Size(640, 480)))
+    End Sub
+
+    <Test>
+    Public Sub PicturePaneIsCapturedWhole()
+        AppHarness.OpenInto(1, AppHarness.MakePicture("whole.png", 400, 300))
+        AppHarness.Press(PictureBoxPic(1))
+        Dim Corner As Color
+        AppHarness.AnswerForm(Of Form6)(Sub(f)
+                                            Dim Captured = DirectCast(f.PictureBox1.Image, Bitmap)
+                                            Corner = Captured.GetPixel(Captured.Width - 3, Captured.Height - 3)
+                                            f.Button2.PerformClick()
+                                        End Sub)
+        AppHarness.Forms.Form1.トリミングToolStripMenuItem.PerformClick()
+        AppHarness.WaitFor(Function() AppHarness.Forms.Form1.Enabled And Not Corner.IsEmpty)
+        Assert.That(Corner.ToArgb(), [Is].EqualTo(Color.Red.ToArgb()))
     End Sub
 
     <Test>
