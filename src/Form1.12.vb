@@ -138,8 +138,9 @@ Partial Public Class Form1
     End Sub
     Private Sub PictureBox4_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox4.MouseDown
         ' ConMouseD is the grab offset. e.X is relative to PictureBox4, which stays in place
-        ' (hidden) while dragging. So MovePoint - ConMouseD later equals the original Left plus
-        ' the mouse travel. PictureBox7 is the visible proxy that actually moves.
+        ' while dragging. So MovePoint - ConMouseD later equals the original Left plus the mouse
+        ' travel. PictureBox7 is the visible proxy that actually moves. The pressed marker is not
+        ' hidden: under Mono hiding it would end the pointer grab, and no MouseUp would come.
         ConMouseD = e.X - PictureBox4.Left
         With PictureBox7
             .Left = PictureBox4.Left
@@ -147,7 +148,6 @@ Partial Public Class Form1
             .Visible = True
             .Enabled = True
         End With
-        PictureBox4.Visible = False
         ConMouseMode = 3
         ' A press at the same Left as the previous one counts as a second press (conDCount = 2).
         ' ConD holds that earlier position.
@@ -218,7 +218,6 @@ Partial Public Class Form1
             .Visible = True
             .Enabled = True
         End With
-        PictureBox2.Visible = False
         ConMouseMode = 1
         If PictureBox2.Left = ConD Then
             conDCount = 2
@@ -276,7 +275,6 @@ Partial Public Class Form1
             .Visible = True
             .Enabled = True
         End With
-        PictureBox3.Visible = False
         ConMouseMode = 2
         If PictureBox3.Left = ConD Then
             conDCount = 2

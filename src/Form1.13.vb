@@ -82,10 +82,12 @@ Partial Public Class Form1
         End If
     End Sub
     ''' <summary>
-    ''' Restores the pro layout with fixed pixel sizes. Label3.Top is read from ClientSize, so
-    ''' Me.Height must be set before it.
+    ''' Restores the pro layout with the designer's pixel sizes, scaled as the form was scaled by
+    ''' its font (the designer's AutoScaleDimensions are 6 x 12). Label3.Top is read from
+    ''' ClientSize, so Me.Height must be set before it.
     ''' </summary>
     Public Sub ModePro()
+        Dim Scale As Single = CurrentAutoScaleDimensions.Height / 12
 #Region "プロモードの設定"
         'プロモードの設定
         HScrollBar3.Visible = True
@@ -104,15 +106,15 @@ Partial Public Class Form1
         CheckBox5.Visible = True
 
 
-        PictureBox1.Height = 100
-        PictureBox2.Height = 94
-        PictureBox3.Height = 170
-        PictureBox4.Height = 94
-        PictureBox5.Height = 161
-        PictureBox7.Height = 94
+        PictureBox1.Height = 100 * Scale
+        PictureBox2.Height = 94 * Scale
+        PictureBox3.Height = 170 * Scale
+        PictureBox4.Height = 94 * Scale
+        PictureBox5.Height = 161 * Scale
+        PictureBox7.Height = 94 * Scale
 
-        Button11.Top = 201
-        Button11.Left = 13
+        Button11.Top = 201 * Scale
+        Button11.Left = 13 * Scale
         Button1.Top = Button11.Top
         Button1.Left = Button11.Left + Button11.Width + 3
         Button4.Top = Button11.Top
@@ -121,13 +123,14 @@ Partial Public Class Form1
         Button10.Left = Button4.Left + Button4.Width + 3
         CheckBox3.Left = GroupBox4.Left + GroupBox4.Width + 10
         CheckBox3.Top = GroupBox4.Top + 8
-        Label6.Top = 204
+        Label6.Top = 204 * Scale
 
         CheckBox5.Left = CheckBox3.Left
         CheckBox5.Top = CheckBox3.Top + CheckBox3.Height + 2
 
-        GroupBox2.Height = 311
-        Me.Height = 556
+        GroupBox2.Height = 311 * Scale
+        ' The designer's client height is 518.
+        Me.Height = Me.Height - Me.ClientSize.Height + 518 * Scale
         Label3.Top = Me.ClientSize.Height - Label3.Height - 2
 
         プロフェッショナルToolStripMenuItem.Checked = True

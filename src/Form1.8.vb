@@ -606,6 +606,8 @@ Partial Public Class Form1
         If NewMoving < AllEn Then
             AllNowPoint = NewMoving
         End If
+        ' Every pane seeks to the chapter, also one within the sync tolerance of it.
+        GotSlide = 1
     End Sub
 
 
@@ -638,6 +640,7 @@ Partial Public Class Form1
         Next
         ' With no earlier point, the position goes to AllSt.
         AllNowPoint = NewMoving
+        GotSlide = 1
 
 
     End Sub

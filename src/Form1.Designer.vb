@@ -315,7 +315,7 @@ Partial Public Class Form1
         Me.NumericUpDown5.Name = "NumericUpDown5"
         Me.NumericUpDown5.Size = New System.Drawing.Size(43, 19)
         Me.NumericUpDown5.TabIndex = 53
-        Me.NumericUpDown5.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.NumericUpDown5.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         Me.NumericUpDown5.Value = New Decimal(New Integer() {999, 0, 0, 0})
         '
         'Label8
@@ -434,7 +434,7 @@ Partial Public Class Form1
         Me.NumericUpDown1.Size = New System.Drawing.Size(60, 19)
         Me.NumericUpDown1.TabIndex = 48
         Me.NumericUpDown1.TabStop = False
-        Me.NumericUpDown1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.NumericUpDown1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'HScrollBar4
         '
@@ -1032,7 +1032,7 @@ Partial Public Class Form1
         Me.NumericUpDown4.ReadOnly = True
         Me.NumericUpDown4.Size = New System.Drawing.Size(60, 19)
         Me.NumericUpDown4.TabIndex = 56
-        Me.NumericUpDown4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.NumericUpDown4.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'NumericUpDown3
         '
@@ -1043,7 +1043,7 @@ Partial Public Class Form1
         Me.NumericUpDown3.Size = New System.Drawing.Size(60, 19)
         Me.NumericUpDown3.TabIndex = 53
         Me.NumericUpDown3.TabStop = False
-        Me.NumericUpDown3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.NumericUpDown3.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'Label1
         '
@@ -1064,7 +1064,7 @@ Partial Public Class Form1
         Me.NumericUpDown2.Size = New System.Drawing.Size(60, 19)
         Me.NumericUpDown2.TabIndex = 49
         Me.NumericUpDown2.TabStop = False
-        Me.NumericUpDown2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.NumericUpDown2.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'ListBox1
         '

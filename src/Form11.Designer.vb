@@ -346,7 +346,7 @@ Partial Class Form11
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "リストアップ"
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.Label19)

@@ -373,7 +373,7 @@ Partial Class Form12
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "動画のスタート位置を数値で指定"
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.NumericUpDown1)

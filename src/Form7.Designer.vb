@@ -652,7 +652,7 @@ Partial Class Form7
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "プログラミング再生の設定"
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.Label2)

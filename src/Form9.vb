@@ -466,6 +466,8 @@ Public Class Form9
                         CamHide(i) = CInt(CamPanel(i).Enabled)
                         CamPanel(i).Enabled = False
                     Next
+                    ' Under Mono the disabled box would keep the capture and the release.
+                    Panel19.Capture = True
                 ' Right only records the window for the context menu and the edge moves.
                 Case System.Windows.Forms.MouseButtons.Right
                     ' 右マウスボタンのクリック時の処理
@@ -621,6 +623,7 @@ Public Class Form9
             DrPic(i).Visible = False
             DrPic(i).Enabled = False
         Next
+        Panel19.Capture = True
         ' During the stretch only Panel20 is shown, and the real panel is hidden.
         Panel20.Visible = True
         'ストレッチ中はカメラを非表示に

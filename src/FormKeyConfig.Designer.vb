@@ -391,7 +391,7 @@ Partial Class FormKeyConfig
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.KeyPreview = True
         Me.Text = "キーコンフィグ"
         Me.Controls.Add(Me.Label1)

@@ -188,9 +188,9 @@ Partial Module Module1
 
     End Sub
     Sub SwitchWindow()
-        ' Full screen is recognised only when borderless and maximized; a normally maximized
-        ' window goes to full screen.
-        If Form2.FormBorderStyle = Windows.Forms.FormBorderStyle.None And Form2.WindowState = FormWindowState.Maximized Then
+        ' Full screen is recognised by the borderless window, which only full screen makes (Mono
+        ' reads no maximized state back); a normally maximized window goes to full screen.
+        If Form2.FormBorderStyle = Windows.Forms.FormBorderStyle.None Then
             Form2.FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
             Form2.WindowState = KeepWindowState
             Form2.Label1.Visible = False

@@ -268,9 +268,9 @@ Partial Module Module1
     ''' </summary>
     Public Sub KeyCtl(ByVal KeyCode As Integer, ByVal sender As System.Object, ByVal e As System.EventArgs)
         If KeyCode = 27 Then
-            ' Esc only leaves full screen. It acts when Form2 is borderless and maximized, and it
-            ' restores the state saved by F8.
-            If Form2.FormBorderStyle = FormBorderStyle.None And Form2.WindowState = FormWindowState.Maximized Then
+            ' Esc only leaves full screen. It acts when Form2 is borderless, and it restores the
+            ' state saved by F8.
+            If Form2.FormBorderStyle = FormBorderStyle.None Then
                 Form2.FormBorderStyle = FormBorderStyle.Sizable
                 Form2.WindowState = KeepWindowState
                 Form2.Label1.Visible = False
@@ -286,9 +286,8 @@ Partial Module Module1
             End If
         End If
         If KeyCode = 119 Then '押されたキーがF8キーのとき
-            ' F8 works only from the Normal state, so KeepWindowState always records Normal before
-            ' maximizing.
-            If Form2.WindowState = FormWindowState.Normal Then
+            ' F8 works only from a bordered window, so full screen is not entered twice.
+            If Form2.FormBorderStyle <> FormBorderStyle.None Then
                 Form2.FormBorderStyle = FormBorderStyle.None
                 KeepWindowState = Form2.WindowState
                 Form2.WindowState = FormWindowState.Maximized

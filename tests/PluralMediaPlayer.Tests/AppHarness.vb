@@ -134,23 +134,26 @@ Public Class AppHarness
         Pump(200)
     End Sub
 
+    ''' <summary>Drags with the real left mouse button between two screen points, as the user does.</summary>
+    Public Shared Sub MouseDrag(ByVal from As Point, ByVal [to] As Point)
+        XdoTool(String.Format("mousemove {0} {1} mousedown 1", from.X, from.Y))
+        Pump(100)
+        For i = 1 To 5
+            XdoTool(String.Format("mousemove {0} {1}", from.X + ([to].X - from.X) * i \ 5, from.Y + ([to].Y - from.Y) * i \ 5))
+            Pump(50)
+        Next
+        XdoTool("mouseup 1")
+        Pump(200)
+    End Sub
+
     ''' <summary>Raises one of a control's events through its protected On... method.</summary>
     Public Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
         target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {args})
     End Sub
 
-    ''' <summary>
-    ''' Puts Form2 back from full screen for the other tests. Mono reads no maximized state back,
-    ''' so the program's way back (Esc, the menu) cannot be taken.
-    ''' </summary>
+    ''' <summary>Leaves full screen with Esc, as the user does, so that the next test finds Form2 with its border.</summary>
     Public Shared Sub LeaveFullScreen()
-        With Forms.Form2
-            .FormBorderStyle = FormBorderStyle.Sizable
-            .WindowState = FormWindowState.Normal
-            .Timer2.Enabled = False
-            .Label1.Visible = False
-            .Button3.Text = "□"
-        End With
+        If Forms.Form2.FormBorderStyle = FormBorderStyle.None Then Raise(Forms.Form1, "OnKeyDown", New KeyEventArgs(Keys.Escape))
     End Sub
 
     ''' <summary>Moves a scroll bar as the user drags its thumb.</summary>

@@ -103,9 +103,14 @@ Public Class ControlPanelTests
         AppHarness.Pump(200)
         F1.Button11_Click(Nothing, EventArgs.Empty)
         Assert.That(AllNowPoint, [Is].EqualTo(0))
+        ' From 3.5 s, within the sync tolerance of the Set marker, the panes go there too.
+        ZR = 3
+        AppHarness.Scroll(F1.HScrollBar2, (F1.HScrollBar2.Maximum - F1.HScrollBar2.LargeChange + 1) * 35 \ 100)
         AppHarness.Pump(300)
-        F1.Button10_Click_1(Nothing, EventArgs.Empty)
+        F1.Button10.PerformClick()
         Assert.That(AllNowPoint, [Is].EqualTo(SetPoint).And.EqualTo(5))
+        AppHarness.Pump(300)
+        Assert.That(MediaWn(0).Ctlcontrols.currentPosition, [Is].GreaterThanOrEqualTo(5))
     End Sub
 
 End Class

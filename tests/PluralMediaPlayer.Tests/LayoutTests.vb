@@ -43,31 +43,33 @@ Public Class LayoutTests
         Assert.That(AppHarness.Forms.Form2.ToolStripMenuItem8.Enabled, [Is].False)
     End Sub
 
-    ''' <summary>Drags pane 0 on the editor's canvas by (dx, dy) pixels.</summary>
-    Private Shared Sub Drag(ByVal f As Form9, ByVal dx As Integer, ByVal dy As Integer)
-        Dim Start As Point = CamPanel(0).Location
-        AppHarness.Raise(CamPanel(0), "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
-        For i = 1 To 5
-            AppHarness.Raise(f.Panel19, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, Start.X + 5 + dx * i \ 5, Start.Y + 5 + dy * i \ 5, 0))
-        Next
-        AppHarness.Raise(f.Panel19, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, Start.X + 5 + dx, Start.Y + 5 + dy, 0))
+    ''' <summary>Drags a box of the editor's canvas by (dx, dy) pixels with the real mouse.</summary>
+    Private Shared Sub Drag(ByVal box As Control, ByVal dx As Integer, ByVal dy As Integer)
+        Dim Start As Point = box.PointToScreen(New Point(box.Width \ 2, box.Height \ 2))
+        AppHarness.MouseDrag(Start, Start + New Size(dx, dy))
     End Sub
 
     <Test>
     Public Sub PositionEditorMovesAPaneOnOkAndPutsItBackOnCancel()
         Dim Before As Single = Nothing
+        Dim WidthBefore As Single = Nothing
         AppHarness.AnswerForm(Of Form9)(Sub(f)
                                             Before = CstWnLoc(0, 0)
-                                            Drag(f, 40, 20)
+                                            WidthBefore = CstWnLoc(0, 2)
+                                            Drag(CamPanel(0), 40, 20)
+                                            ' A click shows the box's handles; the right edge's handle widens it.
+                                            Drag(CamPanel(0), 0, 0)
+                                            Drag(DrPic(1), 30, 0)
                                             f.Button1.PerformClick()
                                         End Sub)
         AppHarness.Forms.Form2.ToolStripMenuItem8.PerformClick()
         Assert.That(SetSizeMode, [Is].EqualTo(2))
         Assert.That(CstWnLoc(0, 0), [Is].GreaterThan(Before))
+        Assert.That(CstWnLoc(0, 2), [Is].GreaterThan(WidthBefore))
         Dim Moved As Single = CstWnLoc(0, 0)
         Dim MovedLeft As Integer = PanelPic(0).Left
         AppHarness.AnswerForm(Of Form9)(Sub(f)
-                                            Drag(f, 30, 0)
+                                            Drag(CamPanel(0), 30, 0)
                                             f.Button2.PerformClick()
                                         End Sub)
         AppHarness.Forms.Form2.ToolStripMenuItem8.PerformClick()
@@ -86,12 +88,18 @@ Public Class LayoutTests
     End Sub
 
     <Test>
-    Public Sub F8AndTheMenuSwitchToFullScreen()
+    Public Sub F8AndTheMenuSwitchToFullScreenAndEscAndTheMenuBack()
         Dim F2 = AppHarness.Forms.Form2
         Try
             AppHarness.Raise(F1, "OnKeyDown", New KeyEventArgs(Keys.F8))
             Assert.That(F2.FormBorderStyle, [Is].EqualTo(FormBorderStyle.None))
             Assert.That(F2.Button3.Text, [Is].EqualTo("◇"))
+            AppHarness.Raise(F1, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+            Assert.That({F2.FormBorderStyle, F2.Button3.Text}, [Is].EqualTo({FormBorderStyle.Sizable, "□"}))
+            F1.全画面モード切替えToolStripMenuItem.PerformClick()
+            Assert.That(F2.FormBorderStyle, [Is].EqualTo(FormBorderStyle.None))
+            F1.全画面モード切替えToolStripMenuItem.PerformClick()
+            Assert.That({F2.FormBorderStyle, F2.Button3.Text}, [Is].EqualTo({FormBorderStyle.Sizable, "□"}))
         Finally
             AppHarness.LeaveFullScreen()
         End Try

@@ -24,13 +24,16 @@ Public Class TimelineDialogTests
 
     <Test>
     Public Sub StartPositionsTypedInMoveTheClips()
+        Dim Opened As Rectangle
         AppHarness.AnswerForm(Of Form12)(Sub(f)
+                                             Opened = f.Bounds
                                              f.NumericUpDown1.Value = 0
                                              f.NumericUpDown2.Value = 5
                                              f.NumericUpDown3.Value = 12
                                              f.Button1.PerformClick()
                                          End Sub)
         AppHarness.Forms.Form1.シフト位置を数値で指定ToolStripMenuItem.PerformClick()
+        Assert.That(Screen.PrimaryScreen.Bounds.Contains(Opened))
         Assert.That({ShiftPoint(0), ShiftPoint(1), ShiftPoint(2)}, [Is].EqualTo({0, 5, 12}))
         Assert.That(AllEn, [Is].EqualTo(15))
         Assert.That(ProgressBar(2).Left, [Is].GreaterThan(ProgressBar(1).Left))

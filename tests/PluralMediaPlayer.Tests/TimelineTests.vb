@@ -46,6 +46,40 @@ Public Class TimelineTests
     End Sub
 
     <Test>
+    Public Sub SetMarkerDraggedWithTheMouseStaysWhereItIsDropped()
+        ' The markers are shown again once the timeline has played; a pause keeps them.
+        F1.Button1_Click(Nothing, EventArgs.Empty)
+        AppHarness.WaitFor(Function() ModePlay = 1)
+        F1.Button1_Click(Nothing, EventArgs.Empty)
+        AppHarness.Pump(200)
+        Dim Marker As PictureBox = F1.PictureBox3
+        Dim Before As Single = SetPoint
+        Dim Start As Point = Marker.PointToScreen(New Point(Marker.Width \ 2, Marker.Height \ 4))
+        AppHarness.MouseDrag(Start, Start + New Size(60, 0))
+        Assert.That(Marker.Visible)
+        Assert.That(SetPoint, [Is].EqualTo(Before + 60 * (AllEn - AllSt) / (F1.ClientSize.Width - 69)).Within(0.3))
+        Assert.That(F1.NumericUpDown3.Value, [Is].EqualTo(Math.Round(CDec(SetPoint), 1)))
+    End Sub
+
+    <Test>
+    Public Sub MarkerBoxesShowTheirValues()
+        F1.プロフェッショナルToolStripMenuItem.PerformClick()
+        Try
+            F1.NumericUpDown3.Value = 8
+            AppHarness.Pump(300)
+            Dim Box As NumericUpDown = F1.NumericUpDown3
+            Dim Area As Rectangle = Box.RectangleToScreen(New Rectangle(2, 2, Box.Width - 22, Box.Height - 4))
+            Using Shot As New Bitmap(Area.Width, Area.Height), g As Graphics = Graphics.FromImage(Shot)
+                g.CopyFromScreen(Area.Location, Point.Empty, Area.Size)
+                Dim Darkest As Single = Enumerable.Range(0, Area.Width * Area.Height).Min(Function(i) Shot.GetPixel(i Mod Area.Width, i \ Area.Width).GetBrightness())
+                Assert.That(Darkest, [Is].LessThan(0.5F))
+            End Using
+        Finally
+            F1.シンプルToolStripMenuItem.PerformClick()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub RepeatKeepsThePlayheadBetweenStartAndRepeat()
         F1.NumericUpDown2.Value = 1
         F1.NumericUpDown4.Value = 2.5D

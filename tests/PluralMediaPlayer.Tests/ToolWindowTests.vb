@@ -17,12 +17,15 @@ Public Class ToolWindowTests
 
     <Test>
     Public Sub ConfiguredKeyPlaysAndPausesFromBothWindowsAndSurvivesARestart()
+        Dim Opened As Rectangle
         AppHarness.AnswerForm(Of FormKeyConfig)(Sub(f)
+                                                    Opened = f.Bounds
                                                     AppHarness.Raise(f.Label4, "OnClick", EventArgs.Empty)
                                                     f.GetType().GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New Message, Keys.P})
                                                     f.Button1.PerformClick()
                                                 End Sub)
         AppHarness.Forms.Form1.キーコンフィグToolStripMenuItem.PerformClick()
+        Assert.That(Screen.PrimaryScreen.Bounds.Contains(Opened))
         Assert.That(KeyStart, [Is].EqualTo(CInt(Keys.P)))
         AppHarness.Raise(AppHarness.Forms.Form1, "OnKeyDown", New KeyEventArgs(Keys.P))
         AppHarness.WaitFor(Function() MediaWn(0).playState = WMPLib.WMPPlayState.wmppsPlaying And AppHarness.Forms.Form1.Button1.Enabled)
