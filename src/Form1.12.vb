@@ -183,7 +183,7 @@ Partial Public Class Form1
     End Sub
     Private Sub PictureBox4_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox4.MouseUp
         If ConMouseMode = 3 Then
-            If conDCount = 2 And PictureBox7.Top = ConD Then
+            If conDCount = 2 And PictureBox7.Left = ConD Then
                 ' Setting CntxLocX to the band width places the reported click at the band's right
                 ' end, so PictureBox5_DoubleClick acts on the end side. The start marker passes 0
                 ' for the left end.
@@ -250,7 +250,7 @@ Partial Public Class Form1
     End Sub
     Private Sub PictureBox2_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseUp
         If ConMouseMode = 1 Then
-            If conDCount = 2 And e.Y = ConD Then
+            If conDCount = 2 And PictureBox7.Left = ConD Then
                 CntxLocX = 0
                 PictureBox5_DoubleClick(sender, e)
                 conDCount = 0
@@ -265,7 +265,7 @@ Partial Public Class Form1
         PictureBox7.Visible = False
         ConMouseMode = 0
         ChangeFR(1)
-        ConD = e.Y
+        ConD = PictureBox2.Left
     End Sub
     Private Sub PictureBox3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox3.MouseDown
         ConMouseD = e.X - PictureBox3.Left
@@ -432,6 +432,9 @@ Partial Public Class Form1
                 ' extension, not the old one.
                 chkPic(SelDir)
                 chkZip(SelDir)
+                ' The dialog asks before a name that is taken is used. File.Move does not
+                ' overwrite, so the file that has the name goes first, unless it is this one.
+                If String.Compare(SelDir, getURL, True) <> 0 And IO.File.Exists(SelDir) Then IO.File.Delete(SelDir)
                 If ChkPicFlag = 1 Then
                     ' Indexes run from 0 to 17, so WnCount must not exceed 17.
                     Dim PicFind(17) As Integer
@@ -443,7 +446,6 @@ Partial Public Class Form1
                             PictureBoxPic(i).ImageLocation = ""
                         End If
                     Next
-                    ' File.Move does not overwrite, so the chosen name must not already exist.
                     IO.File.Move(getURL, SelDir)
                     For i = 0 To WnCount
                         If PicFind(i) = 1 Then

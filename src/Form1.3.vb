@@ -24,9 +24,10 @@ Partial Public Class Form1
         ' The cap counts nominal time scaled by PlayRate, before the measured correction. Example:
         ' Interval 100 at PlayRate 1.5 adds 150 ms.
         TotalPlayTime += TickTime
-        ' TimeSpan.Milliseconds is only the 0–999 millisecond part of the gap. The measured gap
-        ' replaces the nominal tick only when the two are within a second of each other.
-        If Math.Abs(SpanDate - TickTime) < 1000 Then TickTime = SpanDate
+        ' SpanDate, which sets the interval below, is only the 0–999 millisecond part of the gap.
+        ' The whole measured gap replaces the nominal tick only when the two are within a second of
+        ' each other, so the first tick after the timer rested adds one nominal tick.
+        If Math.Abs(timeSpanValue.TotalMilliseconds - TickTime) < 1000 Then TickTime = timeSpanValue.TotalMilliseconds
         If AllNowPoint > -1 And AllPauseFrag = 0 Then
             AllNowPoint += TickTime / 1000
             Dim SetTextStr As String = ""
@@ -157,7 +158,7 @@ Partial Public Class Form1
                         End If
                         ' Keeps the shortest time left to a section end among playing windows, so
                         ' the tick can be shortened to land near that boundary.
-                        If selTargetTime > 0 And Lonetime > selTargetTime - selchange And MediaWn(si).playState = 3 Then Lonetime = PlayE(si, SelNum, 1) - PlayETime(si)
+                        If selTargetTime > 0 And Lonetime > PlayE(si, SelNum, 1) - PlayETime(si) And MediaWn(si).playState = 3 Then Lonetime = PlayE(si, SelNum, 1) - PlayETime(si)
                         Exit For
                     End If
                 Next
@@ -236,7 +237,7 @@ Partial Public Class Form1
                                 MediaWn(j).Ctlcontrols.currentPosition = PlayCtl(j, 11)
                             End If
                             If MediaWn(j).playState = 2 And AllNowPoint > ShiftPoint(j) + PlayCtl(j, 2) - ZR And AllNowPoint < ShiftPoint(j) + PlayCtl(j, 2) + ZR Then
-                                If Math.Abs(MediaWn(j).Ctlcontrols.currentPosition - PlayCtl(j, 2)) > 1 Then MediaWn(j).Ctlcontrols.currentPosition = PlayCtl(j, 12) - 0.5
+                                If Math.Abs(MediaWn(j).Ctlcontrols.currentPosition - PlayCtl(j, 12)) > 1 Then MediaWn(j).Ctlcontrols.currentPosition = PlayCtl(j, 12) - 0.5
                             End If
                         End If
                     End If
@@ -439,9 +440,9 @@ Partial Public Class Form1
     Private Sub HScrollBar2_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles HScrollBar2.Scroll
         Timer3.Enabled = False
         ' Inverse of the timeline scrollbar mapping in Timer3_Tick. GotSlide makes the next tick
-        ' reseek every active window.
+        ' reseek every active window. A zero-length timeline leaves the marker where it is.
         AllNowPoint = (AllEn - AllSt) * HScrollBar2.Value / (HScrollBar2.Maximum - HScrollBar2.LargeChange + 1)
-        PictureBox1.Left = 31 + (ClientSize.Width - 69) * AllNowPoint / (AllEn - AllSt)
+        If AllEn - AllSt > 0 Then PictureBox1.Left = 31 + (ClientSize.Width - 69) * AllNowPoint / (AllEn - AllSt)
         GotSlide = 1
         Timer3.Enabled = True
         SlideAllowOn()

@@ -78,6 +78,8 @@ Partial Public Class Form1
                             Next
                         End If
                     End If
+                    WaPen.Dispose()
+                    WaGraphics.Dispose()
                 End With
             End If
         End If
@@ -195,10 +197,10 @@ Partial Public Class Form1
         If StPoint < 0 Then StPoint = 0
         NumericUpDown2.Value = Math.Round(StPoint, 1)
         LinePaint()
-        ' AllNowPoint -1 is the idle state set in Timer2_Tick, so the playhead moves directly.
-        ' Otherwise Timer3 is restarted to resync it.
+        ' AllNowPoint -1 is the idle state set in Timer2_Tick, so the playhead moves directly,
+        ' except on a zero span. Otherwise Timer3 is restarted to resync it.
         If AllNowPoint = -1 Then
-            PictureBox1.Left = 31 + (Me.ClientSize.Width - 69) * StPoint / (AllEn - AllSt)
+            If AllEn - AllSt > 0 Then PictureBox1.Left = 31 + (Me.ClientSize.Width - 69) * StPoint / (AllEn - AllSt)
         Else
             Timer3.Interval = 50
             Timer3.Enabled = True
@@ -339,7 +341,7 @@ Partial Public Class Form1
                     EnPoint = EnPoint - BasePointRefer
 
                     'スレイブ共通のEndPoint調整------------------------------------------------
-                    If EnPoint > BasePoint Then EnPoint = BasePoint - BasePointRefer
+                    If EnPoint > BasePoint - BasePointRefer Then EnPoint = BasePoint - BasePointRefer
                     ' SetPoint is rebased the same way, then kept within 0 to EnPoint.
                     SetPoint = SetPoint - BasePointRefer
                     If SetPoint > EnPoint Then SetPoint = EnPoint
@@ -578,7 +580,9 @@ Partial Public Class Form1
                                 End If
                             Next
                         Else
-                            ' Cancelling the save dialog aborts the whole open.
+                            ' Cancelling the save dialog aborts the whole open and puts the name
+                            ' back.
+                            NowFileName = NowFileName2
                             Exit Sub
                         End If
                     End If

@@ -216,7 +216,7 @@ Partial Public Class Form1
                 上書き保存ToolStripMenuItem.Enabled = True
                 Form2.プロジェクトを上書き保存ToolStripMenuItem.Enabled = True
             End If
-            Form2.プロジェクトを上書き保存ToolStripMenuItem.Enabled = True
+            Form2.プロジェクトを上書き保存ToolStripMenuItem.Enabled = 上書き保存ToolStripMenuItem.Enabled
 
             ' Grid slots are indexed row * (WnCountX + 1) + column. In two columns, row 1 column 0
             ' is index 2. Only video URLs are counted.
@@ -276,7 +276,7 @@ Partial Public Class Form1
                     上書き保存ToolStripMenuItem.Enabled = True
                     Form2.プロジェクトを上書き保存ToolStripMenuItem.Enabled = True
                 End If
-                Form2.プロジェクトを上書き保存ToolStripMenuItem.Enabled = True
+                Form2.プロジェクトを上書き保存ToolStripMenuItem.Enabled = 上書き保存ToolStripMenuItem.Enabled
 
                 Dim bc As Integer = 0
                 For cc As Integer = 0 To WnCountY

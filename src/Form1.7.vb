@@ -103,9 +103,10 @@ Partial Public Class Form1
         LinePaint()
 
         ' An AllNowPoint of -1 is the state in which Button3 uses StPoint instead of a play
-        ' position. Timer3 is restarted only in the other case.
+        ' position. Timer3 is restarted only in the other case. A zero range keeps the marker at
+        ' the track start set above.
         If AllNowPoint = -1 Then
-            PictureBox3.Left = CType(31 + (ClientSize.Width - 69) * SetPoint / (AllEn - AllSt), Integer)
+            If AllEn - AllSt > 0 Then PictureBox3.Left = CType(31 + (ClientSize.Width - 69) * SetPoint / (AllEn - AllSt), Integer)
         Else
             Timer3.Interval = 50
             Timer3.Enabled = True
@@ -453,7 +454,7 @@ Partial Public Class Form1
                 Dim AllAllEn As Single
                 Dim AllAllExt As Single
                 ' AllAllSt begins at AllEn and drops to the smallest shift among the other windows
-                ' with media. With no other media it stays at AllEn.
+                ' with media. With no other media it stays at AllEn, and nothing is moved.
                 AllAllSt = AllEn
 
                 For I = 0 To WnCount
@@ -469,7 +470,7 @@ Partial Public Class Form1
                 ' When the earliest other video starts after 0, the whole timeline moves left by
                 ' that amount. Example: shifts 5 and 12 become 0 and 7, and StPoint, EnPoint and
                 ' SetPoint each lose 5 as well.
-                If AllAllSt > 0 Then
+                If AllAllSt > 0 And AllAllSt < AllEn Then
                     For I = 0 To WnCount
                         If MediaWn(I).URL <> "" Then
                             If I <> SelWn Then

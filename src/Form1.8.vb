@@ -424,8 +424,8 @@ Partial Public Class Form1
             End If
             MsgFrag = 0
             If SetPointCenter = 1 Then
-                ' Example: StPoint 0 and EnPoint 120 give a set point of 60.
-                SetPoint = (EnPoint - StPoint) / 2
+                ' Example: StPoint 20 and EnPoint 120 give a set point of 70.
+                SetPoint = StPoint + (EnPoint - StPoint) / 2
                 SetPointCenter = 0
             End If
             Call ScrollbarView()

@@ -154,6 +154,7 @@ Partial Public Class Form1
                         PlayCtl(MoviLoadTxt, 2) = 0
                         PlayCtl(MoviLoadTxt, 3) = SetImg.Width
                         PlayCtl(MoviLoadTxt, 4) = SetImg.Height
+                        SetImg.Dispose()
                         PlayCtl(MoviLoadTxt, 5) = 0
                         PlayCtl(MoviLoadTxt, 6) = 0
                         PlayCtl(MoviLoadTxt, 7) = PlayCtl(MoviLoadTxt, 3)
@@ -301,6 +302,7 @@ Partial Public Class Form1
                 PanelPic(MoviLoadTxt).Top = MediaWn(MoviLoadTxt).Top
                 PanelPic(MoviLoadTxt).Left = MediaWn(MoviLoadTxt).Left
                 Dim SetImg = Image.FromFile(PictureBoxPic(MoviLoadTxt).ImageLocation)
+                SetImg.Dispose()
                 PlayCtl(MoviLoadTxt, 2) = 0
                 MediaWn(MoviLoadTxt).Width = PlayCtl(MoviLoadTxt, 3)
                 MediaWn(MoviLoadTxt).Height = PlayCtl(MoviLoadTxt, 4)
@@ -322,13 +324,13 @@ Partial Public Class Form1
 
                     Catch ex As Exception
                         ' Toggling TopMost brings the form to the front before the message box.
-                        ' Exit Sub leaves RoteMov and LoadPmpStFrag unchanged, so the next tick
-                        ' retries the same window.
+                        ' The window is left empty and the next tick goes on with the next one.
                         TopMost = True
                         TopMost = False
                         TopForm = 1
                         MsgBox("ファイルを開くことができませんでした")
                         MediaWn(MoviLoadTxt).URL = ""
+                        RoteMov += 1
                         Me.Cursor = Cursors.Default
                         Form2.Cursor = Cursors.Default
                         Exit Sub

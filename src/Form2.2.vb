@@ -224,7 +224,7 @@ Partial Public Class Form2
 
                         StPoint = StPoint - TagStart
                         EnPoint = EnPoint - TagStart
-                        If EnPoint > DragMoveEnd Then
+                        If EnPoint > DragMoveEnd - DragMoveStart Then
                             EnPoint = DragMoveEnd - DragMoveStart
                         End If
 

@@ -69,7 +69,7 @@ Partial Public Class Form2
                 Dim Space(100), SpaceCt As Integer
                 SpaceCt = Len(CopySpace)
                 Dim n As Integer = 0
-                For k As Integer = 0 To Len(WnLoadText) - Len(CopySpace) - 1
+                For k As Integer = 0 To Len(WnLoadText) - Len(CopySpace)
                     If Mid(WnLoadText, k + 1, Len(CopySpace)) = CopySpace Then
                         Space(n) = k
                         n = n + 1

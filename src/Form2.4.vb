@@ -103,6 +103,8 @@ Partial Public Class Form2
                         End If
                     End Try
                     CamPic(i).SizeMode = PictureBoxSizeMode.StretchImage
+                    ' The snapshot of the previous opening is released.
+                    If CamPic(i).Image IsNot Nothing Then CamPic(i).Image.Dispose()
                     CamPic(i).Image = abitmap
                 Else
                     bw = PictureBoxPic(i).Left
@@ -352,6 +354,8 @@ Partial Public Class Form2
             End If
         End Try
         Form6.PictureBox1.SizeMode = PictureBoxSizeMode.StretchImage
+        ' The capture of the previous trimming, if this window still holds it, is released.
+        If Form6.PictureBox1.Image IsNot Nothing Then Form6.PictureBox1.Image.Dispose()
         Form6.PictureBox1.Image = abitmap
         ' Both boxes reference the same Bitmap object, so disposing of it or drawing on it through
         ' one box shows in the other.
@@ -459,6 +463,9 @@ Partial Public Class Form2
                         If PlayCtl(PWn, 3) + PlayCtl(PWn, 5) >= PlayCtl(PWn, 8) Then PlayCtl(PWn, 5) = PlayCtl(PWn, 8) - PlayCtl(PWn, 3)
                         If PlayCtl(PWn, 4) + PlayCtl(PWn, 6) >= PlayCtl(PWn, 9) Then PlayCtl(PWn, 6) = PlayCtl(PWn, 9) - PlayCtl(PWn, 4)
                         PlayCtl(PWn, 7) = PlayCtl(PWn, 3)
+                        ' The height column of CstWnLoc follows the new ratio, unless column 2
+                        ' holds -1.
+                        If CstWnLoc(PWn, 2) <> -1 Then CstWnLoc(PWn, 3) = CstWnLoc(PWn, 2) / KeepKeepR
                     End With
                 End If
             End If

@@ -26,6 +26,7 @@ Partial Public Class Form2
             strReg(j) = si.ReadLine
             j += 1
         End While
+        si.Close()
 
         ' Counts only "!" entries, so the slots fill from 0 with no gaps.
         ListUpWin = 0   'リストアップの数合わせ
@@ -75,7 +76,8 @@ Partial Public Class Form2
     End Sub
 
     Private Sub 全て選択ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 全て選択ToolStripMenuItem.Click
-        ' WindowCount is included. Windows not hidden keep their selection as it was.
+        ' WindowCount is included. Shown windows (HideWin 1) are marked; hidden ones keep their
+        ' selection as it was.
         For j = 0 To WindowCount
             If HideWin(j) = 1 Then
                 AddCopyPic(j).Visible = True

@@ -105,8 +105,7 @@ Partial Public Class Form2
                 Fields.Add(CStr(ZipPoint(w)))
                 Fields.Add(CStr(CstWnLoc(w, 2)))
                 Fields.Add(CStr(CstWnLoc(w, 3)))
-                ' The paste finds no mark at the very end of an item, so a line break follows it.
-                CopyText.Append(CopySpace & String.Join(CopySpace, Fields) & CopySpace & vbCrLf & "-add@add-")
+                CopyText.Append(CopySpace & String.Join(CopySpace, Fields) & CopySpace & "-add@add-")
             End If
         Next
         CopyCountAdd = 0

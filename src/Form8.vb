@@ -28,6 +28,7 @@ Public Class Form8
         PlayCtl(SelWn, 2) = 0
         PlayCtl(SelWn, 3) = dimg.Width
         PlayCtl(SelWn, 4) = dimg.Height
+        dimg.Dispose()
         PlayCtl(SelWn, 5) = 0
         PlayCtl(SelWn, 6) = 0
         PlayCtl(SelWn, 7) = PlayCtl(SelWn, 3)
@@ -139,6 +140,7 @@ Public Class Form8
         ' below.
         PictX = image1.Width
         PictY = image1.Height
+        image1.Dispose()
         Form8_Resize(sender, e)
 
     End Sub

@@ -135,7 +135,7 @@ Public Class Form9
             If CamPas < Me.ClientSize.Width / Button2.Top Then
                 With Panel19
                     .Height = Button2.Top
-                    .Width = CInt(Me.ClientSize.Height * MainCamX / MainCamY)
+                    .Width = CInt(Button2.Top * MainCamX / MainCamY)
                     .Top = 0
                     .Left = CInt((Me.ClientSize.Width - .Width) / 2)
                 End With
@@ -822,7 +822,7 @@ Public Class Form9
         ACamX = CInt(NeWinXMax - NeWinXMin)
         ACamY = CInt(NeWinYMax - NeWinYMin)
 
-        If NeWinXMax > NeWinYMax Then
+        If NeWinXMax - NeWinXMin > NeWinYMax - NeWinYMin Then
             ACamY = CInt(65535 * (NeWinYMax - NeWinYMin) / (NeWinXMax - NeWinXMin))
             ACamX = 65535
         Else
@@ -916,9 +916,9 @@ Public Class Form9
             End If
 
             Dim si As Integer
-            ' Only shown windows other than sel are snap targets. Later checks and later windows
-            ' overwrite earlier matches, so the order of the checks decides ties.
-            For si = 0 To WindowCount
+            ' Only shown windows of the grid other than sel are snap targets. Later checks and later
+            ' windows overwrite earlier matches, so the order of the checks decides ties.
+            For si = 0 To WnCount
                 If HideWin(si) = 1 And si <> sel Then
                     If Endx > CamPanel(si).Left - FitMode And Endx < CamPanel(si).Left + FitMode Then
                         Endx = CamPanel(si).Left

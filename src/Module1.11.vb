@@ -149,7 +149,7 @@ Partial Module Module1
                 If MgP > 0 And MgP < PlayCtl(k, 2) Then
                     Select Case StopFrag(k)
                         Case 0
-                            If MediaWn(k).playState = WMPLib.WMPPlayState.wmppsStopped Then
+                            If MediaWn(k).playState = WMPLib.WMPPlayState.wmppsStopped Or MediaWn(k).playState = WMPLib.WMPPlayState.wmppsPaused Then
                                 MediaWn(k).Ctlcontrols.play()
                                 ' Local time wraps into the PlayCtl(k, 11)..PlayCtl(k, 12) range.
                                 ' With 2 and 7, local 13: 13 Mod 5 + 2 = 5.
@@ -297,6 +297,7 @@ Partial Module Module1
                             Next i
                         Else
                             'キャンセルされたとき
+                            NowFileName = keep_NowFileName
                             Exit Sub
                         End If
 

@@ -198,10 +198,12 @@ Partial Module Module1
             For I = 0 To 10
                 ExtD = Len(ExtON(I))
                 hkA = 0
+                ' An extension longer than the name is passed over, as Mid would get a start
+                ' below 1.
+                If ExtD > Len(UrlA) Then Continue For
                 For J = 0 To ExtD - 1
                     ' This compares the name's tail with each extension, ignoring ASCII letter
-                    ' case and not requiring a dot. A name shorter than an extension gives Mid a
-                    ' start below 1, which raises an error.
+                    ' case and not requiring a dot.
                     If Asc(Mid(ExtON(I), J + 1, 1)) = Asc(Mid(UrlA, Len(UrlA) - ExtD + 1 + J, 1)) Or Asc(Mid(ExtON(I), J + 1, 1)) - 32 = Asc(Mid(UrlA, Len(UrlA) - ExtD + 1 + J, 1)) Or Asc(Mid(ExtON(I), J + 1, 1)) = Asc(Mid(UrlA, Len(UrlA) - ExtD + 1 + J, 1)) - 32 Then
                         hkA = hkA + 1
                     End If

@@ -411,9 +411,10 @@ Partial Module Module1
                         ' Greedy fill starting from the narrowest column. If giving this width to
                         ' every remaining column would overflow, the remaining width is split
                         ' evenly among them and the loop stops. With 900 px left, three columns
-                        ' and a need of 400, each gets 300.
-                        If Wn1 * (ColT - k + 1) > MediaPanelWT1 Then
-                            Wn1 = MediaPanelWT1 / (ColT - k + 1)
+                        ' and a need of 400, each gets 300. Empty columns sort first, so every
+                        ' column from k on has a visible panel.
+                        If Wn1 * (WnCountX - k + 1) > MediaPanelWT1 Then
+                            Wn1 = MediaPanelWT1 / (WnCountX - k + 1)
                             For j = k To WnCountX
                                 RowHiSel(RowWiSelLvl(j)) = Wn1
                             Next j

@@ -88,7 +88,7 @@ Partial Module Module1
                 TopForm = 2
                 MsgBox("ファイルを開くことができませんでした")
                 MediaWn(Sel).URL = ""
-                Form2.AllowDrop = False
+                Form2.AllowDrop = True
                 DontClick = 0
                 Exit Sub
             End Try
@@ -204,6 +204,7 @@ Partial Module Module1
                     PlayCtl(Sel, b) = CInt(CopyLoadStr(12 + b))
                 Next
             End If
+            pic.Dispose()
 
             ' Fits the custom box to the image's aspect ratio by shrinking one side. For a 400x300
             ' box and an 800x400 image, 1.33 < 2, so the height becomes 400*400/800 = 200.
@@ -365,7 +366,7 @@ Partial Module Module1
             LostTryFrag(b, 0) = 0
             LostTryFrag(b, 1) = 0
             NoInAciveFrag(b) = 0
-            ErrCloseSel(17) = 0
+            ErrCloseSel(b) = 0
         Next
 
         For d = 0 To 36

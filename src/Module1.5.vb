@@ -323,6 +323,8 @@ Partial Module Module1
                             Next mo
                         End If
                     End If
+                    pen1.Dispose()
+                    g.Dispose()
 
                 End If
             Next nx

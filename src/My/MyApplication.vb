@@ -38,9 +38,11 @@ Namespace My
                 CmdLine = e.CommandLine(l)
                 ' Matches any argument whose last three characters are "pmp", compared
                 ' case-sensitively and without the dot.
-                If Mid(CmdLine, Len(CmdLine) - 2, 3) = "pmp" Then
+                If Right(CmdLine, 3) = "pmp" Then
                     If ArrowLoad = 1 Then
                         Form1.Label3.Text = "他のpmpファイル読み込み中の為、この処理を継続できません"
+                        ' The load under way shows the panes again when it ends.
+                        Form2.Panel21.Visible = False
                         Exit Sub
                     End If
                     'シングルインスタンスの為並列処理設計は不要
@@ -98,15 +100,15 @@ Namespace My
                                         End If
                                     Next
                                 Else
-                                    ' Cancelling the save dialog only leaves the Select, so the
-                                    ' new project still loads and the unsaved changes are dropped.
-                                    Exit Select
+                                    ' Cancelling the save dialog keeps the current project: the
+                                    ' new one is not loaded.
+                                    Exit For
                                 End If
                             Case DialogResult.No
                         End Select
                     End If
-                    ' Only a flag is set here; loading waits until after the loop and uses
-                    ' whatever argument CmdLine holds last.
+                    ' Only the file and a flag are kept here; loading waits until after the loop.
+                    LoadPmpFile = CmdLine
                     LoadPmpFrag = 1
                     Form1.上書き保存ToolStripMenuItem.Enabled = False
                     Form2.プロジェクトを上書き保存ToolStripMenuItem.Enabled = False
@@ -115,7 +117,7 @@ Namespace My
                 End If
             Next l
             '複数ファイルドラッグアンドドロップ時にも対応
-            If LoadPmpFrag = 1 Then LoadPMP(CmdLine)
+            If LoadPmpFrag = 1 Then LoadPMP(LoadPmpFile)
 
             Form2.Panel21.Visible = False
             ' Without a project that loads, the panes and the frame hidden under the cover come back.

@@ -88,15 +88,25 @@ Public Class AppHarness
                End Function)
     End Sub
 
-    ''' <summary>Answers the next file dialog with the given path.</summary>
+    ''' <summary>
+    ''' Answers the next file dialog with the given path, or cancels it when the path is Nothing.
+    ''' The button is pressed after this tick, so that a message box it brings up is answered too.
+    ''' </summary>
     Public Shared Sub AnswerFile(ByVal file As String)
         Answer(Function(f)
                    Dim Name = f.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                    If Name Is Nothing Then Return False
-                   Name.Text = file
-                   f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" Or b.Text = "Save").PerformClick()
+                   If file IsNot Nothing Then Name.Text = file
+                   Dim Pressed = f.Controls.OfType(Of Button).First(Function(b) If(file Is Nothing, b.Text = "Cancel", b.Text = "Open" Or b.Text = "Save"))
+                   f.BeginInvoke(New Action(AddressOf Pressed.PerformClick))
                    Return True
                End Function)
+    End Sub
+
+    ''' <summary>Hands a command line to the running program, as a second start does.</summary>
+    Public Shared Sub NextInstance(ByVal ParamArray args() As String)
+        Raise(Global.PluralMediaPlayer.My.MyProject.Application, "OnStartupNextInstance",
+            New ApplicationServices.StartupNextInstanceEventArgs(New ObjectModel.ReadOnlyCollection(Of String)(args), False))
     End Sub
 
     ''' <summary>Presses a mouse button on a control, as the user does.</summary>

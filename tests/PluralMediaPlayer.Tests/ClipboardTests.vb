@@ -24,6 +24,7 @@ Public Class ClipboardTests
         Assert.That(MediaWn(3).settings.volume, [Is].EqualTo(35))
         Assert.That({PlayE(3, 0, 0), PlayE(3, 0, 1), PlayCtl(3, 2)}, [Is].EqualTo({1, 3, 2}))
         Assert.That(ShiftPoint(3), [Is].EqualTo(StPoint))
+        Assert.That(CstWnLoc(3, 3), [Is].EqualTo(CstWnLoc(1, 3)))
     End Sub
 
     <Test>

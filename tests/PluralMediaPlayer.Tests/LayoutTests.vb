@@ -78,6 +78,27 @@ Public Class LayoutTests
     End Sub
 
     <Test>
+    Public Sub FitSizeScalesTheLongerSideOfTheShownPanes()
+        Dim Canvas, Panel As Size
+        AppHarness.AnswerForm(Of Form9)(Sub(f)
+                                            ' The panes make a tall band far to the right: 4000 wide, 30000 high.
+                                            For i = 0 To WnCount
+                                                CstWnLoc(i, 0) = 50000 + 2000 * (i Mod 2)
+                                                CstWnLoc(i, 1) = 0
+                                                CstWnLoc(i, 2) = 2000
+                                                CstWnLoc(i, 3) = 30000
+                                            Next
+                                            f.ピッタリサイズToolStripMenuItem.PerformClick()
+                                            Canvas = New Size(MainCamX, MainCamY)
+                                            Panel = f.Panel19.Size
+                                            f.Button2.PerformClick()
+                                        End Sub)
+        AppHarness.Forms.Form2.ToolStripMenuItem8.PerformClick()
+        Assert.That(Canvas, [Is].EqualTo(New Size(8738, 65535)))
+        Assert.That(Panel.Width, [Is].EqualTo(Panel.Height * 8738 / 65535).Within(1))
+    End Sub
+
+    <Test>
     Public Sub MarkedPaneGoesToTheFrontAndToTheBack()
         F1.RadioButton3.Checked = True
         AppHarness.Press(MediaWn(1))

@@ -29,6 +29,12 @@ Public Class PaneMediaTests
         AppHarness.Forms.Form1.動画を削除ToolStripMenuItem.PerformClick()
         Assert.That(MediaWn(1).URL, [Is].Empty)
         Assert.That(ProgressBar(1).Visible, [Is].False)
+        ' Changed while it is the only one, the pane and the markers stay on the timeline.
+        SelWn = 0
+        AppHarness.AnswerFile(AppHarness.MakeWav("only.wav", 4))
+        AppHarness.Forms.Form1.動画を変更ToolStripMenuItem.PerformClick()
+        AppHarness.WaitFor(Function() DontClick = 0 And PlayCtl(0, 2) = 4)
+        Assert.That({ShiftPoint(0), StPoint, EnPoint, SetPoint}, [Is].All.GreaterThanOrEqualTo(0))
     End Sub
 
     <Test>
@@ -42,6 +48,15 @@ Public Class PaneMediaTests
         Assert.That(File.Exists(Renamed) And Not File.Exists(Before))
         Assert.That(MediaWn(1).URL, [Is].EqualTo(Renamed))
         Assert.That(AppHarness.Forms.Form1.TextBox1.Text, [Is].EqualTo("renamed.wav"))
+        ' A name that is taken is overwritten once the dialog has asked.
+        Dim Taken As String = AppHarness.MakeWav("taken.wav", 1)
+        Dim Moved As Long = New FileInfo(MediaWn(0).URL).Length
+        SelWn = 0
+        AppHarness.AnswerFile(Taken)
+        AppHarness.AnswerMessage(DialogResult.Yes)
+        AppHarness.Forms.Form2.ToolStripMenuItem3.PerformClick()
+        Assert.That(MediaWn(0).URL, [Is].EqualTo(Taken))
+        Assert.That(New FileInfo(Taken).Length, [Is].EqualTo(Moved))
     End Sub
 
 End Class

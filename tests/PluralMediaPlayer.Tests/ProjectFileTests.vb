@@ -116,15 +116,57 @@ Public Class ProjectFileTests
         AppHarness.Forms.Form2.リストアップToolStripMenuItem.PerformClick()
         Assert.That(Listed, [Is].EqualTo({"p0.wav", "音声1.wav", ""}))
         Assert.That(MediaWn(0).URL, [Is].Empty)
+        ' The listed project is not left open.
+        File.Open(Pmp, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
     End Sub
 
     <Test>
     Public Sub SecondStartWithoutAProjectLeavesThePanesShown()
         AppHarness.Reset()
-        AppHarness.Raise(Global.PluralMediaPlayer.My.MyProject.Application, "OnStartupNextInstance",
-            New ApplicationServices.StartupNextInstanceEventArgs(New ObjectModel.ReadOnlyCollection(Of String)({Path.Combine(AppHarness.Folder, "none.pmp")}), False))
+        AppHarness.NextInstance(Path.Combine(AppHarness.Folder, "none.pmp"))
         Assert.That(AppHarness.Forms.Form2.Panel21.Visible, [Is].False)
         Assert.That(Enumerable.Range(0, WnCount + 1).All(Function(i) PanelPic(i).Visible) And AppHarness.Forms.Form2.PictureBox1.Visible)
+    End Sub
+
+    <Test>
+    Public Sub SecondStartOpensItsProjectWhateverFollowsIt()
+        Dim Pmp As String = SaveTwoClipProject("handed.pmp")
+        AppHarness.Reset()
+        AppHarness.NextInstance(Pmp, Path.Combine(AppHarness.Folder, "notes.txt"))
+        AssertTwoClipProjectIsBack(Pmp)
+    End Sub
+
+    <Test>
+    Public Sub SecondStartDuringALoadLeavesTheWindowUncovered()
+        Dim Pmp As String = SaveTwoClipProject("loading.pmp")
+        AppHarness.Reset()
+        ' The second start comes while the loader's message is up.
+        Dim Covered As Boolean = True
+        AppHarness.AnswerForm(Of FormMsg)(Sub(f)
+                                              AppHarness.NextInstance(Pmp)
+                                              Covered = AppHarness.Forms.Form2.Panel21.Visible
+                                          End Sub)
+        AppHarness.AnswerFile(Pmp)
+        AppHarness.Forms.Form2.PMPファイルを開くToolStripMenuItem.PerformClick()
+        AssertTwoClipProjectIsBack(Pmp)
+        Assert.That(Covered, [Is].False)
+        Assert.That(Enumerable.Range(0, WnCount + 1).All(Function(i) PanelPic(i).Visible))
+    End Sub
+
+    <Test>
+    Public Sub SecondStartKeepsTheChangedProjectWhenItsSaveIsCancelled()
+        Dim Pmp As String = SaveTwoClipProject("other.pmp")
+        AppHarness.Reset()
+        Dim Changed As String = AppHarness.MakeWav("changed.wav", 4)
+        AppHarness.OpenInto(0, Changed)
+        ChangeFrag = 1
+        AppHarness.AnswerMessage(DialogResult.Yes)
+        AppHarness.AnswerFile(Nothing)
+        AppHarness.NextInstance(Pmp)
+        AppHarness.Pump(300)
+        Assert.That(MediaWn(0).URL, [Is].EqualTo(Changed))
+        Assert.That(AppHarness.Forms.Form1.Timer11.Enabled Or AppHarness.Forms.Form2.Panel21.Visible, [Is].False)
+        Assert.That(PanelPic(0).Visible)
     End Sub
 
 End Class

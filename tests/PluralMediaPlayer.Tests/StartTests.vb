@@ -21,6 +21,24 @@ Public Class StartTests
     End Sub
 
     <Test>
+    Public Sub MarkerBarsScrollWithoutMediaAfterTheStart()
+        AppHarness.Forms.Form1.Close()
+        AppHarness.Pump(100)
+        AppHarness.Restart()
+        Dim F1 = AppHarness.Forms.Form1
+        F1.プロフェッショナルToolStripMenuItem.PerformClick()
+        Try
+            For Each Bar As HScrollBar In {F1.HScrollBar3, F1.HScrollBar5}
+                Assert.That(Bar.Visible And Bar.Enabled)
+                AppHarness.Scroll(Bar, 1)
+            Next
+            Assert.That({StPoint, SetPoint, AllNowPoint}, [Is].EqualTo({0, 0, -1}))
+        Finally
+            F1.シンプルToolStripMenuItem.PerformClick()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub OpenedWaveLoadsAndPlaysOnPlay()
         AppHarness.OpenInto(1, AppHarness.MakeWav("one.wav", 6))
         Assert.That(PlayCtl(1, 2), [Is].EqualTo(6))

@@ -46,6 +46,17 @@ Public Class TimelineTests
     End Sub
 
     <Test>
+    Public Sub MarkerPressedTwiceInPlaceSnapsToAClipEdge()
+        F1.NumericUpDown2.Value = 2
+        F1.NumericUpDown4.Value = 8
+        For Each Marker As PictureBox In {F1.PictureBox4, F1.PictureBox4, F1.PictureBox2, F1.PictureBox2}
+            AppHarness.Raise(Marker, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 3, 5, 0))
+            AppHarness.Raise(Marker, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 3, 5, 0))
+        Next
+        Assert.That({StPoint, EnPoint}, [Is].EqualTo({3, 9}))
+    End Sub
+
+    <Test>
     Public Sub SetMarkerDraggedWithTheMouseStaysWhereItIsDropped()
         ' The markers are shown again once the timeline has played; a pause keeps them.
         F1.Button1_Click(Nothing, EventArgs.Empty)
@@ -77,6 +88,21 @@ Public Class TimelineTests
         Finally
             F1.シンプルToolStripMenuItem.PerformClick()
         End Try
+    End Sub
+
+    <Test>
+    Public Sub FirstTickAfterTheTimerRestedAddsOneTick()
+        ' The timer rests while nothing plays: the first tick of a play comes long after the last.
+        AppHarness.WaitFor(Function()
+                               Dim Rest As Double = (Date.Now - TimerFit(0)).TotalMilliseconds
+                               Return Rest > 1300 And Rest Mod 1000 > 300 And Rest Mod 1000 < 600
+                           End Function)
+        Dim LastTick As Date = TimerFit(0)
+        F1.Button1_Click(Nothing, EventArgs.Empty)
+        AppHarness.WaitFor(Function() TimerFit(0) <> LastTick)
+        Dim Advanced As Single = AllNowPoint - StPoint
+        F1.Button4_Click(Nothing, EventArgs.Empty)
+        Assert.That(Advanced, [Is].LessThan(0.2))
     End Sub
 
     <Test>

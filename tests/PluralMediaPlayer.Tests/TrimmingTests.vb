@@ -77,12 +77,22 @@ Public Class TrimmingTests
 
     <Test>
     Public Sub PresetsCropToTheirAspect()
-        AppHarness.OpenInto(1, AppHarness.MakePicture("wide.png", 400, 300))
-        AppHarness.Press(MediaWn(1))
-        AppHarness.Forms.Form2.ToolStripMenuItem15.PerformClick()
-        Assert.That({PlayCtl(1, 3), PlayCtl(1, 4), PlayCtl(1, 6)}, [Is].EqualTo({400, 225, 38}))
-        AppHarness.Forms.Form2.ToolStripMenuItem14.PerformClick()
-        Assert.That({PlayCtl(1, 3), PlayCtl(1, 4), PlayCtl(1, 5)}, [Is].EqualTo({400, 300, 0}))
+        ' In free layout the pane's own box takes the preset's aspect too.
+        AppHarness.Forms.Form1.プロフェッショナルToolStripMenuItem.PerformClick()
+        AppHarness.Forms.Form1.RadioButton3.Checked = True
+        Try
+            AppHarness.OpenInto(1, AppHarness.MakePicture("wide.png", 400, 300))
+            AppHarness.Press(MediaWn(1))
+            AppHarness.Forms.Form2.ToolStripMenuItem15.PerformClick()
+            Assert.That({PlayCtl(1, 3), PlayCtl(1, 4), PlayCtl(1, 6)}, [Is].EqualTo({400, 225, 38}))
+            Assert.That(CstWnLoc(1, 2), [Is].GreaterThan(0))
+            Assert.That(CstWnLoc(1, 3), [Is].EqualTo(CstWnLoc(1, 2) * 9 / 16).Within(0.01))
+            AppHarness.Forms.Form2.ToolStripMenuItem14.PerformClick()
+            Assert.That({PlayCtl(1, 3), PlayCtl(1, 4), PlayCtl(1, 5)}, [Is].EqualTo({400, 300, 0}))
+        Finally
+            AppHarness.Forms.Form1.RadioButton1.Checked = True
+            AppHarness.Forms.Form1.シンプルToolStripMenuItem.PerformClick()
+        End Try
     End Sub
 
 End Class
