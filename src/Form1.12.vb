@@ -223,6 +223,7 @@ Partial Public Class Form1
             conDCount = 2
         Else
             conDCount = 1
+            ConD = PictureBox2.Left
         End If
     End Sub
     Private Sub PictureBox2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseMove
@@ -265,7 +266,6 @@ Partial Public Class Form1
         PictureBox7.Visible = False
         ConMouseMode = 0
         ChangeFR(1)
-        ConD = PictureBox2.Left
     End Sub
     Private Sub PictureBox3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox3.MouseDown
         ConMouseD = e.X - PictureBox3.Left

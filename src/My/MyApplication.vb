@@ -61,6 +61,9 @@ Namespace My
                     ' media URL.
                     If ChangeFrag = 1 And LoadPmpFilesCount > 0 Then
                         'シングルインスタンスの為、doevents判定は不要
+                        ' Kept so that a cancelled save can put the name back.
+                        Dim keep_NowFileName As String
+                        keep_NowFileName = NowFileName
                         If NowFileName = "" Then
                             NowFileName = DefaultFileName
                         End If
@@ -100,8 +103,9 @@ Namespace My
                                         End If
                                     Next
                                 Else
-                                    ' Cancelling the save dialog keeps the current project: the
-                                    ' new one is not loaded.
+                                    ' Cancelling the save dialog keeps the current project and its
+                                    ' name: the new one is not loaded.
+                                    NowFileName = keep_NowFileName
                                     Exit For
                                 End If
                             Case DialogResult.No
