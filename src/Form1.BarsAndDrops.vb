@@ -149,7 +149,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub HScrollBar3_scr(ByVal sender As Object, ByVal e As System.EventArgs) Handles HScrollBar3.ValueChanged
+    Private Sub HScrollBar3_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles HScrollBar3.ValueChanged
         ChageSCR(3) = HScrollBar3.Value
         ChageSCRCap(3) = 1
     End Sub
@@ -214,7 +214,7 @@ Partial Public Class Form1
 
     Private Sub TextBox9_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox9.KeyDown
         ' KeyValue 13 is Enter.
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             TextBox9.SelectAll()
             Call 動画を登録ToolStripMenuItem_Click(sender, e)
         End If

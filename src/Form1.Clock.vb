@@ -51,7 +51,7 @@ Partial Public Class Form1
                     HideWin(j) = 0
                     If MediaWn(j).URL = "" Then
                         HideWin(j) = 0
-                    ElseIf MediaWn(j).playState = 3 Then
+                    ElseIf MediaWn(j).playState = WMPLib.WMPPlayState.wmppsPlaying Then
                         HideWin(j) = 1
                         If PlayFrag = 1 Then
                             SelWn = j
@@ -74,7 +74,7 @@ Partial Public Class Form1
                         Else
                             MediaWn(j).settings.mute = True
                         End If
-                    ElseIf MediaWn(j).playState = 2 Or MediaWn(j).playState = 1 Then
+                    ElseIf MediaWn(j).playState = WMPLib.WMPPlayState.wmppsPaused Or MediaWn(j).playState = WMPLib.WMPPlayState.wmppsStopped Then
                         If HideWin(j) = 1 Then
                             HideWin(j) = 0
                             MediaWn(j).settings.mute = True
@@ -158,7 +158,7 @@ Partial Public Class Form1
                         End If
                         ' Keeps the shortest time left to a section end among playing windows, so
                         ' the tick can be shortened to land near that boundary.
-                        If selTargetTime > 0 And Lonetime > PlayE(si, SelNum, 1) - PlayETime(si) And MediaWn(si).playState = 3 Then Lonetime = PlayE(si, SelNum, 1) - PlayETime(si)
+                        If selTargetTime > 0 And Lonetime > PlayE(si, SelNum, 1) - PlayETime(si) And MediaWn(si).playState = WMPLib.WMPPlayState.wmppsPlaying Then Lonetime = PlayE(si, SelNum, 1) - PlayETime(si)
                         Exit For
                     End If
                 Next
@@ -230,13 +230,13 @@ Partial Public Class Form1
                             ' Outside its span a window is paused. Before its start it is parked
                             ' at PlayCtl(j, 11). Near its end it is held just short of PlayCtl(j,
                             ' 12).
-                            If MediaWn(j).playState = 9 Or MediaWn(j).playState = 3 Then
+                            If MediaWn(j).playState = WMPLib.WMPPlayState.wmppsTransitioning Or MediaWn(j).playState = WMPLib.WMPPlayState.wmppsPlaying Then
                                 MediaWn(j).Ctlcontrols.pause()
                             End If
                             If ShiftPoint(j) > AllNowPoint And MediaWn(j).Ctlcontrols.currentPosition <> PlayCtl(j, 11) Then
                                 MediaWn(j).Ctlcontrols.currentPosition = PlayCtl(j, 11)
                             End If
-                            If MediaWn(j).playState = 2 And AllNowPoint > ShiftPoint(j) + PlayCtl(j, 2) - ZR And AllNowPoint < ShiftPoint(j) + PlayCtl(j, 2) + ZR Then
+                            If MediaWn(j).playState = WMPLib.WMPPlayState.wmppsPaused And AllNowPoint > ShiftPoint(j) + PlayCtl(j, 2) - ZR And AllNowPoint < ShiftPoint(j) + PlayCtl(j, 2) + ZR Then
                                 If Math.Abs(MediaWn(j).Ctlcontrols.currentPosition - PlayCtl(j, 12)) > 1 Then MediaWn(j).Ctlcontrols.currentPosition = PlayCtl(j, 12) - 0.5
                             End If
                         End If
@@ -390,7 +390,7 @@ Partial Public Class Form1
         Dim TotalPlayTimeFrag As Integer = 0
         If MaxTotalPlayTimeFrag = 1 Then
             For Tpt As Integer = 0 To WnCount
-                If MediaWn(Tpt).playState = 3 Then
+                If MediaWn(Tpt).playState = WMPLib.WMPPlayState.wmppsPlaying Then
                     TotalPlayTimeFrag = 1
                     Exit For
                 End If

@@ -184,7 +184,7 @@ Partial Public Class Form1
         For WnCount5 = 0 To WindowCount
             If DragMov(WnCount5) <> "" Then
                 WnLoadBf = 1
-                If NoInAciveFrag(WnCount5) = 0 Then
+                If NoInactiveFrag(WnCount5) = 0 Then
 
 
                     playstateView = MediaWn(WnCount5).playState
@@ -730,7 +730,7 @@ Partial Public Class Form1
             Call ViewWn()
             Form2.再生ToolStripMenuItem.Text = "一時停止"
 
-            Call EnabelPlay()
+            Call EnablePlay()
 
 
             For SWn2 = 0 To WnCount

@@ -269,7 +269,7 @@ Partial Public Class Form1
                             ' In Windows Media Player, playState 1 is Stopped and 10 is Ready. Any
                             ' other state is stopped here and the same entry is retried on the
                             ' next tick, because Exit Select skips the increment below.
-                            If MediaWn(LastMovFrag).playState = 1 Or MediaWn(LastMovFrag).playState = 10 Then
+                            If MediaWn(LastMovFrag).playState = WMPLib.WMPPlayState.wmppsStopped Or MediaWn(LastMovFrag).playState = WMPLib.WMPPlayState.wmppsReady Then
                                 ShowMode = 1
                             Else
                                 MediaWn(LastMovFrag).Ctlcontrols.stop()

@@ -300,7 +300,7 @@ Partial Public Class Form1
                 For nn = 0 To WnCount
                     StopFrag(nn) = 1
                 Next
-                EnabelPlay()
+                EnablePlay()
             Else
                 PPSFrag = 2 '制御モードの１つ目（２：停止）
                 For oo = 0 To WnCount

@@ -129,7 +129,7 @@ Partial Public Class Form1
                             ' An archive with no image, or with an error, is marked so that the
                             ' check at the end of this method still advances past it.
                             NoInAcive = 1
-                            NoInAciveFrag(MoviLoadTxt) = 1
+                            NoInactiveFrag(MoviLoadTxt) = 1
                         End If
                     Else
                         ZipPath(MoviLoadTxt, 0) = ""
@@ -254,7 +254,7 @@ Partial Public Class Form1
                     OpenOK = 1
                 End If
             End If
-            If OpenOK = 1 Or PictureBoxPic(MoviLoadTxt).ImageLocation <> "" Or NoInAciveFrag(MoviLoadTxt) = 1 Or LostTryFrag(MoviLoadTxt, 1) = 1 Then
+            If OpenOK = 1 Or PictureBoxPic(MoviLoadTxt).ImageLocation <> "" Or NoInactiveFrag(MoviLoadTxt) = 1 Or LostTryFrag(MoviLoadTxt, 1) = 1 Then
                 ' Stopped before moving on, so only the window being loaded is running.
                 MediaWn(MoviLoadTxt).Ctlcontrols.stop()
                 RoteMov += 1
@@ -459,7 +459,7 @@ Partial Public Class Form1
             Button1.Enabled = True
             Form2.AllowDrop = True
             WnChange()
-            EnabelPlay()
+            EnablePlay()
             ProgCount = 0
             Form2.TopMost = True
             Form2.TopMost = False

@@ -123,7 +123,7 @@ Partial Public Class Form1
 			If MediaWn(Xw).URL <> "" Then
 				
 				MovCount = MovCount + 1
-				If MediaWn(Xw).playState = 10 Or MediaWn(Xw).playState = 1 Or MediaWn(Xw).playState = 2 Then
+				If MediaWn(Xw).playState = WMPLib.WMPPlayState.wmppsReady Or MediaWn(Xw).playState = WMPLib.WMPPlayState.wmppsStopped Or MediaWn(Xw).playState = WMPLib.WMPPlayState.wmppsPaused Then
 					StopCount = StopCount + 1
 				End If
 			End If

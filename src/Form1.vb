@@ -151,7 +151,7 @@ Partial Public Class Form1
         ReDim MoniWin(17), MoniWin2(17), CamPanel(17), CamPic(17), DrPic(7), ListUpText(17), ListUpPmp(17)
         ReDim CopyIndex(17), TimerCount(17), ShiftPoint(17), HideWin(17), HideKeep(17), HideChk(17), MuteSw(17)
         ReDim PauseFrag(17), PauseFragA(17), StopFrag(17), SlideAllowFrag(17), PlayEint(17), PlayEintChange(17)
-        ReDim PlayETime(17), SetPosition(17), URLKeep(17), ZipPoint(17), CstWnTopMost(17), NoInAciveFrag(17)
+        ReDim PlayETime(17), SetPosition(17), URLKeep(17), ZipPoint(17), CstWnTopMost(17), NoInactiveFrag(17)
         ReDim CompMovOpen(17), DragMov(17), PulFileA(17), PulFileAA(17), PulFileAAA(17), KeepCstWnTopMost(17), CamHide(17)
         ReDim MediaStEn(17, 3), PlayCtl(17, 20), PlayE(17, 20, 1), PlayESum(17, 20), ZipPath(17, 1), CstWnLoc(17, 3)
         ReDim LostTryFrag(17, 1), KeepCstWnLoc(17, 3), TrimKeepAll(17, 4), ErrMsgLog(36, 1), ErrCloseSel(36)

@@ -8,10 +8,10 @@ Partial Public Class Form2
     Public KeepMdTop As Single
     Public KeepMdWidth As Single
     Public KeepMdHeight As Single
-    Public KeepPnaelLeft As Single
-    Public KeepPnaelTop As Single
-    Public KeepPnaelWidth As Single
-    Public KeepPnaelHeight As Single
+    Public KeepPanelLeft As Single
+    Public KeepPanelTop As Single
+    Public KeepPanelWidth As Single
+    Public KeepPanelHeight As Single
     Public MovOpenProc As Integer
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
@@ -284,10 +284,10 @@ Partial Public Class Form2
                 KeepMdTop = MediaWn(SelWn).Top
                 KeepMdWidth = MediaWn(SelWn).Width
                 KeepMdHeight = MediaWn(SelWn).Height
-                KeepPnaelLeft = PanelPic(SelWn).Left
-                KeepPnaelTop = PanelPic(SelWn).Top
-                KeepPnaelWidth = PanelPic(SelWn).Width
-                KeepPnaelHeight = PanelPic(SelWn).Height
+                KeepPanelLeft = PanelPic(SelWn).Left
+                KeepPanelTop = PanelPic(SelWn).Top
+                KeepPanelWidth = PanelPic(SelWn).Width
+                KeepPanelHeight = PanelPic(SelWn).Height
                 sl = Me.Left
                 st = Me.Top
                 sw = Me.Size.Width
@@ -321,10 +321,10 @@ Partial Public Class Form2
                 MediaWn(SelWn).Top = KeepMdTop
                 MediaWn(SelWn).Width = KeepMdWidth
                 MediaWn(SelWn).Height = KeepMdHeight
-                PanelPic(SelWn).Left = KeepPnaelLeft
-                PanelPic(SelWn).Top = KeepPnaelTop
-                PanelPic(SelWn).Width = KeepPnaelWidth
-                PanelPic(SelWn).Height = KeepPnaelHeight
+                PanelPic(SelWn).Left = KeepPanelLeft
+                PanelPic(SelWn).Top = KeepPanelTop
+                PanelPic(SelWn).Width = KeepPanelWidth
+                PanelPic(SelWn).Height = KeepPanelHeight
 
 
                 Application.DoEvents()
@@ -365,10 +365,10 @@ Partial Public Class Form2
         MediaWn(SelWn).Width = KeepMdWidth
         MediaWn(SelWn).Height = KeepMdHeight
         PictureBoxPic(SelWn).Bounds = MediaWn(SelWn).Bounds
-        PanelPic(SelWn).Left = KeepPnaelLeft
-        PanelPic(SelWn).Top = KeepPnaelTop
-        PanelPic(SelWn).Width = KeepPnaelWidth
-        PanelPic(SelWn).Height = KeepPnaelHeight
+        PanelPic(SelWn).Left = KeepPanelLeft
+        PanelPic(SelWn).Top = KeepPanelTop
+        PanelPic(SelWn).Width = KeepPanelWidth
+        PanelPic(SelWn).Height = KeepPanelHeight
     End Sub
     ''' <summary>
     ''' Crops to 4:3, centred in the full size held in PlayCtl columns 8 (width) and 9 (height).

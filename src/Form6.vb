@@ -133,9 +133,9 @@ Public Class Form6
 
     Private Sub Form6_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         Dim TrimX1 As Integer
-        Dim TRimY1 As Integer
-        Dim Trimx2 As Integer
-        Dim Trimy2 As Integer
+        Dim TrimY1 As Integer
+        Dim TrimX2 As Integer
+        Dim TrimY2 As Integer
         If TrimDRRFrag = 1 Then
             TrimDRRFrag = 0
             TrimDRRX = e.X
@@ -151,27 +151,27 @@ Public Class Form6
                     ' Sorting the two corners lets the rectangle be drawn from any direction.
                     If Trim1X < Trim2X Then
                         TrimX1 = Trim1X
-                        Trimx2 = Trim2X
+                        TrimX2 = Trim2X
                     Else
                         TrimX1 = Trim2X
-                        Trimx2 = Trim1X
+                        TrimX2 = Trim1X
                     End If
                     .Left = TrimX1
-                    .Width = Trimx2 - TrimX1
+                    .Width = TrimX2 - TrimX1
 
                     If Trim1Y < Trim2Y Then
-                        TRimY1 = Trim1Y
-                        Trimy2 = Trim2Y
+                        TrimY1 = Trim1Y
+                        TrimY2 = Trim2Y
                     Else
-                        TRimY1 = Trim2Y
-                        Trimy2 = Trim1Y
+                        TrimY1 = Trim2Y
+                        TrimY2 = Trim1Y
                     End If
-                    .Top = TRimY1
-                    .Height = Trimy2 - TRimY1
+                    .Top = TrimY1
+                    .Height = TrimY2 - TrimY1
                 End With
                 With PictureBox2
                     .Left = -TrimX1 - 2
-                    .Top = -TRimY1 - 2
+                    .Top = -TrimY1 - 2
                 End With
             Case 2
                 If SizeDragFrag(0) = 0 And SizeDragFrag(1) = 0 Then
@@ -289,9 +289,9 @@ Public Class Form6
 
     Private Sub Form6_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
         Dim TrimX1 As Integer
-        Dim TRimY1 As Integer
-        Dim Trimx2 As Integer
-        Dim Trimy2 As Integer
+        Dim TrimY1 As Integer
+        Dim TrimX2 As Integer
+        Dim TrimY2 As Integer
 
         If e.Button = System.Windows.Forms.MouseButtons.Left Then ' 左クリックされたか調べる
             Select Case TrimFrag
@@ -301,50 +301,50 @@ Public Class Form6
                     With Panel1
                         If Trim1X < Trim2X Then
                             TrimX1 = Trim1X
-                            Trimx2 = Trim2X
+                            TrimX2 = Trim2X
                         Else
                             TrimX1 = Trim2X
-                            Trimx2 = Trim1X
+                            TrimX2 = Trim1X
                         End If
                         ' Clamping happens only on release. While drawing, the rectangle may run
                         ' past the picture.
                         If TrimX1 < 0 Then TrimX1 = 0
-                        If Trimx2 > PictureBox1.Width Then Trimx2 = PictureBox1.Width
+                        If TrimX2 > PictureBox1.Width Then TrimX2 = PictureBox1.Width
                         .Left = TrimX1
-                        .Width = Trimx2 - TrimX1
+                        .Width = TrimX2 - TrimX1
                         If Trim1Y < Trim2Y Then
-                            TRimY1 = Trim1Y
-                            Trimy2 = Trim2Y
+                            TrimY1 = Trim1Y
+                            TrimY2 = Trim2Y
                         Else
-                            TRimY1 = Trim2Y
-                            Trimy2 = Trim1Y
+                            TrimY1 = Trim2Y
+                            TrimY2 = Trim1Y
                         End If
-                        If TRimY1 < 0 Then TRimY1 = 0
-                        If Trimy2 > PictureBox1.Height Then Trimy2 = PictureBox1.Height
-                        .Top = TRimY1
-                        .Height = Trimy2 - TRimY1
+                        If TrimY1 < 0 Then TrimY1 = 0
+                        If TrimY2 > PictureBox1.Height Then TrimY2 = PictureBox1.Height
+                        .Top = TrimY1
+                        .Height = TrimY2 - TrimY1
                     End With
                     ' A click without a drag gives zero width or height. That resets the crop to
                     ' the whole frame and hides the rectangle.
-                    If TrimX1 = Trimx2 Or TRimY1 = Trimy2 Then
+                    If TrimX1 = TrimX2 Or TrimY1 = TrimY2 Then
                         TrimX1 = 0
-                        Trimx2 = Me.PictureBox1.Width
-                        TRimY1 = 0
-                        Trimy2 = Me.PictureBox1.Height
+                        TrimX2 = Me.PictureBox1.Width
+                        TrimY1 = 0
+                        TrimY2 = Me.PictureBox1.Height
                         Panel1.Visible = False
                         Form4.TopMost = True
                         Form4.TopMost = False
                     End If
                     With PictureBox2
                         .Left = -TrimX1 - 2
-                        .Top = -TRimY1 - 2
+                        .Top = -TrimY1 - 2
                     End With
 
-                    PlayCtl(SelWn, 3) = ((Trimx2 - TrimX1) * PlayCtl(SelWn, 8)) / PictureBox1.Width
-                    PlayCtl(SelWn, 4) = ((Trimy2 - TRimY1) * PlayCtl(SelWn, 9)) / PictureBox1.Height
+                    PlayCtl(SelWn, 3) = ((TrimX2 - TrimX1) * PlayCtl(SelWn, 8)) / PictureBox1.Width
+                    PlayCtl(SelWn, 4) = ((TrimY2 - TrimY1) * PlayCtl(SelWn, 9)) / PictureBox1.Height
                     PlayCtl(SelWn, 5) = (TrimX1 * PlayCtl(SelWn, 8)) / PictureBox1.Width
-                    PlayCtl(SelWn, 6) = (TRimY1 * PlayCtl(SelWn, 9)) / PictureBox1.Height
-                    PlayCtl(SelWn, 7) = ((Trimx2 - TrimX1) * PlayCtl(SelWn, 8)) / PictureBox1.Width
+                    PlayCtl(SelWn, 6) = (TrimY1 * PlayCtl(SelWn, 9)) / PictureBox1.Height
+                    PlayCtl(SelWn, 7) = ((TrimX2 - TrimX1) * PlayCtl(SelWn, 8)) / PictureBox1.Width
 
                 Case 2
                     PlayCtl(SelWn, 3) = (Panel1.Width * PlayCtl(SelWn, 8)) / PictureBox1.Width

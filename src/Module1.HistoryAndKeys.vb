@@ -267,7 +267,7 @@ Partial Module Module1
     ''' F8 return early, and only when they take effect.
     ''' </summary>
     Public Sub KeyCtl(ByVal KeyCode As Integer, ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If KeyCode = 27 Then
+        If KeyCode = Keys.Escape Then
             ' Esc only leaves full screen. It acts when Form2 is borderless, and it restores the
             ' state saved by F8.
             If Form2.FormBorderStyle = FormBorderStyle.None Then
@@ -285,7 +285,7 @@ Partial Module Module1
                 Exit Sub
             End If
         End If
-        If KeyCode = 119 Then '押されたキーがF8キーのとき
+        If KeyCode = Keys.F8 Then '押されたキーがF8キーのとき
             ' F8 works only from a bordered window, so full screen is not entered twice.
             If Form2.FormBorderStyle <> FormBorderStyle.None Then
                 Form2.FormBorderStyle = FormBorderStyle.None
@@ -303,7 +303,7 @@ Partial Module Module1
             End If
         End If
         ' F5 does not exit, so a configured action bound to code 116 also runs.
-        If KeyCode = 116 Then '押されたキーがF5キーのとき
+        If KeyCode = Keys.F5 Then '押されたキーがF5キーのとき
             If MediaWn(SelWn).URL <> "" Or PictureBoxPic(SelWn).ImageLocation <> "" Then
                 CopyCountAdd = 1
                 Form2.ToolStripMenuItem5_Click(sender, e)

@@ -42,7 +42,7 @@ Partial Module Module1
     Public ZipPoint() As Integer
     Public CstWnLoc(,) As Single
     Public LostTryFrag(,) As Integer
-    Public NoInAciveFrag() As Integer
+    Public NoInactiveFrag() As Integer
     Public ErrMsgLog(,) As String
     Public ErrCloseSel() As Integer
 
@@ -365,7 +365,7 @@ Partial Module Module1
         For b = 0 To WindowCount
             LostTryFrag(b, 0) = 0
             LostTryFrag(b, 1) = 0
-            NoInAciveFrag(b) = 0
+            NoInactiveFrag(b) = 0
             ErrCloseSel(b) = 0
         Next
 

@@ -382,7 +382,7 @@ Partial Module Module1
                         Next l
                         ListStr1 = ListZro & ListStr1
                         ListListZro = ListListZro & ListStr1
-                        Form1.ListBox1.Items.Add(CObj(ListListZro))
+                        Form1.ListBox1.Items.Add(ListListZro)
                         SortVal(k) = ListListZro
                     Next k
 
@@ -608,7 +608,7 @@ Partial Module Module1
                         Next l
                         ListStr1 = ListZro & ListStr1
                         ListListZro = ListListZro & ListStr1
-                        Form1.ListBox1.Items.Add(CObj(ListListZro))
+                        Form1.ListBox1.Items.Add(ListListZro)
                         SortVal(k) = ListListZro
                     Next k
 

@@ -219,7 +219,7 @@ Partial Module Module1
     ''' Playing state: ModePlay = 1. The play button shows the pause icon and the menu reads "一時停止",
     ''' so the same button and menu pause playback.
     ''' </summary>
-    Public Sub EnabelPlay()
+    Public Sub EnablePlay()
         ModePlay = 1
         Form1.Button4.Enabled = 1
         Form1.Button10.Enabled = 1
