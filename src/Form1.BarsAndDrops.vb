@@ -42,14 +42,8 @@ Partial Public Class Form1
 
 
         If HideWin(SelWn) = 1 Then      'プレイヤーが表示中であれば通常の処理
-            Dim HoldvBarChengeFrag As Integer
-
-            HoldvBarChengeFrag = ChangeFrag
-
             DFrag = 1
             DFX = e.X
-
-            ChangeFrag = HoldvBarChengeFrag
 
             If SlideArrow = 0 Then
                 ' PictureBox6 sits exactly over the bar as a drag overlay. MouseUp copies its

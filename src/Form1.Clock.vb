@@ -9,7 +9,6 @@ Partial Public Class Form1
         Dim SelTime As Integer = -1
         Dim ZrPoint, ZrSum As Single
         Dim ZrCount As Integer
-        Dim SetPos As Object
         If DebugMode = 1 Then
             For z As Integer = 0 To WnCount
                 MoniWin(z).Text = MediaWn(z).playState.ToString()
@@ -211,9 +210,6 @@ Partial Public Class Form1
                             If SlideTimingMode = 0 Then
                                 If SlideAllowFrag(j) = 1 Or PlayEintChange(j) = 1 Then
                                     If ZrSt < -ZR Or ZrSt > ZR Or GotSlide = 1 Then
-                                        If TargetPos = 0 Then
-                                            SetPos = 0
-                                        End If
                                         MediaWn(j).Ctlcontrols.currentPosition = TargetPos
                                         SlideAllowFrag(j) = 0
                                         If DebugMode = 1 Then MoniWin(j).Text = "seek"
@@ -271,8 +267,6 @@ Partial Public Class Form1
                 End If
             End If
         End If
-        Dim SelCurrentPos As Single = MediaWn(SelWn).Ctlcontrols.currentPosition
-        Dim SelTargetPos As Single = PlayETime(SelWn)
         If AllNowPoint > ShiftPoint(SelWn) And AllNowPoint < ShiftPoint(SelWn) + PlayCtl(SelWn, 2) - 0.5 Then
             Dim Durr As Single = PlayCtl(SelWn, 10)
             Dim Poin As Single = MediaWn(SelWn).Ctlcontrols.currentPosition
@@ -294,7 +288,6 @@ Partial Public Class Form1
             If PictureBox10.Visible = True Then PictureBox10.Visible = False
         End If
         SelTime = 0
-        Dim AllNowPoint1 As Single = 0
         Dim AllStEnTime As Single = AllEn - AllSt
         If AllNowPoint < AllEn And AllStEnTime > 0 And AllNowPoint > -1 Then
             HScrollBar2.Value = AllNowPoint * (HScrollBar2.Maximum - HScrollBar2.LargeChange + 1) / AllStEnTime

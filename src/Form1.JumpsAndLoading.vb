@@ -175,7 +175,6 @@ Partial Public Class Form1
     Private Sub Timer7_Tick(sender As Object, e As EventArgs) Handles Timer7.Tick
         Dim WnLoadBf As Integer = 0
         Dim MovDuration As Integer
-        Dim playstateView As Object
 
         Dim CstCount As Integer
         Dim BfSt As Integer
@@ -187,7 +186,6 @@ Partial Public Class Form1
                 If NoInactiveFrag(WnCount5) = 0 Then
 
 
-                    playstateView = MediaWn(WnCount5).playState
                     MoniWin(WnCount5).Text = MediaWn(WnCount5).playState.ToString()
 
                     ' A window is finished loading once its player reports Stopped or it shows a
@@ -654,7 +652,6 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Timer9_Tick(sender As Object, e As EventArgs) Handles Timer9.Tick
-        Dim ErrMsg As Integer
         Dim WnCount5 As Integer
         Dim SWn2 As Integer
         If DebugMode = 1 Then
@@ -701,7 +698,6 @@ Partial Public Class Form1
                                     MediaWn(WnCount5).Ctlcontrols.play()
 
                                 Catch ex As Exception
-                                    ErrMsg = "1"
                                     MediaWn(WnCount5).Ctlcontrols.pause()
 
                                     MediaWn(WnCount5).Ctlcontrols.currentPosition = PlayStartTime

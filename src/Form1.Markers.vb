@@ -427,7 +427,6 @@ Partial Public Class Form1
             End With
             If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Dim SelDir As String = SaveFileDialog1.FileName
-                Dim fi As New System.IO.FileInfo(getURL)
                 ' chkPic and chkZip examine the new name, so the branch taken follows the chosen
                 ' extension, not the old one.
                 chkPic(SelDir)

@@ -56,17 +56,10 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim Mp3FileName As String
-        Dim Mp3Length As Single '長さを保存する変数
         Dim ii As Integer
         Dim jj As Integer
         Dim kk As Integer
         Dim ll As Integer
-        Dim mm As Integer
-        Dim nn As Integer
-        Dim oo As Integer
-        Dim pp As Integer
-        Dim qq As Integer
 
         If Me.Cursor <> System.Windows.Forms.Cursors.WaitCursor Then
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
@@ -78,8 +71,6 @@ Partial Public Class Form1
         ' so loading is checked again on every tick.
         If MediaWn(LoadSel).playState = WMPLib.WMPPlayState.wmppsPlaying Or MediaWn(LoadSel).playState = WMPLib.WMPPlayState.wmppsReady Or MediaWn(LoadSel).playState = WMPLib.WMPPlayState.wmppsPaused Then
 
-            Mp3FileName = MediaWn(LoadSel).URL 'Mp3ファイル名
-            Mp3Length = MediaWn(LoadSel).currentMedia.duration 'Mp3の長さ
 
             ' A duration of zero or less counts as a failed load and goes to the Else branch.
             If MediaWn(LoadSel).currentMedia.duration > 0 Then
@@ -269,9 +260,6 @@ Partial Public Class Form1
 
     Public Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim ii As Integer
-        Dim jj As Integer
-        Dim kk As Integer
-        Dim ll As Integer
         Dim mm As Integer
         Dim nn As Integer
         Dim oo As Integer
@@ -393,7 +381,6 @@ Partial Public Class Form1
     End Sub
 
     Public Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Dim ii As Integer
         Dim kk As Integer
 
         If CtlMode = 1 Then

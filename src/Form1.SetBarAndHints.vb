@@ -247,7 +247,6 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub CheckBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CheckBox1.MouseDown
 
-        Dim sampNum As Integer
         Dim CopyCount As Integer = 0
         For I = 0 To WnCount
             If CopyIndex(I) = 1 Then

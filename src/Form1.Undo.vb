@@ -167,7 +167,6 @@ Partial Public Class Form1
                 RollBack2(20, i) = RollBackAA2(i)
             Next
 
-            Dim IndexA As Object
             ' After the shift, slot 21 holds the previous snapshot and slot 20 the current one.
             ' Undo restores slot 21.
             For Ccj = 0 To WnCount
@@ -177,7 +176,6 @@ Partial Public Class Form1
                 RollBack3(20, Ccj) = RollBackAA3(Ccj)
                 RollBack4(20, Ccj) = RollBackAA4(Ccj)
 
-                IndexA = RollBackAA5(Ccj, 1)
                 RollBack5(20, Ccj, 0) = RollBackAA5(Ccj, 0)
                 RollBack5(20, Ccj, 1) = RollBackAA5(Ccj, 1)
             Next Ccj
@@ -257,8 +255,6 @@ Partial Public Class Form1
             Dim SCnt As Integer
             Dim VCnt As Integer
             Dim VNo As Integer
-            Dim cPlayE As Single
-            Dim scPlayE As String
             Dim PECnt As Integer
 
             SCnt = 1
@@ -270,8 +266,6 @@ Partial Public Class Form1
             ' last value is also ended.
             For PECnt = 1 To Len(PlayEWk)
                 If Mid(PlayEWk, PECnt, 1) = "," Then
-                    cPlayE = Val(Mid(PlayEWk, SCnt, PECnt - SCnt))
-                    scPlayE = Val(Mid(PlayEWk, SCnt, PECnt - SCnt))
                     PlayE(i, VCnt, VNo) = Val(Mid(PlayEWk, SCnt, PECnt - SCnt))
                     VNo = 1 - VNo
                     If VNo = 0 Then VCnt = VCnt + 1

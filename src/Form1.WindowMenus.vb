@@ -290,7 +290,6 @@ Partial Public Class Form1
 	Private Sub GroupBox2_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles GroupBox2.DragOver
 		Dim OldSelWn As Integer = SelWn
 		Dim Mpos As Point = PointToClient(System.Windows.Forms.Cursor.Position)
-		Dim MousexPos As Integer = Mpos.X
 		Dim MouseyPos As Integer = Mpos.Y
 		DragFrag = 1
 		For Xw As Integer = 0 To WnCount

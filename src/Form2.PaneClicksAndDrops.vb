@@ -129,10 +129,8 @@ Partial Public Class Form2
                 Call DropPMP(DragPath(0))
             Else
 
-                Dim SelWnTmp As Integer
 
                 Call WnChange()
-                SelWnTmp = SelWn
 
                 Dim p As Point
                 Dim ptx As Integer

@@ -40,7 +40,7 @@ Partial Public Class Form2
             BFFrag = 0
         End If
         Dim bw As Integer, bh As Integer, bt As Integer, bl As Integer
-        Dim iH As Integer, iT As Integer, iW As Integer, iL As Integer
+        Dim iT As Integer
         Dim CLoc As System.Drawing.Point
         Dim abitmap As Bitmap
         Dim CSize As System.Drawing.Size, aboutbox As System.Drawing.Graphics
@@ -54,10 +54,7 @@ Partial Public Class Form2
             If HideWin(i) = 1 Then
                 CamPanel(i).Visible = True
                 CamPic(i).Visible = True
-                iL = PanelPic(i).Left
                 iT = PanelPic(i).Top
-                iW = PanelPic(i).Width
-                iH = PanelPic(i).Height
                 If PictureBoxPic(i).ImageLocation = "" Then
                     ' bh receives the width and bt the height, so bh / bt below is width over
                     ' height.
@@ -277,7 +274,6 @@ Partial Public Class Form2
     ''' the screen is read.
     ''' </summary>
     Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
-        Dim sw As Integer, sh As Integer, sl As Integer, st As Integer
         Select Case MovOpenProc
             Case 0
                 KeepMdLeft = MediaWn(SelWn).Left
@@ -288,10 +284,6 @@ Partial Public Class Form2
                 KeepPanelTop = PanelPic(SelWn).Top
                 KeepPanelWidth = PanelPic(SelWn).Width
                 KeepPanelHeight = PanelPic(SelWn).Height
-                sl = Me.Left
-                st = Me.Top
-                sw = Me.Size.Width
-                sh = Me.Size.Height
                 PanelPic(SelWn).Left = 0
                 PanelPic(SelWn).Top = 0
                 PanelPic(SelWn).Width = Me.ClientSize.Width

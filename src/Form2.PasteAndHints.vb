@@ -90,7 +90,6 @@ Partial Public Class Form2
                     End If
                     CopyLoadStr(j) = TempText
                 Next
-                Dim tpoint As Integer = SelWn
                 ChangeMovFrag = 1
                 CopyMode = 1
                 NotOpenFrag = 0
@@ -175,8 +174,6 @@ Partial Public Class Form2
 
                 CstWnLoc(SelWn, 2) = CopyLoadStr(78)
                 CstWnLoc(SelWn, 3) = CopyLoadStr(79)
-                Dim CstLocX As Object = CopyLoadStr(78)
-                Dim CstLocY As Object = CopyLoadStr(79)
             End If
         Next
         '**

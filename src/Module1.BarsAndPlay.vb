@@ -384,7 +384,6 @@ Partial Module Module1
     End Sub
 
     Public Sub PlayMov()
-        Dim ctn As Integer
 
         For i As Integer = 0 To WnCount
             If MediaWn(i).URL <> "" Then
@@ -411,7 +410,6 @@ Partial Module Module1
                                     Try
                                         MediaWn(i).Ctlcontrols.play()
                                     Catch ex As Exception
-                                        ctn = CInt("1")
                                         ' If play throws, the clip is paused at the start of its
                                         ' trimmed span.
                                         MediaWn(i).Ctlcontrols.pause()

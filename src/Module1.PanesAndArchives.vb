@@ -79,7 +79,6 @@ Partial Module Module1
         Dim Wn As Integer
         Dim C As Integer
 
-        Dim EbB As Object
 
         SlideAllowOn()
 
@@ -156,7 +155,6 @@ Partial Module Module1
             RollBack4(20, Wn) = RollBackAA4(Wn)
             RollBack5(20, Wn, 0) = RollBackAA5(Wn, 0)
             RollBack5(20, Wn, 1) = RollBackAA5(Wn, 1)
-            EbB = RollBack4(20, Wn)
         Next
 
         ' Slots 19 and 21 were just zeroed, so both menus must go disabled to match.
@@ -531,7 +529,6 @@ Partial Module Module1
 
     Public Sub ZipListUp(ByVal URL As String, ByVal Sel As Integer)
 
-        Dim Asd As String
 
         ZipZrrMsg = ""
 
@@ -553,7 +550,6 @@ Partial Module Module1
                             If ChkPicFlag = 1 Then
 
                                 PicList(Sel).Items.Add(e.FileName)
-                                Asd = e.FileName
                             End If
 
                         End If

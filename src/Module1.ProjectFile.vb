@@ -91,7 +91,6 @@ Partial Module Module1
                 'URL
                 EachWn = wy * (WnCountX + 1) + wx
 
-                Dim Point As Integer
                 Dim SamePath As String
 
                 fs.WriteLine("!" & EachWn)
@@ -114,7 +113,6 @@ Partial Module Module1
                 fs.WriteLine("End=" & MediaStEn(EachWn, 1))
                 fs.WriteLine("Total=" & MediaStEn(EachWn, 2))
                 fs.WriteLine("Shift=" & ShiftPoint(EachWn))
-                Point = 0
                 SamePath = ""
                 Dim ii As Integer
                 ' SamePath is the longest folder prefix, ending at a backslash, that the media URL

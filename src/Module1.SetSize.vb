@@ -33,7 +33,6 @@ Partial Module Module1
         Dim MediaPanelHW As Single
         Dim PictureBox7Copy As Single
         Dim W1 As Single
-        Dim H1 As Single
         Dim Wn1 As Single
         Dim ColLvl As Single
         Dim KG As Integer
@@ -57,13 +56,9 @@ Partial Module Module1
 
         Dim MicPicRow() As Single
         Dim RowVal() As Integer
-        Dim ScnWW As Single
-        Dim ScnWH As Single
         Dim TemColWi As Single
         Dim TemColWi1 As Single
         Dim ColCount As Integer
-        Dim RowHigh As Single
-        Dim PanelW1 As Single
         Dim PanelH1 As Single
         Dim RowWi As Single
         Dim LvlWRtoL() As Integer
@@ -297,7 +292,6 @@ Partial Module Module1
                     ReDim ColLoop(17)
                     For XValTRow = 0 To WnCount
 
-                        H1 = PanelPic(XValTRow).Height
                         W1 = PlayCtl(XValTRow, 3) / PlayCtl(XValTRow, 4)
                         ' Each column gets width in proportion to its ratio: ratios 0.889 and
                         ' 1.778 split 980 px into about 327 and 653. Every slot in a column,
@@ -507,8 +501,6 @@ Partial Module Module1
                 Next k
                 MediaPanelWT = Form2.ClientSize.Width - (Clearance * (WnCountX + 1 + 1))
                 MediaPanelHeight = Form2.ClientSize.Height - (Clearance * (WnCountY + 1 + 1))
-                ScnWW = Form2.ClientSize.Width
-                ScnWH = Form2.ClientSize.Height
                 ScnRatio = MediaPanelHeight / MediaPanelWT
                 TemColWi = MediaPanelWT
                 TemColWi1 = 0
@@ -531,10 +523,8 @@ Partial Module Module1
                 ' the shared height.
                 If ((MediaPanelHeight / (ColCount + 1)) / MediaPicRow1) < MediaPanelWT Then
 
-                    RowHigh = TemColWi1 / (ColCount + 1)
                     ReDim ColLoop(17)
                     For XValTRow = 0 To WnCount
-                        PanelW1 = PlayCtl(XValTRow, 7)
                         PanelH1 = PlayCtl(XValTRow, 4) / PlayCtl(XValTRow, 3)
 
                         ' Every slot, hidden or not, gets the shared row height, and its width

@@ -17,7 +17,6 @@ Partial Module Module1
     Sub SlideMov(ByVal SlideA As Single)
         Dim k As Integer
         Dim KK As Integer
-        Dim MgnP As Single
         Dim StMgnP As Single
         Dim EnMgnP As Single
         Dim SMp As Single
@@ -66,7 +65,6 @@ Partial Module Module1
             If MediaWn(k).URL() <> "" Then
                 If k <> SelWn Then
                     KK = k
-                    MgnP = (AllNowPoint - ShiftPoint(KK))
                     StMgnP = (StPoint - ShiftPoint(KK))
                     EnMgnP = (EnPoint - ShiftPoint(KK))
                 End If

@@ -112,9 +112,6 @@ Partial Module Module1
     End Sub
 
     Public Sub HideSetting()
-        Dim i As Integer
-        Dim j As Integer
-        Dim k As Integer
         If SetSizeMode = 1 Then
             Exit Sub
         End If
