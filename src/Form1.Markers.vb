@@ -111,7 +111,7 @@ Partial Public Class Form1
             SelCotX = 1
         End If
     End Sub
-    Private Sub PictureBox5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.MouseEnter
+    Private Sub PictureBox5_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.MouseEnter
     End Sub
     Private Sub PictureBox5_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox5.MouseMove
         CntxLocX = e.X
@@ -499,7 +499,7 @@ Partial Public Class Form1
     Private Sub 再生位置へシフトToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 再生位置へシフトToolStripMenuItem1.Click
         Button5_Click(sender, e)
     End Sub
-    Private Sub PictureBox5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
     End Sub
     Private Sub 再生位置へシフトToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 再生位置へシフトToolStripMenuItem2.Click
         Button3_Click(sender, e)
