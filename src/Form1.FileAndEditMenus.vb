@@ -479,7 +479,7 @@ Partial Public Class Form1
             ' ClientSize.Width 869, span 100 and StPoint 25, Left = 31 + 800 × 0.25 = 231.
             If AllEn - AllSt = 0 Then
                 StPoint = 0
-                PictureBox2.Left = CInt(31)
+                PictureBox2.Left = 31
             Else
                 PictureBox2.Left = CInt(31 + (ClientSize.Width - 69) * StPoint / (AllEn - AllSt))
             End If
@@ -501,7 +501,7 @@ Partial Public Class Form1
             PictureBox2.Left = CInt(31 + (ClientSize.Width - 69) * StPoint / (AllEn - AllSt))
 
         Else
-            PictureBox2.Left = CInt(31)
+            PictureBox2.Left = 31
         End If
 
         ScrollbarView()

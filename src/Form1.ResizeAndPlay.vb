@@ -399,7 +399,7 @@ Partial Public Class Form1
                 Form2.HScrollBar1.Value = StPoint * (Form2.HScrollBar1.Maximum - Form2.HScrollBar1.LargeChange + 1) / (AllEn - AllSt)
                 ' The marker sits 31 px in and moves over ClientSize.Width - 69 px. For example,
                 ' width 800 and StPoint 30 of 120 give 31 + 731*0.25 = 213.75, stored as 214.
-                PictureBox1.Left = 31 + (CInt(ClientSize.Width) - 69) * StPoint / (AllEn - AllSt)
+                PictureBox1.Left = 31 + (ClientSize.Width - 69) * StPoint / (AllEn - AllSt)
             End If
             UnViewWn()
             WnChange()
