@@ -718,11 +718,7 @@ Partial Public Class Form1
     Private Sub 使い方ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 使い方ToolStripMenuItem.Click
         ' Opens HPHowto with its shell handler. The help text says this needs an internet
         ' connection.
-        Try
-            Call System.Diagnostics.Process.Start(HPHowto)
-        Catch ex As Exception
-            MsgBox("開く事ができませんでした")
-        End Try
+        OpenWithShell(HPHowto)
     End Sub
 
     ''' <summary>

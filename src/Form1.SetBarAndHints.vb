@@ -153,11 +153,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub JaldaToホームページを開くToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JaldaToホームページを開くToolStripMenuItem.Click
 
-        Try
-            System.Diagnostics.Process.Start(HPAd)
-        Catch ex As Exception
-            MsgBox("開く事ができませんでした")
-        End Try
+        OpenWithShell(HPAd)
     End Sub
 
     Private Sub ソフトウェア情報ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ソフトウェア情報ToolStripMenuItem.Click

@@ -11,11 +11,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ReadMeファイルを開くToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadMeファイルを開くToolStripMenuItem.Click
-        Try
-            System.Diagnostics.Process.Start(System.IO.Path.Combine(Application.StartupPath, "ReadMe.txt"))
-        Catch ex As Exception
-            MsgBox("開く事ができませんでした")
-        End Try
+        OpenWithShell(System.IO.Path.Combine(Application.StartupPath, "ReadMe.txt"))
     End Sub
 
     Private Sub HScrollBar7_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles HScrollBar7.MouseEnter

@@ -117,11 +117,7 @@ Partial Public Class Form2
     ''' </summary>
     Public Sub この動画を他のアプリケーションで再生ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles この動画を他のアプリケーションで再生ToolStripMenuItem.Click
         If MediaWn(SelWn).URL = "" Then Exit Sub
-        Try
-            Process.Start(MediaWn(SelWn).URL)
-        Catch ex As Exception
-            MsgBox("開く事ができませんでした")
-        End Try
+        OpenWithShell(MediaWn(SelWn).URL)
     End Sub
 
     ' The menus and bars do what Form1's items and buttons of the same job do.
@@ -239,11 +235,7 @@ Partial Public Class Form2
         If FilePath = "" Then FilePath = ZipPath(SelWn, 0)
         If FilePath = "" Then FilePath = PictureBoxPic(SelWn).ImageLocation
         If FilePath = "" Then Exit Sub
-        Try
-            Process.Start(IO.Path.GetDirectoryName(FilePath))
-        Catch ex As Exception
-            MsgBox("開く事ができませんでした")
-        End Try
+        OpenWithShell(IO.Path.GetDirectoryName(FilePath))
     End Sub
 
     ''' <summary>

@@ -700,4 +700,15 @@ Partial Module Module1
 
     End Sub
 
+    ''' <summary>
+    ''' Opens a file, folder or address with the program the system gives for it, and says so when
+    ''' it cannot be opened.
+    ''' </summary>
+    Public Sub OpenWithShell(ByVal target As String)
+        Try
+            System.Diagnostics.Process.Start(target)
+        Catch ex As Exception
+            MsgBox("開く事ができませんでした")
+        End Try
+    End Sub
 End Module
